@@ -1,0 +1,3 @@
+Namespace SpeechLib
+
+End Namespace
