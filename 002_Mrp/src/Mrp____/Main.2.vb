@@ -4,10 +4,6 @@ Namespace Mrp编辑助手
 Partial Public Class Main
     Inherits System.Windows.Forms.Form
 
-    Private Declare Function GetSystemMenu Lib "user32" (ByVal hwnd As Integer, ByVal bRevert As Integer) As Integer
-    Private Declare Function AppendMenu Lib "user32" Alias "AppendMenuA" (ByVal hMenu As Integer, _
-    ByVal wFlags As Integer, ByVal wIDNewItem As Integer, _
-    ByVal lpNewItem As String) As Integer
     Private Sub AddSysMenu()
         Dim hMenu As Integer = GetSystemMenu(Me.Handle, 0)
         Const MF_SEPARATOR As Integer = &H800
@@ -269,11 +265,11 @@ Partial Public Class Main
         End Try
     End Sub
     
-    Private Sub AboutMe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Sky关于.Click, Mrp关于.Click
+    Private Sub AboutMe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Sky关于.Click, Mrp关于.Click, tsAbout.Click, Skp关于.Click, Bmp关于.Click
         beforeUse = True
         AboutMe.Show()
     End Sub
-    Public Sub tsFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Public Sub tsFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsFind.Click
         Dim NumMrp, NumSky, NumSkp As Integer
         If Setting.ckbAddClear.Checked Then
             LvMrp.Items.Clear()

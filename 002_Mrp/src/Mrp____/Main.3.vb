@@ -118,7 +118,7 @@ Partial Public Class Main
     End Sub
 
 #Region "打开总文件夹"
-    Private Sub tsOpenFolder_Click(sender As Object, e As EventArgs)
+    Private Sub tsOpenFolder_Click(sender As Object, e As EventArgs) Handles tsOpenFolder.Click
         If Directory.Exists(txtLj.Text) Then FolderDlg.SelectedPath = txtLj.Text
         FolderDlg.Description = "请选择文件夹："
         If FolderDlg.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -167,7 +167,7 @@ Partial Public Class Main
     End Sub
 
     Private Sub List移动文件_Click(ByVal sender As System.Object, ByVal e As System.EventArgs
-                               ) Handles Mrp移动文件.Click, Sky移动文件.Click
+                               ) Handles Mrp移动文件.Click, Sky移动文件.Click, Skp移动文件.Click
         Dim LV1 As ListView = LvMrp
         Select Case Microsoft.VisualBasic.Left(CType(sender, ToolStripMenuItem).Name, 3)
             Case "Sky" : LV1 = LvSky
@@ -194,7 +194,7 @@ Partial Public Class Main
         LV1 = Nothing
     End Sub
 
-    Private Sub Mrp复制文件_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Mrp复制文件.Click, Sky复制文件.Click
+    Private Sub Mrp复制文件_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Mrp复制文件.Click, Sky复制文件.Click, Skp复制文件.Click
         Dim LV1 As ListView = LvMrp
         Select Case Microsoft.VisualBasic.Left(CType(sender, ToolStripMenuItem).Name, 3)
             Case "Sky" : LV1 = LvSky
@@ -216,7 +216,7 @@ Partial Public Class Main
         LV1 = Nothing
     End Sub
 
-    Private Sub List显示名_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Mrp显示名.Click, Sky显示名.Click
+    Private Sub List显示名_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Mrp显示名.Click, Sky显示名.Click, Skp显示名.Click
         Dim LV1 As ListView = LvMrp
         Select Case Microsoft.VisualBasic.Left(CType(sender, ToolStripMenuItem).Name, 3)
             Case "Sky" : LV1 = LvSky
@@ -322,7 +322,7 @@ Partial Public Class Main
         LV1 = Nothing
     End Sub
 
-    Private Sub List清除选中_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bmp移除选中项.Click
+    Private Sub List清除选中_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bmp移除选中项.Click, Mrp清除选中.Click, Sky清除选中.Click, Skp清除选中.Click
         Dim LV1 As ListView = LvMrp
         Select Case Microsoft.VisualBasic.Left(CType(sender, ToolStripMenuItem).Name, 3)
             Case "Sky" : LV1 = LvSky

@@ -23,7 +23,7 @@ Partial Public Class Main
 
     End Sub
 
-    Private Sub List_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles LvMrp.DragEnter, LvSky.DragEnter, LvSkp.DragEnter, lstMid.DragEnter, txtFileLj.DragEnter, LvWordSource.DragEnter, LvWordChange.DragEnter
+    Private Sub List_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles LvMrp.DragEnter, LvSky.DragEnter, LvSkp.DragEnter, lstMid.DragEnter, txtFileLj.DragEnter, LvWordSource.DragEnter, LvWordChange.DragEnter, LvBmp.DragEnter
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             ' Any file drop is accepted on entry; each DragDrop handler filters by extension.
             e.Effect = DragDropEffects.All
@@ -163,7 +163,7 @@ Partial Public Class Main
     End Sub
 #End Region
 
-    Private Sub skp编辑信息_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub skp编辑信息_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles skp编辑信息.Click
 
         ' Nothing happens if the selected file was removed from disk.
         If LvSkp.SelectedItems.Count = 0 OrElse Not File.Exists(LvSkp.SelectedItems(0).Tag) Then Exit Sub
@@ -263,13 +263,13 @@ Partial Public Class Main
         End If
     End Sub
 
-    Private Sub txtSearch_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSearch_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSearch.GotFocus
         txtSearch.ForeColor = Color.Black
         txtSearch.Text = ""
     End Sub
 
 
-    Private Sub txtSearch_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtSearch_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSearch.KeyDown
         Dim lv As ListView
         ' Tabs 0 to 2 map to the three lists; other tabs have nothing to search.
         Select Case Tab.SelectedIndex
@@ -287,14 +287,14 @@ Partial Public Class Main
         If e.KeyCode = Keys.Enter Then SearchTxt(lv, LCase(txtSearch.Text))
     End Sub
 
-    Private Sub txtLj_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub txtLj_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txtLj.MouseMove
         txtLj.ToolTipText = txtLj.Text
     End Sub
 
     ''' <summary>
     ''' The gray "搜索" placeholder comes back only when the box is left empty.
     ''' </summary>
-    Private Sub txtSearch_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSearch_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSearch.LostFocus
         If txtSearch.Text = "" Then
             txtSearch.Text = "搜索"
             txtSearch.ForeColor = Color.Gray
@@ -302,7 +302,7 @@ Partial Public Class Main
     End Sub
 #End Region
 
-    Private Sub LvBmp_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub LvBmp_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles LvBmp.DragDrop
         ' When the setting is on, a drop replaces the list instead of adding to it.
         If Setting.ckbAddClear.Checked = True Then LvBmp.Items.Clear()
         For Each pName As String In CType(e.Data.GetData(DataFormats.FileDrop), Array)

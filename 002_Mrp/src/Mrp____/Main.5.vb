@@ -6,7 +6,7 @@ Namespace Mrp编辑助手
 Partial Public Class Main
     Inherits System.Windows.Forms.Form
 #Region "List_SelectedIndexChanged"
-    Private Sub LvBmp_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LvBmp_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LvBmp.SelectedIndexChanged
         Try
             If LvBmp.SelectedItems.Count > 0 Then
                 btBig.Visible = True : btSmall.Visible = True
@@ -146,7 +146,7 @@ Partial Public Class Main
     End Sub
 #End Region
 #Region "BMP处理点击图标显示部分"
-    Private Sub cmsBmp_Closed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripDropDownClosedEventArgs)
+    Private Sub cmsBmp_Closed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripDropDownClosedEventArgs) Handles cmsBmp.Closed
         Bmp处理成Skp.Enabled = True
         Bmp处理选中.Enabled = True
         Bmp文件操作.Enabled = True
@@ -163,7 +163,7 @@ Partial Public Class Main
     ''' Items disabled here are all re-enabled in cmsBmp_Closed, so every opening starts from the
     ''' enabled state.
     ''' </summary>
-    Private Sub cmsBmp_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub cmsBmp_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles cmsBmp.Opening
         If LvBmp.Items.Count = 0 Then Bmp处理全部.Enabled = False
 
         If LvBmp.SelectedItems.Count = 0 Then  ' 没选中任何内容时，禁用针对选中项的操作
@@ -189,19 +189,19 @@ Partial Public Class Main
 #End Region
 #Region "地址按钮栏"
 
-    Private Sub btMinus1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btMinus1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btMinus1.Click, btMinus4.Click, btMinus16.Click
         ' The step comes from the button name after "btMinus", so "btMinus1" gives "1". Adding a
         ' button needs only the name.
         WidthMinus(pctMrp, txtWidth, txtHeight, ckbSPR.Checked, Mid(CType(sender, Button).Name, 8))
         MySourcePic = pctMrp.Image
     End Sub
 
-    Private Sub btAdd1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btAdd1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btAdd1.Click, btAdd4.Click, btAdd16.Click
         WidthAdd(pctMrp, txtWidth, txtHeight, ckbSPR.Checked, Mid(CType(sender, Button).Name, 6))
         MySourcePic = pctMrp.Image
     End Sub
 
-    Private Sub bt240_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub bt240_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt240.Click, bt176.Click
         ' The last three characters of the name give the width, for example "bt240" gives "240".
         WidthFull(pctMrp, txtWidth, txtHeight, ckbSPR.Checked, Microsoft.VisualBasic.Right(CType(sender, Button).Name, 3))
         MySourcePic = pctMrp.Image
@@ -220,7 +220,7 @@ Partial Public Class Main
             tsLblShow.Text = "保存为：" & SaveFileDlg.FileName
         End If
     End Sub
-    Private Sub txtWidth_KeyDown(ByVal sender As System.Object, ByVal e As KeyEventArgs)
+    Private Sub txtWidth_KeyDown(ByVal sender As System.Object, ByVal e As KeyEventArgs) Handles txtWidth.KeyDown
         If Not GroupWidth.Visible Then Exit Sub
         If e.KeyCode = Keys.Enter Then
             ' The width must be positive, and twice the width must be below the data length.
@@ -239,7 +239,7 @@ Partial Public Class Main
         End If
     End Sub
 #End Region
-    Private Sub btBmpChangeDir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btBmpChangeDir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btBmpChangeDir.Click
         If Directory.Exists(txtLj.Text) Then FolderDlg.SelectedPath = txtLj.Text
         FolderDlg.Description = "请选择文件夹："
         If FolderDlg.ShowDialog = Windows.Forms.DialogResult.OK Then txtBmpLj.Text = FolderDlg.SelectedPath
@@ -273,7 +273,7 @@ Partial Public Class Main
         End Using
     End Sub
 
-    Private Sub Bmp处理全部_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Bmp处理全部_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bmp处理全部.Click
         Dim CanotQty As Integer = 0
         creatDir(txtBmpLj.Text)
         For i = 0 To LvBmp.Items.Count - 1
@@ -330,7 +330,7 @@ Partial Public Class Main
     ''' Focus goes to the box whose arrow keys act. The width keys work only while GroupWidth is
     ''' visible, which means raw data.
     ''' </summary>
-    Private Sub pctMrp_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs)
+    Private Sub pctMrp_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pctMrp.MouseDown
         If GroupWidth.Visible Then
             txtWidth.Focus()
         Else
@@ -392,7 +392,7 @@ Partial Public Class Main
     Private Sub btSmall_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSmall.Click
         PictureChange(pctMrp, "Small", MySourcePic)
     End Sub
-    Private Sub List删除文件_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Mrp删除文件.Click, Sky删除文件.Click
+    Private Sub List删除文件_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Mrp删除文件.Click, Sky删除文件.Click, Skp删除文件.Click
         Dim myview As ListView = LvMrp
         ' The first three characters of the menu name choose the list. Any other prefix falls back
         ' to LvMrp.

@@ -119,7 +119,7 @@ Partial Public Class Main
     End Sub
     '图片的缩放
 
-    Private Sub txtWidth_MouseWheel(ByVal sender As Object, ByVal e As MouseEventArgs)
+    Private Sub txtWidth_MouseWheel(ByVal sender As Object, ByVal e As MouseEventArgs) Handles txtWidth.MouseWheel
         If GroupWidth.Visible Then '首先分辨当前处理矢量
             ' pctMrp.Tag is late-bound here. Its length caps the width so that twice the width
             ' stays below it, and the lower bound keeps the width at least 1.
@@ -135,7 +135,7 @@ Partial Public Class Main
             Exit Sub
         End If
     End Sub
-    Private Sub txtHeight_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub txtHeight_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtHeight.KeyDown
         If pctMrp.Image Is Nothing Then Exit Sub
         If e.KeyCode = Keys.Up Then
             PictureChange(pctMrp, "Big", MySourcePic) '放大
@@ -144,7 +144,7 @@ Partial Public Class Main
         End If
     End Sub
 
-    Private Sub txtHeight_MouseWheel(ByVal sender As Object, ByVal e As MouseEventArgs)
+    Private Sub txtHeight_MouseWheel(ByVal sender As Object, ByVal e As MouseEventArgs) Handles txtHeight.MouseWheel
         If pctMrp.Image Is Nothing Then Exit Sub
         If e.Delta > 0 Then
             PictureChange(pctMrp, "Big", MySourcePic) '放大
@@ -439,7 +439,7 @@ Partial Public Class Main
         End If
     End Sub
     '点击标题改变 是否开始计时器
-    Private Sub tsLblLj_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsLblLj_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsLblLj.Click
         TmrTopText.Enabled = Not (TmrTopText.Enabled)
     End Sub
 

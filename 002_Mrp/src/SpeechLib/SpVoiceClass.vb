@@ -680,5 +680,130 @@ Public Class SpVoiceClass
     Public Overridable Overloads Sub SetAlphabetToUPS( _
          ByVal fForceUPS As Integer) Implements SpeechLib.ISpPhoneticAlphabetSelection.SetAlphabetToUPS
     End Sub
+
+    ''' <summary>
+    ''' The ten voice events of _ISpeechVoiceEvents_Event. Like the members above they have no
+    ''' managed body: on the COM object the runtime routes AddHandler and RemoveHandler to
+    ''' _ISpeechVoiceEvents_EventProvider.
+    ''' </summary>
+    Public Custom Event StartStream As _ISpeechVoiceEvents_StartStreamEventHandler Implements _ISpeechVoiceEvents_Event.StartStream
+        <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)> _
+        AddHandler(ByVal value As _ISpeechVoiceEvents_StartStreamEventHandler)
+        End AddHandler
+        <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)> _
+        RemoveHandler(ByVal value As _ISpeechVoiceEvents_StartStreamEventHandler)
+        End RemoveHandler
+        <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)> _
+        RaiseEvent(ByVal StreamNumber As Integer, ByVal StreamPosition As Object)
+        End RaiseEvent
+    End Event
+
+    Public Custom Event EndStream As _ISpeechVoiceEvents_EndStreamEventHandler Implements _ISpeechVoiceEvents_Event.EndStream
+        <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)> _
+        AddHandler(ByVal value As _ISpeechVoiceEvents_EndStreamEventHandler)
+        End AddHandler
+        <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)> _
+        RemoveHandler(ByVal value As _ISpeechVoiceEvents_EndStreamEventHandler)
+        End RemoveHandler
+        <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)> _
+        RaiseEvent(ByVal StreamNumber As Integer, ByVal StreamPosition As Object)
+        End RaiseEvent
+    End Event
+
+    Public Custom Event VoiceChange As _ISpeechVoiceEvents_VoiceChangeEventHandler Implements _ISpeechVoiceEvents_Event.VoiceChange
+        <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)> _
+        AddHandler(ByVal value As _ISpeechVoiceEvents_VoiceChangeEventHandler)
+        End AddHandler
+        <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)> _
+        RemoveHandler(ByVal value As _ISpeechVoiceEvents_VoiceChangeEventHandler)
+        End RemoveHandler
+        <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)> _
+        RaiseEvent(ByVal StreamNumber As Integer, ByVal StreamPosition As Object, ByVal VoiceObjectToken As SpObjectToken)
+        End RaiseEvent
+    End Event
+
+    Public Custom Event Bookmark As _ISpeechVoiceEvents_BookmarkEventHandler Implements _ISpeechVoiceEvents_Event.Bookmark
+        <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)> _
+        AddHandler(ByVal value As _ISpeechVoiceEvents_BookmarkEventHandler)
+        End AddHandler
+        <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)> _
+        RemoveHandler(ByVal value As _ISpeechVoiceEvents_BookmarkEventHandler)
+        End RemoveHandler
+        <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)> _
+        RaiseEvent(ByVal StreamNumber As Integer, ByVal StreamPosition As Object, ByVal BookmarkName As String, ByVal BookmarkId As Integer)
+        End RaiseEvent
+    End Event
+
+    Public Custom Event Word As _ISpeechVoiceEvents_WordEventHandler Implements _ISpeechVoiceEvents_Event.Word
+        <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)> _
+        AddHandler(ByVal value As _ISpeechVoiceEvents_WordEventHandler)
+        End AddHandler
+        <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)> _
+        RemoveHandler(ByVal value As _ISpeechVoiceEvents_WordEventHandler)
+        End RemoveHandler
+        <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)> _
+        RaiseEvent(ByVal StreamNumber As Integer, ByVal StreamPosition As Object, ByVal CharacterPosition As Integer, ByVal Length As Integer)
+        End RaiseEvent
+    End Event
+
+    Public Custom Event Sentence As _ISpeechVoiceEvents_SentenceEventHandler Implements _ISpeechVoiceEvents_Event.Sentence
+        <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)> _
+        AddHandler(ByVal value As _ISpeechVoiceEvents_SentenceEventHandler)
+        End AddHandler
+        <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)> _
+        RemoveHandler(ByVal value As _ISpeechVoiceEvents_SentenceEventHandler)
+        End RemoveHandler
+        <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)> _
+        RaiseEvent(ByVal StreamNumber As Integer, ByVal StreamPosition As Object, ByVal CharacterPosition As Integer, ByVal Length As Integer)
+        End RaiseEvent
+    End Event
+
+    Public Custom Event Phoneme As _ISpeechVoiceEvents_PhonemeEventHandler Implements _ISpeechVoiceEvents_Event.Phoneme
+        <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)> _
+        AddHandler(ByVal value As _ISpeechVoiceEvents_PhonemeEventHandler)
+        End AddHandler
+        <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)> _
+        RemoveHandler(ByVal value As _ISpeechVoiceEvents_PhonemeEventHandler)
+        End RemoveHandler
+        <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)> _
+        RaiseEvent(ByVal StreamNumber As Integer, ByVal StreamPosition As Object, ByVal Duration As Integer, ByVal NextPhoneId As Short, ByVal Feature As SpeechVisemeFeature, ByVal CurrentPhoneId As Short)
+        End RaiseEvent
+    End Event
+
+    Public Custom Event Viseme As _ISpeechVoiceEvents_VisemeEventHandler Implements _ISpeechVoiceEvents_Event.Viseme
+        <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)> _
+        AddHandler(ByVal value As _ISpeechVoiceEvents_VisemeEventHandler)
+        End AddHandler
+        <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)> _
+        RemoveHandler(ByVal value As _ISpeechVoiceEvents_VisemeEventHandler)
+        End RemoveHandler
+        <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)> _
+        RaiseEvent(ByVal StreamNumber As Integer, ByVal StreamPosition As Object, ByVal Duration As Integer, ByVal NextVisemeId As SpeechVisemeType, ByVal Feature As SpeechVisemeFeature, ByVal CurrentVisemeId As SpeechVisemeType)
+        End RaiseEvent
+    End Event
+
+    Public Custom Event AudioLevel As _ISpeechVoiceEvents_AudioLevelEventHandler Implements _ISpeechVoiceEvents_Event.AudioLevel
+        <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)> _
+        AddHandler(ByVal value As _ISpeechVoiceEvents_AudioLevelEventHandler)
+        End AddHandler
+        <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)> _
+        RemoveHandler(ByVal value As _ISpeechVoiceEvents_AudioLevelEventHandler)
+        End RemoveHandler
+        <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)> _
+        RaiseEvent(ByVal StreamNumber As Integer, ByVal StreamPosition As Object, ByVal Level As Integer)
+        End RaiseEvent
+    End Event
+
+    Public Custom Event EnginePrivate As _ISpeechVoiceEvents_EnginePrivateEventHandler Implements _ISpeechVoiceEvents_Event.EnginePrivate
+        <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)> _
+        AddHandler(ByVal value As _ISpeechVoiceEvents_EnginePrivateEventHandler)
+        End AddHandler
+        <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)> _
+        RemoveHandler(ByVal value As _ISpeechVoiceEvents_EnginePrivateEventHandler)
+        End RemoveHandler
+        <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)> _
+        RaiseEvent(ByVal StreamNumber As Integer, ByVal StreamPosition As Integer, ByVal EngineData As Object)
+        End RaiseEvent
+    End Event
 End Class
 End Namespace
