@@ -9,12 +9,15 @@ Public Module Gui
     Private ReadOnly handled As New HashSet(Of Form)
     ''' <summary>The text of every message box answered, in order.</summary>
     Public ReadOnly Said As New List(Of String)
+    ''' <summary>Exceptions that reached the UI thread's message loop unhandled.</summary>
+    Public ReadOnly Errors As New List(Of Exception)
 
     Private Sub StartUi()
         If host IsNot Nothing Then Exit Sub
         Dim ready As New Threading.ManualResetEvent(False)
         Dim t As New Threading.Thread(
             Sub()
+                AddHandler Application.ThreadException, Sub(o, e) Errors.Add(e.Exception)
                 host = New Control
                 host.CreateControl()
                 Dim h = host.Handle
@@ -60,6 +63,7 @@ Public Module Gui
             answers.Clear()
         End SyncLock
         Said.Clear()
+        Errors.Clear()
     End Sub
 
     ''' <summary>The default instance of a form of a program (My.Forms), made on the UI thread.</summary>
