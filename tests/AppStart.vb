@@ -14,6 +14,7 @@ Public Module AppStart
     Public Function StartMain() As Mrp编辑助手.Main
         Dim main = Gui.DefaultForm(Of Mrp编辑助手.Main)()
         If Gui.Run(Function() main.Visible) Then Return main
+        Mrp编辑助手.Module1.beforeUse = False
         Dim about = Gui.DefaultForm(Of Mrp编辑助手.AboutMe)()
         Gui.Do(Sub() about.Show())
         WaitFor(Function() Gui.Run(Function() Gui.DefaultForm(Of Mrp编辑助手.Main)().Visible))

@@ -109,7 +109,7 @@ Partial Public Class Main
         AboutMe.Close()
     End Sub
     Private Sub Main_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        If (Setting.txtHope.TextLength <> 0) OrElse HopeSay.Length <> 0 Then HopeSay = Setting.txtHope.Text
+        If (Setting.txtHope.TextLength <> 0) OrElse Len(HopeSay) <> 0 Then HopeSay = Setting.txtHope.Text
 
         cmbWordCode.SelectedIndex = 2    '编码默认选择GB18030
 
