@@ -30,12 +30,16 @@ Partial Class MRPBook
         Me.ChTitle = New System.Windows.Forms.ColumnHeader
         Me.ChBody = New System.Windows.Forms.ColumnHeader
         Me.txtNr = New System.Windows.Forms.TextBox
+        Me.MBookts打开 = New System.Windows.Forms.ToolStripButton
+        Me.MBookts保存 = New System.Windows.Forms.ToolStripButton
+        Me.MBookts写回 = New System.Windows.Forms.ToolStripButton
+        Me.OpenFileDlg = New System.Windows.Forms.OpenFileDialog
         Me.ToolStrip1.SuspendLayout()
         Me.SuspendLayout()
         '
         'ToolStrip1
         '
-        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsLblBh, Me.tsTxtBh})
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsLblBh, Me.tsTxtBh, Me.MBookts打开, Me.MBookts保存, Me.MBookts写回})
         Me.ToolStrip1.Location = New System.Drawing.Point(0, 0)
         Me.ToolStrip1.Name = "ToolStrip1"
         Me.ToolStrip1.Size = New System.Drawing.Size(560, 25)
@@ -50,6 +54,24 @@ Partial Class MRPBook
         '
         Me.tsTxtBh.Name = "tsTxtBh"
         Me.tsTxtBh.Size = New System.Drawing.Size(100, 25)
+        '
+        'MBookts打开
+        '
+        Me.MBookts打开.Name = "MBookts打开"
+        Me.MBookts打开.Text = "打开(&O)"
+        Me.MBookts打开.ToolTipText = "打开文本文件替换本页内容。只支持ANSI编码。"
+        '
+        'MBookts保存
+        '
+        Me.MBookts保存.Name = "MBookts保存"
+        Me.MBookts保存.Text = "保存(&S)"
+        Me.MBookts保存.ToolTipText = "保存本页内容。"
+        '
+        'MBookts写回
+        '
+        Me.MBookts写回.Name = "MBookts写回"
+        Me.MBookts写回.Text = "写回Mrp(&W)"
+        Me.MBookts写回.ToolTipText = "将各页、APPID和书名写回Mrp解压/打包列表。"
         '
         'LblTitle
         '
@@ -128,5 +150,9 @@ Partial Class MRPBook
     Friend WithEvents ChTitle As System.Windows.Forms.ColumnHeader
     Friend WithEvents ChBody As System.Windows.Forms.ColumnHeader
     Friend WithEvents txtNr As System.Windows.Forms.TextBox
+    Friend WithEvents MBookts打开 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents MBookts保存 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents MBookts写回 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents OpenFileDlg As System.Windows.Forms.OpenFileDialog
 End Class
 End Namespace
