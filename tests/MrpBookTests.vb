@@ -92,4 +92,176 @@ Public Class MrpBookTests
             CloseAll()
         End Try
     End Sub
+
+    Private Shared ReadOnly Body3 As Byte() = Text.Encoding.ASCII.GetBytes("intro" & vbCrLf & Chr(12) & "|" & vbCrLf & "One" & vbCrLf & "a1" & vbCrLf & "a2" & vbCrLf & Chr(12) & "|" & vbCrLf & "Two" & vbCrLf & "b1" & vbCrLf & Chr(12) & "|" & vbCrLf & "Three" & vbCrLf & "c1" & vbCrLf)
+
+    Private Shared Function SaveMrp(ByVal ParamArray entries As Object()) As String
+        Dim file = Path.Combine(AppStart.NewFolder(), "Book.mrp")
+        IO.File.WriteAllBytes(file, Package(entries))
+        Return file
+    End Function
+
+    Private Shared Function Setting() As Mrp编辑助手.Setting
+        Return Gui.DefaultForm(Of Mrp编辑助手.Setting)()
+    End Function
+
+    <Fact>
+    Public Sub MrpGuideShowsPagesAppIdAndTitle()
+        Gui.Reset()
+        OpenMrp(SaveMrp("start.mr", Reader("Old Title"), "Book.con", Body3))
+        OpenGuide("Book.con")
+        Try
+            Assert.Equal({"One=a1" & vbCrLf & "a2", "Two=b1", "Three=c1"}, Pages())
+            Assert.Equal("77777", Gui.Run(Function() Book().tsTxtBh.Text))
+            Assert.Equal("OldTitle", Gui.Run(Function() Book().txtTitle.Text))
+            Assert.Equal(32, Gui.Run(Function() Book().txtTitle.MaxLength))
+        Finally
+            CloseAll()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SaveStoresThePageAndShowsTheNextOne()
+        OpenMrp(SaveMrp("start.mr", Reader("T"), "Book.con", Body3))
+        OpenGuide("Book.con")
+        Dim was = Gui.Run(Function() Setting().ckbMBookNext.Checked)
+        Try
+            Gui.Do(Sub()
+                       Setting().ckbMBookNext.Checked = True
+                       Book().LvMBook.Items(0).Selected = True
+                   End Sub)
+            Assert.Equal("a1" & vbCrLf & "a2", Gui.Run(Function() Book().txtNr.Text))
+            Gui.Do(Sub()
+                       Book().txtNr.Text = "edited"
+                       Book().MBookts保存.PerformClick()
+                   End Sub)
+            Assert.Equal("One=edited", Pages()(0))
+            Assert.Equal(1, Gui.Run(Function() Book().LvMBook.SelectedItems(0).Index))
+            Assert.Equal("b1", Gui.Run(Function() Book().txtNr.Text))
+        Finally
+            Gui.Do(Sub() Setting().ckbMBookNext.Checked = was)
+            CloseAll()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub OpenTxtReplacesThePageAndSavesIt()
+        OpenMrp(SaveMrp("start.mr", Reader("T"), "Book.con", Body3))
+        OpenGuide("Book.con")
+        Dim txt = Path.Combine(AppStart.NewFolder(), "p.txt")
+        IO.File.WriteAllText(txt, "from file" & vbCrLf & "line 2")
+        Dim was = Gui.Run(Function() Setting().ckbMBookAuto.Checked)
+        Try
+            Gui.Do(Sub()
+                       Setting().ckbMBookAuto.Checked = True
+                       Book().LvMBook.Items(2).Selected = True
+                   End Sub)
+            Gui.Answer(txt)
+            Gui.Do(Sub() Book().MBookts打开.PerformClick())
+            Assert.Equal("Three=from file" & vbCrLf & "line 2", Pages()(2))
+        Finally
+            Gui.Do(Sub() Setting().ckbMBookAuto.Checked = was)
+            CloseAll()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub WriteBackIsPackedAndReopens()
+        Dim file = SaveMrp("start.mr", Reader("Old"), "Book.con", Body3)
+        OpenMrp(file)
+        OpenGuide("Book.con")
+        Try
+            Gui.Do(Sub()
+                       Book().LvMBook.Items(1).Selected = True
+                       Book().txtNr.Text = "new b1" & vbCrLf & "new b2"
+                       Book().MBookts保存.PerformClick()
+                       Book().tsTxtBh.Text = "12345"
+                       Book().txtTitle.Text = "NewTitle"
+                       Book().MBookts写回.PerformClick()
+                   End Sub)
+            Gui.Answer(DialogResult.No, DialogResult.No)
+            Gui.Do(Sub()
+                       Book().Close()
+                       Edit().Mrp打包.PerformClick()
+                       Edit().Close()
+                   End Sub)
+            Dim packed = Directory.GetFiles(Path.ChangeExtension(file, Nothing), "*.mrp").Single()
+            OpenMrp(packed)
+            Assert.Equal(2, Gui.Run(Function() Edit().LvMrp.Items.Count))
+            OpenGuide("Book.con")
+            Assert.Equal({"One=a1" & vbCrLf & "a2", "Two=new b1" & vbCrLf & "new b2", "Three=c1"}, Pages())
+            Assert.Equal("12345", Gui.Run(Function() Book().tsTxtBh.Text))
+            Assert.Equal("NewTitle", Gui.Run(Function() Book().txtTitle.Text))
+        Finally
+            CloseAll()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub GuideWithoutReaderSaysFileMissing()
+        Gui.Reset()
+        OpenMrp(SaveMrp("Book.con", Body3))
+        Try
+            OpenGuide("Book.con")
+            Assert.Contains("文件缺失，请重新解压！", Gui.Said)
+            Assert.Null(Gui.Run(Function() Application.OpenForms("MRPBook")))
+        Finally
+            CloseAll()
+        End Try
+    End Sub
+
+    Private Shared Function Entry(ByVal name As String) As Byte()
+        Return Gui.Run(Function() CType(Edit().Mrp解压(Edit().LvMrp.Items.Cast(Of ListViewItem)().Single(Function(r) r.SubItems(1).Text = name).Tag), Byte()))
+    End Function
+
+    <Fact>
+    Public Sub ClosingAsksToWriteBackExceptWhenEditMrpClosesIt()
+        Dim main = AppStart.StartMain()
+        Gui.Do(Sub() main.Mrp新建Mrp电子书.PerformClick())
+        OpenGuide("MyEBook.con")
+        Try
+            Gui.Reset()
+            Gui.Answer(DialogResult.Yes)
+            Gui.Do(Sub()
+                       Book().txtTitle.Text = "Closed"
+                       Book().Close()
+                   End Sub)
+            Assert.Equal("是否将修改写回Mrp？", Gui.Said(0))
+            Assert.Equal("Closed".PadRight(32), Text.Encoding.ASCII.GetString(Entry("start.mr"), 38, 32))
+            Assert.Equal(3, Gui.Run(Function() Edit().LvMrp.Items.Count))
+            Assert.False(Gui.Run(Function() Edit().Mrp图书引导.Checked))
+            OpenGuide("MyEBook.con")
+            Assert.NotNull(Gui.Run(Function() Application.OpenForms("MRPBook")))
+            Gui.Reset()
+            Gui.Answer(DialogResult.Yes)
+            Gui.Do(Sub() Edit().Close())
+            Assert.Equal(1, Gui.Said.Count)
+            Assert.Null(Gui.Run(Function() Application.OpenForms("MRPBook")))
+            Assert.False(Mrp编辑助手.Module1.MBookOk)
+        Finally
+            CloseAll()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub WriteBackKeepsFieldLengthsAndThePageForm()
+        OpenMrp(SaveMrp("start.mr", Reader("Old"), "Book.con", Body3))
+        OpenGuide("Book.con")
+        Try
+            Gui.Do(Sub()
+                       Book().tsTxtBh.Text = "12"
+                       Book().txtTitle.Text = New String("x"c, 40)
+                       Book().MBookts写回.PerformClick()
+                   End Sub)
+            Dim mr = Entry("start.mr")
+            Assert.Equal(128, mr.Length)
+            Assert.Equal("12" & New String(vbNullChar, 3) & vbNullChar, Text.Encoding.ASCII.GetString(mr, 11, 6))
+            Assert.Equal(New String("x"c, 32) & vbNullChar & vbNullChar & "title", Text.Encoding.ASCII.GetString(mr, 38, 39))
+            Dim nl = vbCrLf, ff = Chr(12) & "|" & vbCrLf
+            Assert.Equal(ff & "One" & nl & "a1" & nl & "a2" & nl & ff & "Two" & nl & "b1" & nl & ff & "Three" & nl & "c1" & nl, Text.Encoding.ASCII.GetString(Entry("Book.con")))
+            Assert.Empty(Gui.Errors)
+        Finally
+            CloseAll()
+        End Try
+    End Sub
 End Class

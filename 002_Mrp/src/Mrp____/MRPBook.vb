@@ -60,7 +60,6 @@ Public Class MRPBook
             End If
         Next
         Edit_Mrp.Mrp压缩(BookPath, False, 0)
-        Edit_Mrp.tsLblShow.Text = "电子书已写回。"
     End Sub
 
     ''' <summary>Writes text into a field of len bytes at pos, cut to the field and padded with pad.</summary>
