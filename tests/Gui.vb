@@ -88,6 +88,7 @@ Public Module Gui
         If open.Count = 0 Then Exit Sub
         Dim form = open.Last()
         handled.Add(form)
+        AddHandler form.VisibleChanged, Sub() If Not form.Visible Then handled.Remove(form)
         Dim reply = NextAnswer()
         Dim typeName = form.GetType().FullName
         If typeName.EndsWith("MessageBoxForm") Then
@@ -101,7 +102,9 @@ Public Module Gui
         ElseIf typeName.EndsWith("DialogForm") Then
             Dim dlg = Field(form, "owner")
             Dim paths As String() = If(TypeOf reply Is String, {CStr(reply)}, TryCast(reply, String()))
-            If paths Is Nothing Then
+            If TypeOf dlg Is ColorDialog AndAlso TypeOf reply Is System.Drawing.Color Then
+                CType(dlg, ColorDialog).Color = CType(reply, System.Drawing.Color) : form.DialogResult = DialogResult.OK
+            ElseIf paths Is Nothing Then
                 form.DialogResult = DialogResult.Cancel
             ElseIf TypeOf dlg Is FolderBrowserDialog Then
                 SetField(dlg, "selectedPath", paths(0))

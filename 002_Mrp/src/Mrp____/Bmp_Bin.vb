@@ -72,7 +72,7 @@ Public Class Bmp_Bin
         fs.Read(b, 0, 4)
         ' A negative height means rows are stored top-down; it is tested below.
         lenth = BitConverter.ToInt32(b, 0)
-        fs.Position = index - 4
+        fs.Position = index - 8
         PosNum = fs.ReadByte()
         ' Zero means a full palette, e.g. 8 bits gives 256 entries and 1024 bytes.
         If PosNum = 0 Then
@@ -82,7 +82,7 @@ Public Class Bmp_Bin
           ReDim BmpPaleteeBytes(4 * PosNum - 1)
         End If
         ' Steps past the rest of the 4-byte field so reading starts at the palette.
-        fs.Position = fs.Position + 3
+        fs.Position = fs.Position + 7
         fs.Read(BmpPaleteeBytes, 0, BmpPaleteeBytes.Length)
         ReDim BmpCaiseBytes(CInt(fs.Length - BmpPaleteeBytes.Length - index - 1))
         fs.Read(BmpCaiseBytes, 0, BmpCaiseBytes.Length)
@@ -91,7 +91,7 @@ Public Class Bmp_Bin
       BmpWidth = BmpFormat.Width
       BmpHeight = BmpFormat.Height
       LblInfo.Text = "位数：" & DeepBmp & "位（" & 2 ^ DeepBmp & "色）" & vbCrLf & "宽度：" & BmpWidth & vbCrLf & "高度：" & BmpHeight
-      Dim LineNum As Integer = DeepBmp * BmpFormat.Width \ 8
+      Dim LineNum As Integer = (DeepBmp * BmpFormat.Width + 7) \ 8
       ' Rows are padded to 4 bytes, e.g. 4-bit width 10 gives 5 bytes per row, 3 padding bytes and
       ' a stride of 8.
       SpNum = 4 - LineNum Mod 4 '每行带位0的个数
@@ -113,10 +113,10 @@ Public Class Bmp_Bin
             For j = 0 To 7 Step DeepBmp '根据颜色位数去掉不需要的位
                 ' Takes DeepBmp bits starting j bits below the top bit, e.g. 4-bit 0xAB gives 10
                 ' at j=0 and 11 at j=4.
-                Indexs(i * BmpWidth + nums + j) = (M Mod 2 ^ (8 - j)) \ 2 ^ (8 - j - DeepBmp)
+                Indexs(i * BmpWidth + nums + j \ DeepBmp) = (M Mod 2 ^ (8 - j)) \ 2 ^ (8 - j - DeepBmp)
                 Try
                   ' A byte value past the palette throws here, and the empty Catch skips it.
-                  IsUsed(M) = 1
+                  IsUsed(Indexs(i * BmpWidth + nums + j \ DeepBmp)) = 1
                 Catch ex As Exception
 
                 End Try
@@ -129,11 +129,11 @@ Public Class Bmp_Bin
           nums = 0
           Do While nums < BmpWidth
             ' Bottom-up rows, so the last stored row becomes row 0.
-            Dim M As Byte = BmpCaiseBytes((BmpHeight - 1 - i) * Tmps + nums)
+            Dim M As Byte = BmpCaiseBytes((BmpHeight - 1 - i) * Tmps + nums \ ConvertNum)
             For j = 0 To ConvertNum - 1 '根据颜色位数去掉不需要的位
-                Indexs(i * BmpWidth + nums + j) = (M Mod 2 ^ (8 - j)) \ 2 ^ (8 - j - DeepBmp)
+                Indexs(i * BmpWidth + nums + j) = (M Mod 2 ^ (8 - j * DeepBmp)) \ 2 ^ (8 - j * DeepBmp - DeepBmp)
                 Try
-                  IsUsed(M) = 1
+                  IsUsed(Indexs(i * BmpWidth + nums + j)) = 1
                 Catch ex As Exception
 
                 End Try
@@ -258,7 +258,7 @@ Public Class Bmp_Bin
         Dim PtNum As Integer
         ' A row narrower than one byte writes only a partial byte.
         If LineNum <> 0 Then
-          PtNum = BmpWidth Mod LineNum
+          PtNum = BmpWidth Mod (8 \ DepthOfColor)
         Else
           PtNum = BmpWidth
         End If

@@ -289,7 +289,7 @@ Partial Public Class Main
         Dim CanotQty As Integer = 0
         Dim tmpstr As String = "是否浏览所在目录？"
         creatDir(txtBmpLj.Text)
-        For i = 0 To LvBmp.SelectedItems.Count - 1
+        For i As Integer = 0 To LvBmp.SelectedItems.Count - 1
             If LvBmp.SelectedItems(i).SubItems(1).Text = "√" Then
                 File2Mrp(LvBmp.SelectedItems(i))
                 If CType(sender, ToolStripMenuItem).Name = "Bmp处理至Mrp窗口" Then
