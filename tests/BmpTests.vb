@@ -122,6 +122,7 @@ Public Class BmpTests
         Environment.SetEnvironmentVariable("STANDIN_LOG", log)
         Gui.Do(Sub() m.btOpen.PerformClick())
         AppStart.WaitFor(Function() File.Exists(log))
+        Environment.SetEnvironmentVariable("STANDIN_LOG", Nothing)
         Assert.Contains(Path.Combine(d, "MrpPics"), File.ReadAllText(log))
         Assert.True(Directory.Exists(Path.Combine(d, "MrpPics")))
         Gui.Answer(Path.Combine(d, "o"))
