@@ -209,7 +209,7 @@ Partial Public Class Edit_Mrp
 
     Private Sub Mrp解压并MiniHex_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Mrp解压并MiniHex.Click
         creatDir(txtLj.Text)
-        For i = 0 To LvMrp.SelectedItems.Count - 1
+        For i As Integer = 0 To LvMrp.SelectedItems.Count - 1
             Dim data As Byte() = Me.LvMrp.SelectedItems.Item(i).Tag
             Dim ext = LCase(Strings.Right(Me.LvMrp.SelectedItems.Item(i).SubItems(1).Text, 4))
             data = Mrp解压(data)

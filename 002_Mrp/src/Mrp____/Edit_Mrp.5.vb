@@ -213,7 +213,7 @@ Partial Public Class Edit_Mrp
     Private Sub Mrp超级查找替换_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Mrp超级查找替换.Click
         If LvMrp.SelectedItems.Count() = 0 Then Exit Sub
         creatDir(txtLj.Text)
-        For i = 0 To LvMrp.SelectedItems.Count() - 1
+        For i As Integer = 0 To LvMrp.SelectedItems.Count() - 1
             Dim FindCk As Boolean = False
             Dim MrpName As String = LvMrp.SelectedItems.Item(i).SubItems(1).Text
             ' Only the top level of the folder is searched, and names must match exactly. The item
@@ -252,11 +252,11 @@ Partial Public Class Edit_Mrp
             If MrpPath Is Nothing Then Continue For
             Dim Mrpb As Byte() = LvMrp.SelectedItems.Item(i).Tag
             IO.File.WriteAllBytes(MrpPath, Mrpb)
-            ' The configured hex editor takes priority, then MiniHex.exe in the working folder.
+            ' The configured hex editor takes priority, then MiniHex.exe beside the program.
             If IO.File.Exists(Setting.txtMRPHex.Text) Then
                 Process.Start(Setting.txtMRPHex.Text, """" & MrpPath & """")
-            ElseIf File.Exists("MiniHex.exe") Then
-                Process.Start("MiniHex.exe", """" & MrpPath & """")
+            ElseIf File.Exists(Application.StartupPath & "\MiniHex.exe") Then
+                Process.Start(Application.StartupPath & "\MiniHex.exe", """" & MrpPath & """")
             Else
                 MsgBox("提取完成，但打开出错。请确定已经指定16进制编辑器或者本软件目录下含有MiniHex.exe（文件名要一样）", vbOKOnly, "打开出错！")
             End If
@@ -276,7 +276,7 @@ Partial Public Class Edit_Mrp
         ' appends it.
         Dim txt As TextBox = CType(sender, TextBox) : If e.Button = Windows.Forms.MouseButtons.Right AndAlso txt.SelectionLength > 0 Then DoDragDrop(txt.SelectedText, DragDropEffects.Copy)
     End Sub
-    Private Sub Mrp进制编辑_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Mrp进制编辑_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Mrp进制编辑.Click
         If LvMrp.SelectedItems.Count() = 0 Then Exit Sub
         Try
             Dim Mrpb As Byte() = LvMrp.SelectedItems.Item(0).Tag : Mrpb = Mrp解压(Mrpb)
@@ -330,7 +330,7 @@ Partial Public Class Edit_Mrp
             HexEditor.VScbHex.LargeChange = pctHexBmp.Height \ 18
             ' Maximum is the last row index, so 32 bytes give 1 and 33 bytes give 2.
             If Mrpb.Length Mod 16 = 0 Then HexEditor.VScbHex.Maximum = Mrpb.Length \ 16 - 1 Else HexEditor.VScbHex.Maximum = Mrpb.Length \ 16
-            HexEditor.VScbHex.Value = 0 : HexEditor.pctHex.Image = pctHexBmp : HexEditor.Text = LvMrp.SelectedItems.Item(0).SubItems(1).Text
+            HexEditor.VScbHex.Value = 0 : HexEditor.pctHex.Image = pctHexBmp : HexEditor.Text = LvMrp.SelectedItems.Item(0).SubItems(1).Text : HexEditor.Tag = LvMrp.SelectedItems.Item(0)
             HexEditor.Status1.Text = "总长度:" & Mrpb.Length : HexEditor.Status2.Text = "偏移:0" : HexEditor.Status3.Text = "当前值:" & Mrpb(0)
             HexEditor.pctByte.Location = New Point(80, HexEditor.tsHex.Height) : NowByte = Mrpb(0) : HexEditor.Show()
         Catch ex As Exception

@@ -41,6 +41,7 @@ Partial Class Edit_Mrp
         Me.BigEnUni编码 = New System.Windows.Forms.ToolStripMenuItem()
         Me.UTF7编码 = New System.Windows.Forms.ToolStripMenuItem()
         Me.UTF32编码 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.Mrp进制编辑 = New System.Windows.Forms.ToolStripMenuItem()
         Me.Mrp文件更名 = New System.Windows.Forms.ToolStripMenuItem()
         Me.Mrp超级查找替换 = New System.Windows.Forms.ToolStripMenuItem()
         Me.MrpTs3 = New System.Windows.Forms.ToolStripSeparator()
@@ -279,9 +280,9 @@ Partial Class Edit_Mrp
         '
         'cmsMrp
         '
-        Me.cmsMrp.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Mrp解压选中文件, Me.Mrp解压全部文件, Me.Mrp提取选中文件, Me.MrpTs1, Me.Mrp读取文件, Me.Mrp文件更名, Me.Mrp超级查找替换, Me.MrpTs3, Me.Mrp导入文件, Me.MrpTs2, Me.Mrp图书引导, Me.MrpTs4, Me.Mrp清除文件, Me.Mrp移动选中, Me.MrpTs5, Me.Mrp打包, Me.Mrp各文件分别打包, Me.Mrp全选})
+        Me.cmsMrp.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Mrp解压选中文件, Me.Mrp解压全部文件, Me.Mrp提取选中文件, Me.MrpTs1, Me.Mrp读取文件, Me.Mrp进制编辑, Me.Mrp文件更名, Me.Mrp超级查找替换, Me.MrpTs3, Me.Mrp导入文件, Me.MrpTs2, Me.Mrp图书引导, Me.MrpTs4, Me.Mrp清除文件, Me.Mrp移动选中, Me.MrpTs5, Me.Mrp打包, Me.Mrp各文件分别打包, Me.Mrp全选})
         Me.cmsMrp.Name = "cmsMrp"
-        Me.cmsMrp.Size = New System.Drawing.Size(192, 342)
+        Me.cmsMrp.Size = New System.Drawing.Size(192, 364)
         '
         'Mrp解压选中文件
         '
@@ -379,6 +380,12 @@ Partial Class Edit_Mrp
         Me.UTF32编码.Name = "UTF32编码"
         Me.UTF32编码.Size = New System.Drawing.Size(169, 22)
         Me.UTF32编码.Text = "UTF-32编码"
+        '
+        'Mrp进制编辑
+        '
+        Me.Mrp进制编辑.Name = "Mrp进制编辑"
+        Me.Mrp进制编辑.Size = New System.Drawing.Size(191, 22)
+        Me.Mrp进制编辑.Text = "16进制编辑"
         '
         'Mrp文件更名
         '

@@ -83,6 +83,7 @@ Partial Public Class Edit_Mrp
     Friend WithEvents Mrp提取选中文件 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Mrp提取到文件夹 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Mrp提取并MiniHex As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Mrp进制编辑 As System.Windows.Forms.ToolStripMenuItem
     ''' <summary>
     ''' A Windows Forms timer raises Tick on the UI thread, so its handler can reach these controls
     ''' without marshalling.
