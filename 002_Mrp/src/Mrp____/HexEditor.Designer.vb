@@ -85,7 +85,7 @@ Partial Class HexEditor
         Me.ts另存为.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.ts另存为.Name = "ts另存为"
         Me.ts另存为.Size = New System.Drawing.Size(23, 22)
-        Me.ts另存为.Text = "剪切(&U)"
+        Me.ts另存为.Text = "另存为(&A)"
         '
         'toolStripSeparator
         '

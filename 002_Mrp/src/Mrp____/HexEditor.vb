@@ -324,6 +324,23 @@ Public Class HexEditor
 
     End Sub
 
+    Private Sub ts保存_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ts保存.Click
+        ' Writes the bytes back into the entry the window was opened from, as the text editor's save does.
+        Try
+            Dim TmpPath As String = IO.Path.GetTempPath() & IO.Path.GetFileName(Me.Text)
+            IO.File.WriteAllBytes(TmpPath, HexByte)
+            Edit_Mrp.Mrp压缩(TmpPath, True, CType(Me.Tag, ListViewItem).Index)
+        Catch ex As Exception
+            MessageBox.Show("压缩过程出错", "信息提示", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+
+    Private Sub ts另存为_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ts另存为.Click
+        Using SaveDlg As New SaveFileDialog With {.FileName = Me.Text, .Filter = "所有文件(*.*)|*.*"}
+            If SaveDlg.ShowDialog() = DialogResult.OK Then IO.File.WriteAllBytes(SaveDlg.FileName, HexByte)
+        End Using
+    End Sub
+
     Private Sub VScbHex_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles VScbHex.Scroll
         Dim b As New Bitmap(pctHex.Width, pctHex.Height)
         Dim g As Graphics = Graphics.FromImage(b)
@@ -331,8 +348,10 @@ Public Class HexEditor
 
         ' All rows but the last are drawn in full. Even and odd columns use different brushes.
         For j = 0 To b.Height \ 18 - 2
+            If 16 * (j + VScbHex.Value) >= HexByte.Length Then Exit For
             g.DrawString((16 * (j + VScbHex.Value)).ToString("X8") + ":", New Font("宋体", 10, FontStyle.Bold), Brushes.Black, 0, 18 * j)
             For i = 0 To 15
+                If i + (j + VScbHex.Value) * 16 >= HexByte.Length Then Exit For
                 Dim k As Byte = HexByte(i + (j + VScbHex.Value) * 16)
                 g.DrawString(k.ToString("X2"), New Font("宋体", 10, FontStyle.Bold), p(i Mod 2), i * 22 + 80, 18 * j)
                 g.DrawString(Chr(k), New Font("宋体", 10), Brushes.Blue, 432 + 8 * i, 18 * j)
@@ -342,7 +361,9 @@ Public Class HexEditor
         ' At the bottom the last row may be partial: a length of 1000 leaves 1000 Mod 16 = 8
         ' bytes, indexes 0 to 7.
         If VScbHex.Value > VScbHex.Maximum - VScbHex.LargeChange AndAlso HexByte.Length Mod 16 > 0 Then Len = HexByte.Length Mod 16 - 1
-        g.DrawString((16 * (b.Height \ 18 - 1 + VScbHex.Value)).ToString("X8") + ":", New Font("宋体", 10, FontStyle.Bold), Brushes.Black, 0, 18 * (b.Height \ 18 - 1))
+        ' Data shorter than the view has no bytes in the bottom row.
+        If 16 * (b.Height \ 18 - 1 + VScbHex.Value) >= HexByte.Length Then Len = -1
+        If Len >= 0 Then g.DrawString((16 * (b.Height \ 18 - 1 + VScbHex.Value)).ToString("X8") + ":", New Font("宋体", 10, FontStyle.Bold), Brushes.Black, 0, 18 * (b.Height \ 18 - 1))
         For i = 0 To Len
             Dim k As Byte = HexByte(i + (b.Height \ 18 - 1 + VScbHex.Value) * 16)
             g.DrawString(k.ToString("X2"), New Font("宋体", 10, FontStyle.Bold), p(i Mod 2), i * 22 + 80, 18 * (b.Height \ 18 - 1))
