@@ -418,7 +418,7 @@ Partial Public Class Main
         Dim DeleteDir(LvMrp.SelectedItems.Count - 1) As String
         Dim Msgstr As String = ""
         For i = 0 To LvMrp.SelectedItems.Count - 1
-            DeleteDir(i) = Path.GetDirectoryName(LvMrp.SelectedItems(i).Tag) & "\" & Path.GetFileNameWithoutExtension(LvMrp.SelectedItems(i).SubItems(1).Text)
+            DeleteDir(i) = Path.GetDirectoryName(LvMrp.SelectedItems(i).Tag) & "\" & Path.GetFileNameWithoutExtension(Split(LvMrp.SelectedItems(i).SubItems(1).Text, vbNullChar)(0))
             ' GetDirectoryName of a root file already ends in "\", so the joined path would
             ' contain "\\".
             DeleteDir(i) = Replace(DeleteDir(i), "\\", "\")

@@ -268,13 +268,13 @@ Partial Public Class Main
                 Dim visible As Integer = LvMrp.SelectedItems(i).SubItems(10).Text
                 If System.IO.File.Exists(ff) Then
                     If LvMrp.SelectedItems(i).SubItems(9).Text = "是" Then
-                        ' With a stored value of 3, switching from 是 gives 5 and switching to 是
-                        ' gives 6. The result is written as a single byte at offset 76, so it must
+                        ' With a stored value of 3, switching from 是 gives 6 and switching to 是
+                        ' gives 7. The result is written as a single byte at offset 76, so it must
                         ' stay within 0–255.
-                        visible = 2 * visible - 1
+                        visible = 2 * visible
                         LvMrp.SelectedItems(i).SubItems(9).Text = "否"
                     Else
-                        visible = 2 * visible
+                        visible = 2 * visible + 1
                         LvMrp.SelectedItems(i).SubItems(9).Text = "是"
                     End If
                     Using Fsi As FileStream = File.OpenWrite(ff)
