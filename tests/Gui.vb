@@ -87,7 +87,7 @@ Public Module Gui
         handled.RemoveWhere(Function(f) f.IsDisposed OrElse Not f.Visible)
         If open.Count = 0 Then Exit Sub
         Dim form = open.Last()
-        handled.Add(form)
+        If handled.Add(form) Then AddHandler form.VisibleChanged, Sub() If Not form.Visible Then handled.Remove(form)
         Dim reply = NextAnswer()
         Dim typeName = form.GetType().FullName
         If typeName.EndsWith("MessageBoxForm") Then
