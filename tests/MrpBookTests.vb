@@ -205,6 +205,7 @@ Public Class MrpBookTests
             OpenGuide("Book.con")
             Assert.Contains("文件缺失，请重新解压！", Gui.Said)
             Assert.Null(Gui.Run(Function() Application.OpenForms("MRPBook")))
+            Assert.False(Gui.Run(Function() Edit().Mrp图书引导.Checked))
         Finally
             CloseAll()
         End Try

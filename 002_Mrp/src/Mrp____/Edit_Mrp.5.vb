@@ -24,6 +24,7 @@ Partial Public Class Edit_Mrp
             Next
             If Not mr Then
                 MessageBox.Show("文件缺失，请重新解压！", "缺失文件", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Mrp图书引导.Checked = False
                 Exit Sub
             End If
             ' The window title comes from the selected item, so an item must be selected.
