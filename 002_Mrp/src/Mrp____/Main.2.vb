@@ -355,7 +355,7 @@ Partial Public Class Main
         Try
             With TmpSky
                 LvSky.Items.Add(TmpSky)
-                TmpSky.SubItems.Add(CType("&H" & Hex(b(8)) & Hex(b(9)) & Hex(b(10)) & Hex(b(11)), UInteger))
+                TmpSky.SubItems.Add(CType("&H" & b(8).ToString("X2") & b(9).ToString("X2") & b(10).ToString("X2") & b(11).ToString("X2"), UInteger))
                 ' The loop stops five bytes short of the end so PtStart + 5 stays inside the
                 ' array.
                 Do While (PtStart <= UBound(b) - 5)

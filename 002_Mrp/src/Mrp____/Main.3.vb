@@ -226,12 +226,11 @@ Partial Public Class Main
             Dim filename As String = LV1.SelectedItems(i).Tag
             Dim Newfilename As String = LV1.SelectedItems(i).SubItems(2).Text
             Try
-                ' The name is kept only up to the first NUL. If there is no NUL, IndexOf returns
-                ' -1, Left throws, and the message box shows the error for that item only.
+                ' The name is kept only up to the first NUL, or whole if there is none.
                 Dim i1 As Integer = Newfilename.IndexOf(ChrW(&H0))
                 ' The new extension comes from the list's name, so LvMrp gives ".mrp" and LvSky
                 ' gives ".sky".
-                Newfilename = Microsoft.VisualBasic.Left(Newfilename, i1) & "." & Microsoft.VisualBasic.LCase(Microsoft.VisualBasic.Right(LV1.Name, 3))
+                Newfilename = Microsoft.VisualBasic.Left(Newfilename, If(i1 < 0, Newfilename.Length, i1)) & "." & Microsoft.VisualBasic.LCase(Microsoft.VisualBasic.Right(LV1.Name, 3))
                 My.Computer.FileSystem.RenameFile(filename, Newfilename)
                 LV1.SelectedItems(i).Tag = Path.GetDirectoryName(filename) & "\" & Newfilename
                 LV1.SelectedItems(i).Text = Newfilename
@@ -254,7 +253,7 @@ Partial Public Class Main
             Try
                 Newfilename = LV1.SelectedItems(i).SubItems(1).Text
                 Dim i1 As Integer = Newfilename.IndexOf(ChrW(&H0))
-                Newfilename = Microsoft.VisualBasic.Left(Newfilename, i1)
+                Newfilename = Microsoft.VisualBasic.Left(Newfilename, If(i1 < 0, Newfilename.Length, i1))
                 ' Only the Sky list gets an extension appended. Mrp names are used as read, up to
                 ' the NUL.
                 If LCase(LV1.Name) = "lvsky" Then Newfilename += ".sky"
