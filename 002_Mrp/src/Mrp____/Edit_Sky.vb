@@ -175,12 +175,12 @@ Public Class Edit_Sky
                 data_length = System.BitConverter.GetBytes(CLng("&H04000100" & Microsoft.VisualBasic.Left("0000", 4 - Len(Hex(3 * i + 5))) & Hex(3 * i + 5) & "0000"))
                 Array.Reverse(data_length)
                 midLogRdsb.Write(data_length, 0, 8)
-                Length = System.Text.Encoding.BigEndianUnicode.GetByteCount(LvSky.Items.Item(i).SubItems.Item(2).Text)
+                Length = System.Text.Encoding.BigEndianUnicode.GetByteCount(Replace(LvSky.Items.Item(i).SubItems.Item(2).Text, vbCrLf, vbLf))
                 data_length = System.BitConverter.GetBytes(Length)
                 Array.Reverse(data_length)
                 midLogRdsb.Write(data_length, 0, 4)
                 ReDim data(Length - 1)
-                data = System.Text.Encoding.BigEndianUnicode.GetBytes(LvSky.Items.Item(i).SubItems.Item(2).Text)
+                data = System.Text.Encoding.BigEndianUnicode.GetBytes(Replace(LvSky.Items.Item(i).SubItems.Item(2).Text, vbCrLf, vbLf))
                 midLogRdsb.Write(data, 0, Length)
                 data_length = System.BitConverter.GetBytes(CLng("&H06000100" & Microsoft.VisualBasic.Left("0000", 4 - Len(Hex(3 * i + 6))) & Hex(3 * i + 6) & "0000"))
                 Array.Reverse(data_length)
@@ -810,7 +810,7 @@ Public Class Edit_Sky
             iasyync_test = dele_2.BeginInvoke(Nothing, Nothing)
             ' The button stays disabled until TimerVioce_Tick sees the call complete and ends it
             ' with EndInvoke.
-            Skyts语音朗读.Enabled = False
+            Skyts语音朗读.Enabled = False : Voits停止朗读.Enabled = True
             TimerVioce.Start()
         Catch ex As Exception
 
@@ -844,7 +844,7 @@ Public Class Edit_Sky
             ' Waits with no timeout so all speech is in the file before it is closed.
             Voice.WaitUntilDone(-1)
             fileStream.Close()
-            fileStream = Nothing
+            fileStream = Nothing : Voice.AudioOutputStream = Nothing
             MsgBox("WAV 文件成功保存!", 0, "文件存盘")
 
         Catch ex As Exception
@@ -871,20 +871,20 @@ Public Class Edit_Sky
         If iasyync_test.IsCompleted Then
             dele_2.EndInvoke(iasyync_test)
             TimerVioce.Stop()
-            Skyts语音朗读.Enabled = True
+            Skyts语音朗读.Enabled = True : Voits停止朗读.Enabled = False
         End If
     End Sub
 
     Private Sub Voits停止朗读_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Voits停止朗读.Click
         If Not iasyync_test.IsCompleted Then
-            dele_2.EndInvoke(iasyync_test)
             Voice.Speak(Nothing, SpeechVoiceSpeakFlags.SVSFPurgeBeforeSpeak)
+            dele_2.EndInvoke(iasyync_test)
             Call SetSpeakingState(False, False)
             If ispaused Then
                 Voice.Resume()
             End If
             TimerVioce.Stop()
-            Skyts语音朗读.Enabled = True
+            Skyts语音朗读.Enabled = True : Voits停止朗读.Enabled = False
         End If
     End Sub
 End Class
