@@ -88,6 +88,7 @@ Public Module Gui
         If open.Count = 0 Then Exit Sub
         Dim form = open.Last()
         handled.Add(form)
+        AddHandler form.VisibleChanged, AddressOf Hidden
         Dim reply = NextAnswer()
         Dim typeName = form.GetType().FullName
         If typeName.EndsWith("MessageBoxForm") Then
@@ -98,7 +99,7 @@ Public Module Gui
             Else
                 CType(Field(form, "buttons"), Button())(0).PerformClick()
             End If
-        ElseIf typeName.EndsWith("DialogForm") Then
+        ElseIf typeName.EndsWith("DialogForm") AndAlso Not TypeOf reply Is Action(Of Form) Then
             Dim dlg = Field(form, "owner")
             Dim paths As String() = If(TypeOf reply Is String, {CStr(reply)}, TryCast(reply, String()))
             If paths Is Nothing Then
@@ -120,6 +121,14 @@ Public Module Gui
         Else
             form.DialogResult = If(TypeOf reply Is DialogResult, CType(reply, DialogResult), DialogResult.Cancel)
         End If
+    End Sub
+
+    ''' <summary>A dialog form shown again later (a reused dialog) is answered again.</summary>
+    Private Sub Hidden(ByVal sender As Object, ByVal e As EventArgs)
+        Dim f = CType(sender, Form)
+        If f.Visible Then Exit Sub
+        handled.Remove(f)
+        RemoveHandler f.VisibleChanged, AddressOf Hidden
     End Sub
 
     Public Function AllControls(ByVal parent As Control) As IEnumerable(Of Control)

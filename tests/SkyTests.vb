@@ -64,9 +64,31 @@ Public Class SkyTests
         Return Gui.DefaultForm(Of Mrp编辑助手.Edit_Sky)()
     End Function
 
+    ''' <summary>Edit_Sky's chapters as "title|content".</summary>
     Private Shared Function Chapters(ByVal ed As Mrp编辑助手.Edit_Sky) As String()
-        Return Gui.Run(Function() ed.LvSky.Items.Cast(Of ListViewItem)().Select(Function(it) it.Text & "|" & it.SubItems(1).Text & "|" & it.SubItems(2).Text).ToArray())
+        Return Gui.Run(Function() ed.LvSky.Items.Cast(Of ListViewItem)().Select(Function(it) it.SubItems(1).Text & "|" & it.SubItems(2).Text).ToArray())
     End Function
+
+    Private Shared Function Sel(ByVal lv As ListView) As Integer()
+        Return Gui.Run(Function() lv.SelectedIndices.Cast(Of Integer)().ToArray())
+    End Function
+
+    Private Shared Function Has(ByVal data As Byte(), ByVal part As Byte()) As Boolean
+        Return Enumerable.Range(0, data.Length - part.Length + 1).Any(Function(i) data.Skip(i).Take(part.Length).SequenceEqual(part))
+    End Function
+
+    Private Shared ReadOnly Hd As String = Path.Combine(AppStart.Home, "Mrper", "SkyHead.hd")
+
+    ''' <summary>Runs body with Mrper\SkyHead.hd set to head (Nothing: absent), then puts the shared file back.</summary>
+    Private Shared Sub WithTemplate(ByVal head As Byte(), ByVal body As Action)
+        Dim saved = If(File.Exists(Hd), File.ReadAllBytes(Hd), Nothing)
+        Try
+            If head Is Nothing Then File.Delete(Hd) Else File.WriteAllBytes(Hd, head)
+            body()
+        Finally
+            If saved Is Nothing Then File.Delete(Hd) Else File.WriteAllBytes(Hd, saved)
+        End Try
+    End Sub
 
     Private Shared Sub Raise(ByVal c As Control, ByVal name As String, ByVal e As EventArgs)
         Gui.Do(Sub() c.GetType().GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {e}))
@@ -77,11 +99,9 @@ Public Class SkyTests
         Return New DragEventArgs(d, 0, 0, 0, DragDropEffects.All, DragDropEffects.None)
     End Function
 
-    ''' <summary>Clicks, answering the program's own dialog with act; a failure is recorded and closes it, and the dialog is disposed after.</summary>
+    ''' <summary>Clicks, answering the program's own dialog with act; a failure is recorded and closes it.</summary>
     Private Shared Sub Modal(ByVal click As Action, ByVal act As Action(Of Form))
-        Dim shown As Form = Nothing
         Gui.Answer(New Action(Of Form)(Sub(f)
-                                           shown = f
                                            Try
                                                act(f)
                                            Catch ex As Exception
@@ -89,7 +109,6 @@ Public Class SkyTests
                                            End Try
                                        End Sub))
         Gui.Do(click)
-        If shown IsNot Nothing Then Gui.Do(Sub() shown.Dispose())
     End Sub
 
     <Fact>
@@ -186,5 +205,309 @@ Public Class SkyTests
         Assert.Contains("10.sky", Gui.Said.Last())
         Assert.True(File.Exists(Path.Combine(dir, "BookB.sky")))
         Assert.Equal("BookB.sky", Row(main.LvSky, 1)(0))
+    End Sub
+
+    <Fact>
+    Public Sub Job05_MovesCopiesAndDeletesFiles()
+        Dim dir As String = Nothing
+        Dim main = Books(dir)
+        Dim other = AppStart.NewFolder(), third = AppStart.NewFolder()
+        SelectOnly(main.LvSky, 0, 1)
+        Gui.Answer(other)
+        Gui.Do(Sub() main.Sky复制文件.PerformClick())
+        Assert.True(File.Exists(Path.Combine(other, "a.sky")) AndAlso File.Exists(Path.Combine(other, "b.sky")))
+        ' Copying onto existing names fails item by item.
+        Gui.Answer(other)
+        Gui.Do(Sub() main.Sky复制文件.PerformClick())
+        Assert.Equal(2, Gui.Said.Count)
+        Gui.Answer(third)
+        Gui.Do(Sub() main.Sky移动文件.PerformClick())
+        Assert.False(File.Exists(Path.Combine(dir, "a.sky")))
+        Assert.True(File.Exists(Path.Combine(third, "b.sky")))
+        Assert.Equal(third & "\b.sky", Gui.Run(Function() main.LvSky.Items(1).Tag))
+        Gui.Do(Sub() main.Sky删除文件.PerformClick())
+        Assert.False(File.Exists(Path.Combine(third, "a.sky")) OrElse File.Exists(Path.Combine(third, "b.sky")))
+        Assert.Equal(0, Gui.Run(Function() main.LvSky.Items.Count))
+    End Sub
+
+    <Fact>
+    Public Sub Job06_OpensABookAndListsItsChapters()
+        Dim dir As String = Nothing
+        Dim main = Books(dir)
+        Dim ed = Open(main, 0)
+        Assert.True(Gui.Run(Function() ed.Visible))
+        Assert.Equal({"Ch1|line1" & vbCrLf & "line2", "Ch2|two"}, Chapters(ed))
+        Assert.Equal({"BookA", "AuthA", "IntroA", dir & "/a", "SKY导出/制作_a.sky"}, Gui.Run(Function() {ed.txtXs.Text, ed.txtZz.Text, ed.txtJj.Text, ed.txtLj.Text, ed.Text}))
+        SelectOnly(main.LvSky, 1)
+        Raise(main.LvSky, "OnDoubleClick", EventArgs.Empty)
+        Assert.Equal({"B1|b one", "B2|b two"}, Chapters(Gui.DefaultForm(Of Mrp编辑助手.Edit_Sky)()))
+        ' A book gone from disk: a message, and the editor is closed.
+        File.Delete(Path.Combine(dir, "a.sky"))
+        Open(main, 0)
+        Assert.Equal({"请确保你加入的文件存在且未损坏"}, Gui.Said)
+        Assert.False(Gui.Run(Function() Gui.DefaultForm(Of Mrp编辑助手.Edit_Sky)().Visible))
+    End Sub
+
+    <Fact>
+    Public Sub Job07_NewBookStartsFromTheTemplate()
+        Dim dir As String = Nothing
+        Dim main = Books(dir)
+        WithTemplate(Nothing, Sub()
+                                  Gui.Do(Sub() main.Sky新建.PerformClick())
+                                  Dim ed = Gui.DefaultForm(Of Mrp编辑助手.Edit_Sky)()
+                                  Assert.Equal({"NewSky", "Sky", "New SKY book", AppStart.Home, "SKY导出/制作_NewSky.sky", "0"}, Gui.Run(Function() {ed.txtXs.Text, ed.txtZz.Text, ed.txtJj.Text, ed.txtLj.Text, ed.Text, ed.LvSky.Items.Count.ToString()}))
+                                  ' Making an empty book writes nothing; with two chapters the file starts with the template.
+                                  Gui.Do(Sub()
+                                             ed.txtLj.Text = dir
+                                             ed.Sky制作.PerformClick()
+                                         End Sub)
+                                  Assert.False(File.Exists(Path.Combine(dir, "NewSky.sky")))
+                                  Gui.Answer(DialogResult.No)
+                                  Gui.Do(Sub()
+                                             ed.Sky新增.PerformClick()
+                                             ed.Sky新增.PerformClick()
+                                             ed.Sky制作.PerformClick()
+                                         End Sub)
+                                  Assert.Equal({"第1章", "第2章"}, Chapters(ed).Select(Function(c) c.Split("|"c)(0)))
+                                  Dim head = Sky({0, 0, 0, 0}, "NewSky", "Sky", "New SKY book")
+                                  Assert.Equal(head, File.ReadAllBytes(Path.Combine(dir, "NewSky.sky")).Take(head.Length))
+                              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Job08_AddsChaptersFromTxtAndImportsAnotherSky()
+        Dim dir As String = Nothing
+        Dim main = Books(dir)
+        Dim ed = Open(main, 1)
+        Dim t1 = Put(dir, "T1.txt", A.GetBytes("text one")), t2 = Put(dir, "T2.TXT", A.GetBytes("text two"))
+        For Each f In {t1, Path.Combine(dir, "a.sky")}
+            Gui.Answer(f)
+            Gui.Do(Sub() ed.Sky导入文件.PerformClick())
+        Next
+        Assert.Equal({"B1|b one", "B2|b two", "T1|text one", "Ch1|line1" & vbCrLf & "line2", "Ch2|two"}, Chapters(ed))
+        Gui.Answer(DialogResult.Yes)
+        Raise(ed.LvSky, "OnDragDrop", Drop(t2, Path.Combine(dir, "b.sky")))
+        Assert.Equal({"T2|text two", "B1|b one", "B2|b two"}, Chapters(ed).Skip(5))
+        Assert.Equal("共添加1个章节。", Gui.Run(Function() ed.tsLblShow.Text))
+        ' A .sky cut inside a chapter is refused with a message.
+        Dim bad = Put(dir, "bad.sky", File.ReadAllBytes(Path.Combine(dir, "a.sky")).Take(File.ReadAllBytes(Path.Combine(dir, "a.sky")).Length - 22).ToArray())
+        Gui.Answer(DialogResult.Yes)
+        Raise(ed.LvSky, "OnDragDrop", Drop(bad))
+        Assert.Equal("请确保正确添加文件！", Gui.Said.Last())
+    End Sub
+
+    <Fact>
+    Public Sub Job09_EditsSavesUndoesAndGoesToTheNextChapter()
+        Dim dir As String = Nothing
+        Dim main = Books(dir)
+        Dim ed = Open(main, 0)
+        Gui.Do(Sub() ed.Skyts保存.PerformClick())
+        Assert.Equal({"请先在左测选中保存的章节！"}, Gui.Said)
+        SelectOnly(ed.LvSky, 0)
+        Assert.Equal("Ch1", Gui.Run(Function() ed.txtBt.Text))
+        Gui.Do(Sub()
+                   ed.txtBt.Text = "First"
+                   ed.txtNr.Text = "new text"
+                   ed.Skyts保存.PerformClick()
+               End Sub)
+        Assert.Equal({"First|new text", "Ch2|two"}, Chapters(ed))
+        Assert.Equal({1}, Sel(ed.LvSky))
+        Assert.Equal({"Ch2", "two"}, Gui.Run(Function() {ed.txtBt.Text, ed.txtNr.Text}))
+        Gui.Do(Sub()
+                   ed.txtNr.SelectAll()
+                   ed.txtNr.SelectedText = "typed"
+               End Sub)
+        Assert.Equal("typed", Gui.Run(Function() ed.txtNr.Text))
+        Gui.Do(Sub() ed.Skyts撤销.PerformClick())
+        Assert.Equal({"two", "已撤销"}, Gui.Run(Function() {ed.txtNr.Text, ed.tsLblShow.Text}))
+    End Sub
+
+    <Fact>
+    Public Sub Job10_MovesRenamesDeletesClearsAndSearchesChapters()
+        Dim dir As String = Nothing
+        Dim main = Books(dir)
+        Dim ed = Open(main, 0)
+        Gui.Do(Sub() ed.Sky新增.PerformClick())
+        SelectOnly(ed.LvSky, 2)
+        Gui.Do(Sub() ed.Sky章节上移.PerformClick())
+        Assert.Equal({"Ch1", "第3章", "Ch2"}, Chapters(ed).Select(Function(c) c.Split("|"c)(0)))
+        Assert.Equal({"1", "2", "3"}, Gui.Run(Function() ed.LvSky.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray()))
+        SelectOnly(ed.LvSky, 1)
+        Gui.Do(Sub() ed.Sky章节下移.PerformClick())
+        Assert.Equal("第3章", Chapters(ed)(2).Split("|"c)(0))
+        SelectOnly(ed.LvSky, 0, 2)
+        Gui.Answer("Part N")
+        Gui.Do(Sub() ed.Sky按顺序命N.PerformClick())
+        Assert.Equal({"Part 1", "Ch2", "Part 2"}, Chapters(ed).Select(Function(c) c.Split("|"c)(0)))
+        ' A cancelled name leaves them; 全部命名 numbers by position.
+        Gui.Answer(DialogResult.Cancel, "C-N")
+        Gui.Do(Sub()
+                   ed.Sky全部命名N.PerformClick()
+                   ed.Sky全部命名N.PerformClick()
+               End Sub)
+        Assert.Equal({"C-1", "C-2", "C-3"}, Chapters(ed).Select(Function(c) c.Split("|"c)(0)))
+        Gui.Do(Sub() ed.txtSearch.Text = "C-2")
+        Raise(ed.txtSearch, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Assert.Equal({1}, Sel(ed.LvSky))
+        Gui.Do(Sub() ed.Sky选中内容清空.PerformClick())
+        Assert.Equal({"C-1|line1" & vbCrLf & "line2", "C-2|"}, Chapters(ed).Take(2))
+        Gui.Do(Sub() ed.Sky清除选中章节.PerformClick())
+        Assert.Equal({"1", "2"}, Gui.Run(Function() ed.LvSky.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray()))
+        Gui.Do(Sub() ed.Sky所有清空.PerformClick())
+        Assert.Equal({"C-1|", "C-3|"}, Chapters(ed))
+        Gui.Do(Sub() ed.Sky清除全部章节.PerformClick())
+        Assert.Equal({"0", "False"}, Gui.Run(Function() {ed.LvSky.Items.Count.ToString(), ed.Sky制作.Enabled.ToString()}))
+    End Sub
+
+    <Fact>
+    Public Sub Job11_MakesTheSkyAndItReopensTheSame()
+        Dim dir As String = Nothing
+        Dim main = Books(dir)
+        Dim ed = Open(main, 0)
+        Gui.Answer(DialogResult.No)
+        Gui.Do(Sub() ed.Sky制作.PerformClick())
+        Assert.Equal({"制作完成，是否浏览文件？"}, Gui.Said)
+        Dim made = Path.Combine(dir, "a", "a.sky")
+        Raise(main.LvSky, "OnDragDrop", Drop(made))
+        Assert.Equal({"a.sky", "66051", "BookA", "AuthA"}, Row(main.LvSky, 0).Take(4).ToArray())
+        Assert.Equal("IntroA", Row(main.LvSky, 0)(6))
+        Assert.Equal({"Ch1|line1" & vbCrLf & "line2", "Ch2|two"}, Chapters(Open(main, 0)))
+        ' Without 以SKY名命名 the file is named after the display name.
+        Gui.Do(Sub() Gui.DefaultForm(Of Mrp编辑助手.Setting)().ckbSKYName.Checked = False)
+        Gui.Answer(DialogResult.No)
+        Gui.Do(Sub() Gui.DefaultForm(Of Mrp编辑助手.Edit_Sky)().Sky制作.PerformClick())
+        Assert.True(File.Exists(Path.Combine(dir, "a", "a", "BookA.sky")))
+    End Sub
+
+    <Fact>
+    Public Sub MadeBookKeepsLineBreaksCountersAndTrailers()
+        Dim dir As String = Nothing
+        Dim main = Books(dir)
+        Put(dir, "c.sky", Sky({0, 0, 0, 3}, "C", "D", "E", "T1", "x" & vbLf & "y", "T2", "b", "T3", "c", "T4", "d"))
+        Raise(main.LvSky, "OnDragDrop", Drop(Path.Combine(dir, "c.sky")))
+        Gui.Answer(DialogResult.No)
+        Gui.Do(Sub() Open(main, 0).Sky制作.PerformClick())
+        Dim made = File.ReadAllBytes(Path.Combine(dir, "c", "c.sky"))
+        Assert.True(Has(made, U.GetBytes("x" & vbLf & "y")))
+        Assert.False(Has(made, U.GetBytes(vbCrLf)))
+        For Each m As Byte() In {New Byte() {3, 0, 1, 0, 0, 10}, New Byte() {4, 0, 1, 0, 0, 14}, New Byte() {6, 0, 1, 0, 0, 15}}
+            Assert.True(Has(made, m))
+        Next
+        For Each t In {vbLf & vbLf & "下一章：T2" & vbLf & vbLf, vbLf & vbLf & "上一章：T2" & vbLf & "下一章：T4" & vbLf & vbLf, vbLf & vbLf & "本书结束" & vbLf & vbLf}
+            Assert.True(Has(made, U.GetBytes(t)))
+        Next
+        Raise(main.LvSky, "OnDragDrop", Drop(Path.Combine(dir, "c", "c.sky")))
+        Assert.Equal({"T1|x" & vbCrLf & "y", "T2|b", "T3|c", "T4|d"}, Chapters(Open(main, 0)))
+    End Sub
+
+    <Fact>
+    Public Sub Job12_ExportsSelectedOrAllChaptersToTxt()
+        Dim dir As String = Nothing
+        Dim main = Books(dir)
+        Dim ed = Open(main, 0)
+        SelectOnly(ed.LvSky, 1)
+        Gui.Answer(DialogResult.No, DialogResult.No)
+        Gui.Do(Sub() ed.Sky导出选中章节.PerformClick())
+        Assert.Equal({"BookA_2_Ch2.txt"}, Directory.GetFiles(Path.Combine(dir, "a")).Select(Function(f) Path.GetFileName(f)))
+        Gui.Do(Sub() ed.Sky导出全部章节.PerformClick())
+        Assert.Equal("line1" & vbCrLf & "line2", File.ReadAllText(Path.Combine(dir, "a", "BookA_1_Ch1.txt")))
+        Assert.Equal("two", File.ReadAllText(Path.Combine(dir, "a", "BookA_2_Ch2.txt")))
+        Assert.Equal(2, Gui.Said.Count)
+    End Sub
+
+    <Fact>
+    Public Sub Job13_SavesTheHeaderAsTheTemplate()
+        Dim dir As String = Nothing
+        Dim main = Books(dir)
+        Dim ed = Open(main, 1)
+        WithTemplate(Nothing, Sub()
+                                  Gui.Do(Sub()
+                                             ed.txtXs.Text = "Tmpl"
+                                             ed.txtZz.Text = "Me2"
+                                             ed.txtJj.Text = "Intro2"
+                                             ed.btHead.PerformClick()
+                                         End Sub)
+                                  Assert.Equal(Sky({0, 0, 0, 10}, "Tmpl", "Me2", "Intro2"), File.ReadAllBytes(Hd))
+                                  Gui.Do(Sub()
+                                             ed.txtXs.Text = ""
+                                             ed.btHeadRead.PerformClick()
+                                         End Sub)
+                                  Assert.Equal({"Tmpl", "Me2", "Intro2"}, Gui.Run(Function() {ed.txtXs.Text, ed.txtZz.Text, ed.txtJj.Text}))
+                                  Gui.Do(Sub() main.Sky新建.PerformClick())
+                                  Assert.Equal("SKY导出/制作_Tmpl.sky", Gui.Run(Function() ed.Text))
+                                  ' A template without the author record cannot be read.
+                                  File.WriteAllBytes(Hd, Sky({0, 0, 0, 0}, "X", "Y", "Z").Take(110).ToArray())
+                                  Assert.ThrowsAny(Of Exception)(Sub() Gui.Do(Sub() ed.btHeadRead.PerformClick()))
+                              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Job14_ReadingModeNightModeFontAndAutoScroll()
+        Dim dir As String = Nothing
+        Dim main = Books(dir)
+        Dim ed = Open(main, 0)
+        SelectOnly(ed.LvSky, 0)
+        Gui.Do(Sub() ed.Sky阅读模式.PerformClick())
+        Assert.Equal({True, False, False, True}, Gui.Run(Function() {ed.SplitSky.Panel1Collapsed, ed.pnlHead.Visible, ed.pnlStatus.Visible, ed.夜间模式.Checked}))
+        Assert.Equal(Color.FromArgb(9, 17, 57).ToArgb(), Gui.Run(Function() ed.txtNr.BackColor.ToArgb()))
+        Gui.Do(Sub()
+                   ed.夜间模式.PerformClick()
+                   ed.Sky阅读模式.PerformClick()
+               End Sub)
+        Assert.Equal({False, True, True}, Gui.Run(Function() {ed.夜间模式.Checked, ed.pnlHead.Visible, ed.pnlStatus.Visible}))
+        Assert.Equal(Color.White.ToArgb(), Gui.Run(Function() ed.txtNr.BackColor.ToArgb()))
+        Gui.Answer(New Action(Of Form)(Sub(f)
+                                           CType(Gui.Field(f, "owner"), FontDialog).Font = New Font(FontFamily.GenericMonospace, 20)
+                                           f.DialogResult = DialogResult.OK
+                                       End Sub))
+        Gui.Do(Sub() ed.字体设置.PerformClick())
+        Assert.Equal(20, Gui.Run(Function() CInt(ed.txtNr.Font.Size)))
+        ' Auto-scroll at 100 characters a second runs to the end, then on to the next chapter.
+        Gui.Do(Sub()
+                   ed.TrackBar1.Value = 100
+                   ed.ckbReadNext.Checked = True
+                   ed.txtNr.SelectionStart = 0
+               End Sub)
+        Raise(ed.TrackBar1, "OnScroll", EventArgs.Empty)
+        Assert.Equal("当前滚速：100 字/秒", Gui.Run(Function() ed.tsLblShow.Text))
+        Gui.Do(Sub() ed.ckbAutoRun.Checked = True)
+        AppStart.WaitFor(Function() Sel(ed.LvSky).SequenceEqual({1}), 10)
+        Gui.Do(Sub() ed.ckbAutoRun.Checked = False)
+        Assert.False(Gui.Run(Function() ed.TimerRead.Enabled))
+    End Sub
+
+    <Fact>
+    Public Sub Job15_ReadsAloudStopsAndSavesWav()
+        Dim dir As String = Nothing
+        Dim main = Books(dir)
+        Dim ed = Open(main, 0)
+        Assert.True(Gui.Run(Function() ed.Voits朗读人.Items.Count > 1 AndAlso Not ed.Voits停止朗读.Enabled))
+        Gui.Do(Sub() ed.Skyts语音朗读.PerformClick())
+        Assert.Equal({"无内容"}, Gui.Said)
+        SelectOnly(ed.LvSky, 0)
+        Dim during = Gui.Run(Function()
+                                 ed.Skyts语音朗读.PerformClick()
+                                 Dim r = {ed.Skyts语音朗读.Enabled, ed.Voits停止朗读.Enabled}
+                                 ed.Voits停止朗读.PerformClick()
+                                 Return r
+                             End Function)
+        Assert.Equal({False, True}, during)
+        AppStart.WaitFor(Function() Gui.Run(Function() ed.Skyts语音朗读.Enabled AndAlso Not ed.Voits停止朗读.Enabled), 10)
+        ' Two WAV files in two formats and voices.
+        Dim fmt = {New Integer() {31, 2, 44100, 16}, New Integer() {0, 1, 8000, 8}}
+        For i = 0 To 1
+            Dim f = fmt(i), wav = Path.Combine(dir, "w" & i & ".wav")
+            Gui.Do(Sub()
+                       ed.Voits朗读人.SelectedIndex = i
+                       ed.Voits音频格式.SelectedIndex = f(0)
+                   End Sub)
+            Gui.Answer(wav)
+            Gui.Do(Sub() ed.Voits保存为WAV.PerformClick())
+            Dim b = File.ReadAllBytes(wav)
+            Assert.Equal({f(1), f(2), f(3)}, {CInt(BitConverter.ToInt16(b, 22)), BitConverter.ToInt32(b, 24), CInt(BitConverter.ToInt16(b, 34))})
+            Assert.True(BitConverter.ToInt32(b, 40) > 1000 AndAlso BitConverter.ToInt32(b, 40) = b.Length - 44)
+        Next
+        Assert.Equal("WAV 文件成功保存!", Gui.Said.Last())
+        Assert.Empty(Gui.Errors)
     End Sub
 End Class
