@@ -226,9 +226,9 @@ Partial Public Class Main
             Dim filename As String = LV1.SelectedItems(i).Tag
             Dim Newfilename As String = LV1.SelectedItems(i).SubItems(2).Text
             Try
-                ' The name is kept only up to the first NUL. If there is no NUL, IndexOf returns
-                ' -1, Left throws, and the message box shows the error for that item only.
-                Dim i1 As Integer = Newfilename.IndexOf(ChrW(&H0))
+                ' The name is kept only up to the first NUL; a name without one (as AppSkp lists
+                ' them) is kept whole.
+                Dim i1 As Integer = (Newfilename & ChrW(&H0)).IndexOf(ChrW(&H0))
                 ' The new extension comes from the list's name, so LvMrp gives ".mrp" and LvSky
                 ' gives ".sky".
                 Newfilename = Microsoft.VisualBasic.Left(Newfilename, i1) & "." & Microsoft.VisualBasic.LCase(Microsoft.VisualBasic.Right(LV1.Name, 3))
