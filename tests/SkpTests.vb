@@ -45,8 +45,9 @@ Public Class SkpTests
         Return m
     End Function
 
-    ''' <summary>Runs the action on the UI thread; after 30 s closes the dialogs left open and fails.</summary>
+    ''' <summary>Waits a tick (a reused dialog must be seen hidden), runs the action; after 30 s closes the dialogs left open and fails.</summary>
     Private Shared Sub UI(ByVal a As Action)
+        Threading.Thread.Sleep(100)
         Dim t = Threading.Tasks.Task.Run(Sub() Gui.Do(a))
         If t.Wait(30000) Then Exit Sub
         Dim left = Gui.Run(Function() String.Join(", ", Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).Select(Function(f) f.GetType().Name & ":" & f.Text)))
@@ -163,7 +164,6 @@ Public Class SkpTests
         SelectOnly(m.LvSkp, 0, 1)
         Gui.Answer(d2, d3)
         Click(m.Skp移动文件)
-        Threading.Thread.Sleep(300)
         Click(m.Skp复制文件)
         Assert.Empty(Directory.GetFiles(d, "*.skp"))
         Assert.Equal(2, Directory.GetFiles(d2, "*.skp").Length)
@@ -191,5 +191,82 @@ Public Class SkpTests
         Assert.Equal(5, Directory.GetFiles(Path.Combine(d, "a"), "*.jpg").Length)
         Assert.Equal(Jpg(Color.FromArgb(120, 0, 0)), File.ReadAllBytes(Path.Combine(d, "b", "6.jpg")))
         Assert.Single(Gui.Said)
+    End Sub
+    <Fact>
+    Public Sub Job5OpensAPackageAndListsItsPictures()
+        Dim m = Start(), d = AppStart.NewFolder()
+        Dim e = Open(m, MakeSkp(Path.Combine(d, "a.skp"), "Alpha", "x", 2))
+        Assert.True(Gui.Run(Function() e.Visible))
+        Assert.Equal({"-2", "-1", "0", "1", "2"}, Gui.Run(Function() e.LvSkp.Items.Cast(Of ListViewItem)().Select(Function(x) x.Text).ToArray()))
+        Assert.Equal({"n1", "d1"}, Row(e.LvSkp, 3).Skip(4).Where(Function(t, i) i Mod 2 = 0))
+        Assert.Equal(Jpg(Color.FromArgb(40, 0, 0)), Tags(e)(3))
+        Assert.Equal({"240", "320", "Alpha", Path.Combine(d, "a")}, Gui.Run(Function() {e.txtCc1.Text, e.txtCc2.Text, e.txtXs.Text, e.txtLj.Text}))
+        MakeSkp(Path.Combine(d, "b.skp"), "Beta", "y", 3)
+        AddSkp(m, Path.Combine(d, "b.skp"))
+        SelectOnly(m.LvSkp, Idx(m.LvSkp, "b.skp"))
+        UI(Sub() GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(m.LvSkp, {EventArgs.Empty}))
+        Assert.Equal(6, Gui.Run(Function() Skp().LvSkp.Items.Count))
+        Assert.Equal("Beta", Gui.Run(Function() Skp().txtXs.Text))
+    End Sub
+
+    <Fact>
+    Public Sub Job6And12NewPackageFromTheTemplateAndSavedHead()
+        Dim m = Start(), hd = Path.Combine(AppStart.Home, "Mrper", "SkpHead.hd")
+        Dim kept = If(File.Exists(hd), File.ReadAllBytes(hd), Nothing)
+        Try
+            File.Delete(hd)
+            Click(m.Skp新建)
+            Dim e = Skp()
+            Assert.Equal({"240", "320", "NewSkp", "New SKP album", "0"}, Gui.Run(Function() {e.txtCc1.Text, e.txtCc2.Text, e.txtXs.Text, e.txtJs.Text, CStr(e.LvSkp.Items.Count)}))
+            Gui.Do(Sub()
+                       e.txtCc1.Text = "176" : e.txtCc2.Text = "220" : e.txtXs.Text = "Mine" : e.txtJs.Text = "My intro"
+                       e.btHead.PerformClick()
+                   End Sub)
+            Dim b = File.ReadAllBytes(hd)
+            Assert.Equal(BE(176).Concat(BE(220)), b.Skip(16).Take(8))
+            Assert.Equal(80 + 4 + 4 + 4 + 4 + 8, b.Length)
+            Click(m.Skp新建)
+            Assert.Equal({"176", "220", "Mine", "My intro"}, Gui.Run(Function() {e.txtCc1.Text, e.txtCc2.Text, e.txtXs.Text, e.txtJs.Text}))
+        Finally
+            File.Delete(hd)
+            If kept IsNot Nothing Then File.WriteAllBytes(hd, kept)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Job11MakesAPackageThatReopensTheSame()
+        Dim m = Start(), d = AppStart.NewFolder(), d2 = AppStart.NewFolder()
+        Dim e = Open(m, MakeSkp(Path.Combine(d, "a.skp"), "Alpha", "Intro", 2))
+        Dim pics = Tags(e)
+        Gui.Do(Sub() e.txtLj.Text = d2)
+        Gui.Answer(DialogResult.No)
+        Click(e.Skp合成)
+        Assert.Equal({"合成完成，是否浏览文件？"}, Gui.Said)
+        Dim made = File.ReadAllBytes(Path.Combine(d2, "Alpha.skp"))
+        Assert.Equal(File.ReadAllBytes(Path.Combine(d, "a.skp")), made)
+        Open(m, Path.Combine(d2, "Alpha.skp"))
+        Assert.Equal(pics, Tags(Skp()))
+    End Sub
+
+    <Fact>
+    Public Sub MistakesShowTheirMessagesAndWriteNothing()
+        Dim m = Start(), d = AppStart.NewFolder()
+        Dim e = Open(m, MakeSkp(Path.Combine(d, "a.skp"), "Alpha", "x", 1))
+        SelectOnly(e.LvSkp, 3)
+        Click(e.Skp清除选中图片)
+        Gui.Do(Sub() e.txtLj.Text = d)
+        Click(e.Skp合成)
+        Assert.False(File.Exists(Path.Combine(d, "Alpha.skp")))
+        File.WriteAllText(Path.Combine(d, "bad.jpg"), "not a picture")
+        Drop(e.LvSkp, Path.Combine(d, "bad.jpg"))
+        Assert.Equal(3, Gui.Run(Function() e.LvSkp.Items.Count))
+        File.WriteAllBytes(Path.Combine(d, "short.skp"), New Byte(40) {})
+        AddSkp(m, Path.Combine(d, "a.skp"))
+        Assert.Equal(1, Gui.Run(Function() m.LvSkp.Items.Count))
+        File.Delete(Path.Combine(d, "a.skp"))
+        SelectOnly(m.LvSkp, 0)
+        Click(m.Skp编辑信息)
+        Click(m.Skp提取合成)
+        Assert.Equal({"请确保是否添加正确文件！", "请确保你加入的文件存在且未损坏"}, Gui.Said)
     End Sub
 End Class
