@@ -45,9 +45,8 @@ Public Class SkpTests
         Return m
     End Function
 
-    ''' <summary>Waits a tick (a reused dialog must be seen hidden), runs the action; after 30 s closes the dialogs left open and fails.</summary>
+    ''' <summary>Runs the action; after 30 s closes the dialogs left open and fails.</summary>
     Private Shared Sub UI(ByVal a As Action)
-        Threading.Thread.Sleep(100)
         Dim t = Threading.Tasks.Task.Run(Sub() Gui.Do(a))
         If t.Wait(30000) Then Exit Sub
         Dim left = Gui.Run(Function() String.Join(", ", Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).Select(Function(f) f.GetType().Name & ":" & f.Text)))
@@ -91,6 +90,18 @@ Public Class SkpTests
     Private Shared Sub Drop(ByVal c As Control, ByVal ParamArray files() As String)
         Dim e As New DragEventArgs(New DataObject(DataFormats.FileDrop, files), 0, 0, 0, DragDropEffects.All, DragDropEffects.All)
         UI(Sub() GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {e}))
+    End Sub
+
+    <Runtime.InteropServices.DllImport("libc")>
+    Private Shared Function symlink(ByVal target As String, ByVal link As String) As Integer
+    End Function
+    <Runtime.InteropServices.DllImport("libc")>
+    Private Shared Function unlink(ByVal link As String) As Integer
+    End Function
+
+    ''' <summary>Mono hands Image.Save's "folder\name" to libgdiplus unmapped: links that name to folder/name.</summary>
+    Private Shared Sub Lnk(ByVal ParamArray names() As String)
+        For Each n In names : unlink(n) : symlink(n.Replace("\", "/"), n) : Next
     End Sub
 
     Private Shared Function Skp() As Mrp编辑助手.Edit_Skp
@@ -169,8 +180,6 @@ Public Class SkpTests
         Assert.Equal(2, Directory.GetFiles(d2, "*.skp").Length)
         Assert.Equal(2, Directory.GetFiles(d3, "*.skp").Length)
         Environment.SetEnvironmentVariable("STANDIN_LOG", log)
-        Process.Start("ln", "-s " & Path.Combine(Environment.GetEnvironmentVariable("PATH").Split(":"c).First(Function(x) x.EndsWith("bin-standins")), "explorer") & " " & Path.Combine(d, "Explorer")).WaitForExit()
-        Environment.SetEnvironmentVariable("PATH", d & ":" & Environment.GetEnvironmentVariable("PATH"))
         Click(m.Skp打开文件目录)
         AppStart.WaitFor(Function() File.Exists(log))
         Assert.Contains("/select," & d2, File.ReadAllText(log))
@@ -180,18 +189,18 @@ Public Class SkpTests
         Assert.Empty(Gui.Said)
     End Sub
 
-    <Fact(Skip:="Under Mono only the first package is extracted; under investigation")>
+    <Fact>
     Public Sub Job4ExtractsEveryPictureOfThePackages()
         Dim m = Start(), d = AppStart.NewFolder()
         AddSkp(m, MakeSkp(Path.Combine(d, "a.skp"), "Alpha", "x", 2), MakeSkp(Path.Combine(d, "b.skp"), "Beta", "y", 3))
         SelectOnly(m.LvSkp, 0)
         Gui.Answer(DialogResult.No)
-        SelectOnly(m.LvSkp, 0)
         Click(m.Skp全部释放图片)
         Assert.Equal(5, Directory.GetFiles(Path.Combine(d, "a"), "*.jpg").Length)
         Assert.Equal(Jpg(Color.FromArgb(120, 0, 0)), File.ReadAllBytes(Path.Combine(d, "b", "6.jpg")))
         Assert.Single(Gui.Said)
     End Sub
+
     <Fact>
     Public Sub Job5OpensAPackageAndListsItsPictures()
         Dim m = Start(), d = AppStart.NewFolder()
@@ -234,6 +243,86 @@ Public Class SkpTests
     End Sub
 
     <Fact>
+    Public Sub Job7AddsPicturesByMenuAndDropAndImportsAPackage()
+        Dim m = Start(), d = AppStart.NewFolder(), p = MakeSkp(Path.Combine(d, "p.skp"), "P", "x", 2)
+        Dim fmts = {Imaging.ImageFormat.Jpeg, Imaging.ImageFormat.Bmp, Imaging.ImageFormat.Png, Imaging.ImageFormat.Gif}
+        Dim files = {"a.jpg", "b.bmp", "c.png", "d.gif"}.Select(Function(n) Path.Combine(d, n)).ToArray()
+        For i = 0 To 3 : File.WriteAllBytes(files(i), Jpg(Color.Blue, 20 + i, 30, fmts(i))) : Next
+        Click(m.Skp新建)
+        Dim e = Skp()
+        Lnk(Path.GetTempPath() & "\Mrper\mrp.temp")
+        Gui.Answer(CObj(New String() {files(0), files(1), p}))
+        Click(e.Skp导入图片)
+        Gui.Answer(DialogResult.Yes)
+        Drop(e.LvSkp, files(2), files(3), p)
+        Dim t = Tags(e), pics = {t(0), t(1), t(7), t(8)}
+        Assert.Equal(Enumerable.Range(-2, 14).Select(Function(x) CStr(x)), Gui.Run(Function() e.LvSkp.Items.Cast(Of ListViewItem)().Select(Function(x) x.Text).ToArray()))
+        Assert.Equal({20, 21, 22, 23}, pics.Select(Function(b) Image.FromStream(New MemoryStream(b)).Width))
+        Assert.All(pics, Sub(b) Assert.Equal(New Byte() {&HFF, &HD8}, b.Take(2)))
+        Assert.Equal({Jpg(Color.FromArgb(40, 0, 0)), Jpg(Color.FromArgb(80, 0, 0))}, {t(5), t(6)})
+        Assert.Equal({t(5), t(6)}, {t(12), t(13)})
+        Assert.Equal({"您添加的是Skp文件，是否提取其中图片添加进列表？"}, Gui.Said)
+    End Sub
+
+    <Fact>
+    Public Sub Job8PreviewsAutoPlaysAndEditsNoteAndDescription()
+        Dim m = Start(), d = AppStart.NewFolder(), d2 = AppStart.NewFolder()
+        Dim e = Open(m, MakeSkp(Path.Combine(d, "a.skp"), "Alpha", "x", 2))
+        Click(e.Skp自动播放)
+        AppStart.WaitFor(Function() Not Gui.Run(Function() e.Skp自动播放.Checked))
+        Assert.Equal({"8×8", "8×8", "8×8", "24×32", "24×32"}, Gui.Run(Function() e.LvSkp.Items.Cast(Of ListViewItem)().Select(Function(x) x.SubItems(1).Text).ToArray()))
+        Assert.Equal(4, Gui.Run(Function() e.LvSkp.SelectedIndices(0)))
+        SelectOnly(e.LvSkp, 3)
+        Click(e.Skp编辑说明)
+        Assert.Equal({"n1", "d1", "True"}, Gui.Run(Function() {e.txtZj.Text, e.txtSm.Text, CStr(e.gbReadMe.Visible)}))
+        UI(Sub()
+               e.txtZj.Text = "Note" : e.txtSm.Text = "A longer text"
+               e.btReadOk.PerformClick()
+               e.LvSkp.SelectedItems.Clear()
+               e.btReadOk.PerformClick()
+               e.txtLj.Text = d2
+           End Sub)
+        Gui.Answer(DialogResult.No)
+        Click(e.Skp合成)
+        Open(m, Path.Combine(d2, "Alpha.skp"))
+        Assert.Equal({"Note", "4", "A longer text", "13"}, Row(Skp().LvSkp, 3).Skip(4))
+        Assert.Equal({"请先选择需要保存的图片", "合成完成，是否浏览文件？"}, Gui.Said)
+    End Sub
+
+    <Fact>
+    Public Sub Job9MovesRemovesAndClearsPictures()
+        Dim m = Start(), d = AppStart.NewFolder()
+        Dim e = Open(m, MakeSkp(Path.Combine(d, "a.skp"), "Alpha", "x", 3))
+        Dim t = Tags(e)
+        SelectOnly(e.LvSkp, 5) : Click(e.Skp图片上移)
+        SelectOnly(e.LvSkp, 3) : Click(e.Skp图片下移)
+        Assert.Equal({t(0), t(1), t(2), t(5), t(3), t(4)}, Tags(e))
+        SelectOnly(e.LvSkp, 1, 4) : Click(e.Skp清除选中图片)
+        Assert.Equal({t(0), t(2), t(5), t(4)}, Tags(e))
+        Assert.Equal({"-2", "-1", "0", "1"}, Gui.Run(Function() e.LvSkp.Items.Cast(Of ListViewItem)().Select(Function(x) x.Text).ToArray()))
+        Click(e.Skp清空图片)
+        Assert.Equal(0, Gui.Run(Function() e.LvSkp.Items.Count))
+    End Sub
+
+    <Fact>
+    Public Sub Job10ExtractsSelectedOrAllPictures()
+        Dim m = Start(), d = AppStart.NewFolder(), d2 = AppStart.NewFolder(), log = Path.Combine(d, "log.txt")
+        Dim e = Open(m, MakeSkp(Path.Combine(d, "a.skp"), "Alpha", "x", 2)), t = Tags(e)
+        Gui.Do(Sub() e.txtLj.Text = d2)
+        SelectOnly(e.LvSkp, 3, 4)
+        Gui.Answer(DialogResult.No, DialogResult.Yes)
+        Click(e.Skp提取选中图片)
+        Assert.Equal({"4.jpg", "5.jpg"}, Directory.GetFiles(d2).Select(AddressOf Path.GetFileName).OrderBy(Function(x) x))
+        Assert.Equal(t(4), File.ReadAllBytes(Path.Combine(d2, "5.jpg")))
+        Environment.SetEnvironmentVariable("STANDIN_LOG", log)
+        Gui.Do(Sub() e.txtLj.Text = Path.Combine(d2, "all"))
+        Click(e.Skp提取全部图片)
+        Assert.Equal(t, Enumerable.Range(1, 5).Select(Function(i) File.ReadAllBytes(Path.Combine(d2, "all", i & ".jpg"))))
+        AppStart.WaitFor(Function() File.Exists(log))
+        Assert.Contains(Path.Combine(d2, "all"), File.ReadAllText(log))
+    End Sub
+
+    <Fact>
     Public Sub Job11MakesAPackageThatReopensTheSame()
         Dim m = Start(), d = AppStart.NewFolder(), d2 = AppStart.NewFolder()
         Dim e = Open(m, MakeSkp(Path.Combine(d, "a.skp"), "Alpha", "Intro", 2))
@@ -246,6 +335,41 @@ Public Class SkpTests
         Assert.Equal(File.ReadAllBytes(Path.Combine(d, "a.skp")), made)
         Open(m, Path.Combine(d2, "Alpha.skp"))
         Assert.Equal(pics, Tags(Skp()))
+    End Sub
+
+    <Fact>
+    Public Sub Job13DoSkpJpgMakesSizedJpegsForTheFolderAndEditSkp()
+        Dim m = AppStart.StartMain(), d = AppStart.NewFolder(), d2 = AppStart.NewFolder(), r As New Random(7)
+        Gui.Do(Sub() m.Tab.SelectedTab = m.TabBmp)
+        Gui.Reset()
+        Dim pics = {"a.png", "b.bmp"}.Select(Function(n) Path.Combine(d, n)).ToArray()
+        For Each p In pics
+            Using b As New Bitmap(60, 80)
+                For y = 0 To 79 : For x = 0 To 59 : b.SetPixel(x, y, Color.FromArgb(r.Next(256), r.Next(256), r.Next(256))) : Next : Next
+                b.Save(p, If(p.EndsWith("png"), Imaging.ImageFormat.Png, Imaging.ImageFormat.Bmp))
+            End Using
+        Next
+        Click(m.Bmp清空列表)
+        Gui.Answer(CObj(pics))
+        Click(m.Bmp添加)
+        SelectOnly(m.LvBmp, 0, 1)
+        Lnk(d2 & "\1.jpg", d2 & "\2.jpg", Path.Combine(d, "MrpPics") & "\1.jpg", Path.Combine(d, "MrpPics") & "\2.jpg")
+        Click(m.Skp新建)
+        Gui.Answer(Dlg(Of Mrp编辑助手.DoSkpJpg)(Sub(x)
+                                                   x.txtWidth.Text = "30" : x.txtHeight.Text = "40" : x.TrackBar1.Value = 95 : x.txtLj.Text = d2
+                                               End Sub, Function(x) x.btToSkp), DialogResult.Yes)
+        Click(m.Bmp处理成Skp)
+        Dim high = {1, 2}.Select(Function(i) File.ReadAllBytes(Path.Combine(d2, i & ".jpg"))).ToArray()
+        Assert.Equal(high, Tags(Skp()))
+        Gui.Answer(Dlg(Of Mrp编辑助手.DoSkpJpg)(Sub(x) x.TrackBar1.Value = 10, Function(x)
+                                                                                 x.txtWidth.Text = "3x"
+                                                                                 Return x.btToFolder
+                                                                             End Function), DialogResult.OK, DialogResult.No)
+        Click(m.Bmp处理成Skp)
+        Dim low = {1, 2}.Select(Function(i) File.ReadAllBytes(Path.Combine(d, "MrpPics", i & ".jpg"))).ToArray()
+        Assert.All(high.Concat(low), Sub(b) Assert.Equal(New Size(30, 40), Image.FromStream(New MemoryStream(b)).Size))
+        Assert.True(low(0).Length < high(0).Length AndAlso low(1).Length < high(1).Length)
+        Assert.Equal({"已添加到Skp合成窗口，是否关闭处理窗口？", "请输入正确数字", "已处理到对应文件夹，是否打开所在文件夹？"}, Gui.Said)
     End Sub
 
     <Fact>

@@ -49,7 +49,7 @@ Public Class DoSkpJpg
         Dim btname As Button = sender
         creatDir(txtLj.Text)
         Try
-            For i = 0 To Main.LvBmp.SelectedItems.Count - 1
+            For i As Integer = 0 To Main.LvBmp.SelectedItems.Count - 1
                 ' An image that fails is skipped so the rest of the selection is still processed.
                 Try
                     ' Files are named by position in the selection, so the third item becomes

@@ -44,6 +44,7 @@ Public Class Edit_Skp
                         If LCase(Microsoft.VisualBasic.Right(MyString, 4)) = ".skp" Then
                             If MessageBox.Show("您添加的是Skp文件，是否提取其中图片添加进列表？", "提示", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                                 Skp提取添加(File.ReadAllBytes(MyString))
+                                ReList()
                             End If
                         End If
                 End Select

@@ -227,7 +227,7 @@ Partial Public Class Main
     End Sub
 
     Private Sub skp全部释放图片_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Skp全部释放图片.Click
-        For i = 0 To LvSkp.Items.Count - 1
+        For i As Integer = 0 To LvSkp.Items.Count - 1
             LvSkp.SelectedItems(0).Selected = False
             LvSkp.Items(i).Selected = True
             Skp提取合成_Click(sender, Nothing)
