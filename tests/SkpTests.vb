@@ -68,7 +68,7 @@ Public Class SkpTests
                End Sub
     End Function
 
-    ''' <summary>Clears the SKP list and adds the files through its 添加文件 menu and the file dialog.</summary>
+    ''' <summary>Clears the SKP list and lists the files' folder through the path box and 查找.</summary>
     Private Shared Sub AddSkp(ByVal m As Mrp编辑助手.Main, ByVal ParamArray files() As String)
         Click(m.Skp清空列表)
         Gui.Do(Sub() m.txtLj.Text = Path.GetDirectoryName(files(0)))
@@ -267,7 +267,7 @@ Public Class SkpTests
     <Fact>
     Public Sub Job8PreviewsAutoPlaysAndEditsNoteAndDescription()
         Dim m = Start(), d = AppStart.NewFolder(), d2 = AppStart.NewFolder()
-        Dim e = Open(m, MakeSkp(Path.Combine(d, "a.skp"), "Alpha", "x", 2))
+        Dim e = Open(m, MakeSkp(Path.Combine(d, "a.skp"), "Alpha", "x", 2)), t = Tags(e)
         Click(e.Skp自动播放)
         AppStart.WaitFor(Function() Not Gui.Run(Function() e.Skp自动播放.Checked))
         Assert.Equal({"8×8", "8×8", "8×8", "24×32", "24×32"}, Gui.Run(Function() e.LvSkp.Items.Cast(Of ListViewItem)().Select(Function(x) x.SubItems(1).Text).ToArray()))
@@ -286,6 +286,7 @@ Public Class SkpTests
         Click(e.Skp合成)
         Open(m, Path.Combine(d2, "Alpha.skp"))
         Assert.Equal({"Note", "4", "A longer text", "13"}, Row(Skp().LvSkp, 3).Skip(4))
+        Assert.Equal(t, Tags(Skp()))
         Assert.Equal({"请先选择需要保存的图片", "合成完成，是否浏览文件？"}, Gui.Said)
     End Sub
 
@@ -370,6 +371,27 @@ Public Class SkpTests
         Assert.All(high.Concat(low), Sub(b) Assert.Equal(New Size(30, 40), Image.FromStream(New MemoryStream(b)).Size))
         Assert.True(low(0).Length < high(0).Length AndAlso low(1).Length < high(1).Length)
         Assert.Equal({"已添加到Skp合成窗口，是否关闭处理窗口？", "请输入正确数字", "已处理到对应文件夹，是否打开所在文件夹？"}, Gui.Said)
+    End Sub
+
+    <Fact>
+    Public Sub MakingAgainCreatesTheFolderThenRenamesOrOverwrites()
+        Dim m = Start(), d = AppStart.NewFolder(), o = Path.Combine(d, "out"), s = Gui.DefaultForm(Of Mrp编辑助手.Setting)()
+        Dim e = Open(m, MakeSkp(Path.Combine(d, "a.skp"), "Alpha", "x", 1)), was = Gui.Run(Function() s.ckbSameReName.Checked)
+        Try
+            Gui.Do(Sub() e.txtLj.Text = o)
+            Gui.Do(Sub() s.ckbSameReName.Checked = True)
+            Gui.Answer(DialogResult.No, DialogResult.No, DialogResult.No)
+            Click(e.Skp合成) : Click(e.Skp合成)
+            Gui.Do(Sub() s.ckbSameReName.Checked = False)
+            Gui.Do(Sub() e.txtJs.Text = "New intro")
+            Click(e.Skp合成)
+        Finally
+            Gui.Do(Sub() s.ckbSameReName.Checked = was)
+        End Try
+        Assert.Equal({"Alpha.skp", "Alpha_N.skp"}, Directory.GetFiles(o).Select(AddressOf Path.GetFileName).OrderBy(Function(x) x))
+        Assert.Equal(File.ReadAllBytes(Path.Combine(d, "a.skp")), File.ReadAllBytes(Path.Combine(o, "Alpha_N.skp")))
+        AddSkp(m, Path.Combine(o, "Alpha.skp"))
+        Assert.Equal("New intro", Row(m.LvSkp, Idx(m.LvSkp, "Alpha.skp"))(5))
     End Sub
 
     <Fact>
