@@ -219,7 +219,7 @@ Partial Public Class Main
 
     Private Sub Mid全选_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Mid全选.Click
         For i = 0 To lstMid.Items.Count - 1
-            lstMid.Items(i).Selected = True '选中
+            lstMid.SetSelected(i, True) '选中
         Next
     End Sub
 

@@ -311,7 +311,7 @@ Partial Public Class Main
                     Dim index As Integer = WordCodeType.GetByteCount(exFindstr)
                     ' Every byte offset is tried, not only character boundaries, so a two-byte
                     ' encoding can also match at odd offsets.
-                    For j = 0 To File1.Length - index - 1
+                    For j = 0 To File1.Length - index
                         If New String(WordCodeType.GetChars(File1, j, index)) = exFindstr Then
                             Dim exChangestr As String = LvWordChange.Items(i).SubItems(1).Text  '获取新文字
                             Dim exChangestrByte As Byte() = WordCodeType.GetBytes(exChangestr)
@@ -338,7 +338,7 @@ Partial Public Class Main
                     ' text is written as typed.
                     Dim exFindstr As String = LCase(LvWordSource.Items(i).SubItems(1).Text) '获取原文字
                     Dim index As Integer = WordCodeType.GetByteCount(exFindstr)
-                    For j = 0 To File1.Length - index - 1
+                    For j = 0 To File1.Length - index
                         If LCase(New String(WordCodeType.GetChars(File1, j, index))) = exFindstr Then
                             Dim exChangestr As String = LvWordChange.Items(i).SubItems(1).Text  '获取新文字
                             Dim exChangestrByte As Byte() = WordCodeType.GetBytes(exChangestr)
