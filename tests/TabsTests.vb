@@ -281,6 +281,14 @@ Public Class TabsTests
         Gui.Do(Sub() m.cmbWordTmp.SelectedIndex = 2)
         Assert.Equal("two|2|three", Col(m.LvWordSource, 1))
         Assert.Equal("3|1|5", Col(m.LvWordSource, 2))
+        Gui.Do(Sub()
+                   m.cmbWordTmp.SelectedIndex = 1
+                   m.btnWordTmpDel.PerformClick()
+               End Sub)
+        Assert.Empty(Gui.Errors)
+        Assert.Equal({"临时项0", "临时项1"}, Gui.Run(Function() m.cmbWordTmp.Items.Cast(Of String).ToArray()))
+        Gui.Do(Sub() m.cmbWordTmp.SelectedIndex = 1)
+        Assert.Equal("two|2|three", Col(m.LvWordSource, 1))
         Gui.Do(Sub() m.btnWordTmpClr.PerformClick())
         Assert.Equal(0, Gui.Run(Function() m.cmbWordTmp.Items.Count + m.LvWordTmp.Items.Count))
         Assert.Equal("空", Txt(m.cmbWordTmp))
@@ -402,6 +410,23 @@ Public Class TabsTests
     End Sub
 
     ' ---------- Setting dialog ----------
+
+    <Fact>
+    Public Sub SettingChoosesTheHexEditorAndTheIniKeepsIt()
+        Dim hex = Path.Combine(AppStart.NewFolder(), "hexed.exe")
+        File.WriteAllText(hex, "")
+        InSetting(Sub(s)
+                      s.TabSetting.SelectedTab = s.GroupEdit_MRP
+                      s.MRPbtChange.PerformClick()
+                  End Sub, hex)
+        Dim setting = Gui.DefaultForm(Of Mrp编辑助手.Setting)()
+        Assert.Equal(hex, Txt(setting.txtMRPHex))
+        Gui.Do(Sub() AppStart.StartMain().Close())
+        Assert.Contains("txtMRPHex=" & hex, File.ReadAllLines(Path.Combine(AppStart.Home, "Mrper", "Mrper.ini")))
+        Gui.Do(Sub() setting.txtMRPHex.Text = "")
+        AppStart.StartMain()
+        Assert.Equal(hex, Txt(setting.txtMRPHex))
+    End Sub
 
     <Fact>
     Public Sub DesktopShortcutIsWrittenWithTargetStyleAndDescription()

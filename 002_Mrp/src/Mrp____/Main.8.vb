@@ -198,6 +198,8 @@ Partial Public Class Main
     '显示临时选择的项目
     Private Sub cmbWordTmp_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbWordTmp.SelectedIndexChanged
         Dim ii As Integer = cmbWordTmp.SelectedIndex
+        ' Mono's ComboBox reports index -1 here when 删除 removes the chosen set.
+        If ii < 0 Then Exit Sub
         Dim cBytes As Byte() = LvWordTmp.Items(ii).Tag
         Dim Index As UInt16 = BitConverter.ToUInt16(cBytes, 0)
         Dim UsedLength As Integer = 2
