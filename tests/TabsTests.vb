@@ -441,17 +441,17 @@ Public Class TabsTests
         Assert.Equal(Application.ExecutablePath, Text.Encoding.Unicode.GetString(b, targetAt + 2, BitConverter.ToUInt16(b, targetAt) * 2))
     End Sub
 
-    ''' <summary>Whether a child of this process runs Mrper\FileLink.exe.</summary>
-    Private Shared Function FileLinkRunning() As Boolean
+    ''' <summary>The id of a child of this process that runs Mrper\FileLink.exe, or 0.</summary>
+    Private Shared Function FileLinkChild() As Integer
         Dim me1 = CStr(Process.GetCurrentProcess().Id)
         For Each d In Directory.GetDirectories("/proc")
             Try
                 Dim stat = File.ReadAllText(d & "/stat")
-                If stat.Substring(stat.LastIndexOf(")"c) + 2).Split(" "c)(1) = me1 AndAlso File.ReadAllText(d & "/cmdline").Contains("Mrper\FileLink.exe") Then Return True
+                If stat.Substring(stat.LastIndexOf(")"c) + 2).Split(" "c)(1) = me1 AndAlso File.ReadAllText(d & "/cmdline").Contains("Mrper\FileLink.exe") Then Return CInt(Path.GetFileName(d))
             Catch
             End Try
         Next
-        Return False
+        Return 0
     End Function
 
     <Fact>
@@ -460,12 +460,18 @@ Public Class TabsTests
         File.Delete(exe)
         Try
             Dim run = Threading.Tasks.Task.Run(Sub() InSetting(Sub(s) s.btnFileLink.PerformClick()))
-            Dim seen = False
-            While Not run.IsCompleted
-                seen = seen OrElse FileLinkRunning()
-            End While
+            Dim child = 0
+            AppStart.WaitFor(Function()
+                                 child = FileLinkChild()
+                                 Return child <> 0
+                             End Function)
+            ' FileLink starts and keeps its window open, and the dialog waits for it until it ends.
+            Threading.Thread.Sleep(3000)
+            Assert.False(run.IsCompleted)
+            Dim p = Process.GetProcessById(child)
+            Assert.False(p.HasExited)
+            p.Kill()
             run.Wait()
-            Assert.True(seen)
             Assert.Equal(File.ReadAllBytes(GetType(FileLink.FileLink).Assembly.Location), File.ReadAllBytes(exe))
             Assert.Empty(Gui.Said)
             File.WriteAllText(exe, "not a program")
