@@ -29,6 +29,18 @@ Public Module AppStart
         End While
     End Sub
 
+    <Runtime.InteropServices.DllImport("libc")>
+    Private Function symlink(ByVal target As String, ByVal link As String) As Integer
+    End Function
+    <Runtime.InteropServices.DllImport("libc")>
+    Private Function unlink(ByVal link As String) As Integer
+    End Function
+
+    ''' <summary>Mono hands Image.Save's "folder\name" to libgdiplus unmapped: links each such name to folder/name.</summary>
+    Public Sub LinkBackslashNames(ByVal ParamArray names() As String)
+        For Each n In names : unlink(n) : symlink(n.Replace("\", "/"), n) : Next
+    End Sub
+
     ''' <summary>A new empty folder under the temp folder.</summary>
     Public Function NewFolder() As String
         Return Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "mrpt" & Guid.NewGuid.ToString("N").Substring(0, 12))).FullName

@@ -1,6 +1,5 @@
 ''' <summary>G-bmp: the BMP tab (picture list, preview, RGB565, ICO, bin, formats, resizing, theme PNG).</summary>
 Public Class BmpTests
-    Private Shared ReadOnly F As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public
     Private ReadOnly d As String = AppStart.NewFolder()
     Private ReadOnly st As Mrp编辑助手.Setting = Gui.DefaultForm(Of Mrp编辑助手.Setting)()
     Private ReadOnly m As Mrp编辑助手.Main
@@ -58,14 +57,10 @@ Public Class BmpTests
     End Sub
 
     Private Sub Drop(ByVal ParamArray files As String())
-        Dim e As New DragEventArgs(New DataObject(DataFormats.FileDrop, files), 0, 0, 0, DragDropEffects.All, DragDropEffects.None)
-        Raise(m.LvBmp, "OnDragEnter", e)
+        Dim e = Gui.FileDrop(files)
+        Gui.Raise(m.LvBmp, "OnDragEnter", e)
         Assert.Equal(DragDropEffects.All, e.Effect)
-        Raise(m.LvBmp, "OnDragDrop", e)
-    End Sub
-
-    Private Shared Sub Raise(ByVal o As Object, ByVal name As String, ByVal e As EventArgs)
-        Gui.Do(Sub() o.GetType().GetMethod(name, F).Invoke(o, {e}))
+        Gui.Raise(m.LvBmp, "OnDragDrop", e)
     End Sub
 
     Private Sub Sel(ByVal ParamArray idx As Integer())
@@ -76,11 +71,11 @@ Public Class BmpTests
     End Sub
 
     Private Sub Key(ByVal box As Control, ByVal k As Keys)
-        Raise(box, "OnKeyDown", New KeyEventArgs(k))
+        Gui.Raise(box, "OnKeyDown", New KeyEventArgs(k))
     End Sub
 
     Private Sub Wheel(ByVal box As Control, ByVal delta As Integer)
-        Raise(box, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 0, 0, delta))
+        Gui.Raise(box, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 0, 0, delta))
     End Sub
 
     Private Function Shown() As String
@@ -95,13 +90,9 @@ Public Class BmpTests
         Return Path.Combine(Gui.Run(Function() m.txtBmpLj.Text), name)
     End Function
 
-    <Runtime.InteropServices.DllImport("libc")>
-    Private Shared Function symlink(ByVal target As String, ByVal link As String) As Integer
-    End Function
-
-    ' Mono hands Image.Save's "folder\name" to libgdiplus unmapped: link that name to folder/name.
+    ' Links each "folder\name" that Image.Save writes to folder/name (see AppStart.LinkBackslashNames).
     Private Sub Lnk(ByVal ParamArray names As String())
-        For Each n In names : symlink(Out(n), Gui.Run(Function() m.txtBmpLj.Text) & "\" & n) : Next
+        AppStart.LinkBackslashNames(names.Select(Function(n) Gui.Run(Function() m.txtBmpLj.Text) & "\" & n).ToArray())
     End Sub
 
     Private Shared Function Size(ByVal file As String) As String
@@ -261,9 +252,9 @@ Public Class BmpTests
         Dim bb = Gui.DefaultForm(Of Mrp编辑助手.Bmp_Bin)()
         Assert.Equal(3, Gui.Run(Function() bb.pnlBin.Controls.Count))
         Dim l2 = Gui.Run(Function() bb.pnlBin.Controls(2))
-        Raise(l2, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 1, 1, 0))
+        Gui.Raise(l2, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 1, 1, 0))
         Gui.Answer(Color.White)
-        Raise(l2, "OnDoubleClick", EventArgs.Empty)
+        Gui.Raise(l2, "OnDoubleClick", EventArgs.Empty)
         Gui.Answer(DialogResult.No)
         Gui.Do(Sub() bb.btnOK.PerformClick())
         Assert.Equal({71, 74, 9, 0, 2, 0, 3, 0, 2, 2, 0, &HF8, &HE0, 7, &HFF, &HFF, &H18, &H61, &H80, &HA5, 9, 0}, File.ReadAllBytes(Out("p4.bin")).Select(Function(x) CInt(x)).ToArray)

@@ -133,6 +133,16 @@ Public Module Gui
         RemoveHandler f.VisibleChanged, AddressOf Hidden
     End Sub
 
+    ''' <summary>Raises an object's protected event method, such as "OnDragDrop", on the UI thread.</summary>
+    Public Sub Raise(ByVal o As Object, ByVal method As String, ByVal e As EventArgs)
+        [Do](Sub() o.GetType().GetMethod(method, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(o, {e}))
+    End Sub
+
+    ''' <summary>The event data of a drop of these files.</summary>
+    Public Function FileDrop(ByVal ParamArray files() As String) As DragEventArgs
+        Return New DragEventArgs(New DataObject(DataFormats.FileDrop, files), 0, 0, 0, DragDropEffects.All, DragDropEffects.None)
+    End Function
+
     Public Function AllControls(ByVal parent As Control) As IEnumerable(Of Control)
         Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
     End Function

@@ -96,10 +96,6 @@ Public Class MrpTests
         Gui.Do(Sub() item.PerformClick())
     End Sub
 
-    Private Shared Sub Raise(ByVal c As Object, ByVal method As String, ByVal args As EventArgs)
-        Gui.Do(Sub() c.GetType().GetMethod(method, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, {args.GetType()}, Nothing).Invoke(c, {args}))
-    End Sub
-
     Private Shared Function Ed() As Mrp编辑助手.Edit_Mrp
         Return Gui.DefaultForm(Of Mrp编辑助手.Edit_Mrp)()
     End Function
@@ -193,7 +189,7 @@ Public Class MrpTests
         Assert.Equal("显示名更换完成2项。", Gui.Said.Last())
         Assert.Equal("one" & New String(vbNullChar(0), 20), A.GetString(File.ReadAllBytes(files(0)), 28, 23))
         Gui.Do(Sub() M.Mrp输入编号.Text = "4321")
-        Raise(M.Mrp输入编号, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Gui.Raise(M.Mrp输入编号, "OnKeyDown", New KeyEventArgs(Keys.Enter))
         Click(M.Mrp一键列表可见切换)
         For Each f In files
             Dim b = File.ReadAllBytes(f)
@@ -264,7 +260,7 @@ Public Class MrpTests
         Assert.Equal("ShowA", Txt(e.txtXs).TrimEnd(vbNullChar(0)))
         AddToMain(files(1))
         Pick(M.LvMrp, 1)
-        Raise(M.LvMrp, "OnDoubleClick", EventArgs.Empty)
+        Gui.Raise(M.LvMrp, "OnDoubleClick", EventArgs.Empty)
         Assert.Equal({"c.txt"}, Names(Ed()))
     End Sub
 
@@ -388,7 +384,7 @@ Public Class MrpTests
         Assert.Equal({"n.txt", "a.txt", "b.bin"}, Names(e))
         Assert.Equal("new entry", Data(e, 0))
         Assert.Equal(&H1F, Gui.Run(Function() CType(e.LvMrp.Items(0).Tag, Byte())(0)))
-        Raise(e.LvMrp, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {bmp}), 0, 0, 0, DragDropEffects.All, DragDropEffects.All))
+        Gui.Raise(e.LvMrp, "OnDragDrop", Gui.FileDrop(bmp))
         Assert.Equal("pic.bmp", Names(e).Last())
         Assert.Equal(New Byte() {0, 248, 31, 0}, Bytes(e, 3))
         File.WriteAllText(txt, "replaced")
@@ -413,7 +409,7 @@ Public Class MrpTests
         Click(e.Mrp全选)
         Assert.Equal(3, Gui.Run(Function() e.LvMrp.SelectedItems.Count))
         Gui.Do(Sub() e.txtSearch.Text = "x2")
-        Raise(e.txtSearch, "OnKeyDown", New KeyEventArgs(Keys.Return))
+        Gui.Raise(e.txtSearch, "OnKeyDown", New KeyEventArgs(Keys.Return))
         Assert.Equal({"x2.txt"}, Gui.Run(Function() e.LvMrp.SelectedItems.Cast(Of ListViewItem)().Select(Function(x) x.SubItems(1).Text).ToArray()))
         Click(e.Mrp清除选中文件)
         Assert.Equal({"y3.txt", "z0.txt"}, Names(e))
@@ -478,8 +474,8 @@ Public Class MrpTests
         Assert.Equal({"h.bin", "总长度:40"}, {Txt(h), Gui.Run(Function() h.Status1.Text)})
         UI(Sub() h.ts搜索文本.Text = "KLM", Sub() h.ts查找文本.PerformClick())
         Assert.Equal(20, CInt(Gui.Field(h, "strPos")))
-        Raise(h.pctText, "OnClick", EventArgs.Empty)
-        Raise(h, "OnKeyPress", New KeyPressEventArgs("q"c))
+        Gui.Raise(h.pctText, "OnClick", EventArgs.Empty)
+        Gui.Raise(h, "OnKeyPress", New KeyPressEventArgs("q"c))
         Pick(e.LvMrp, 1)
         Click(h.ts保存)
         Assert.Equal("0123456789ABCDEFGHIJqLMNOPQRSTUVWXYZabcd", Data(e, 0))
@@ -516,7 +512,7 @@ Public Class MrpTests
         Assert.Equal("请确保你加入的文件存在且未损坏", Gui.Said.Last())
         Assert.False(Gui.Run(Function() Application.OpenForms.OfType(Of Mrp编辑助手.Edit_Mrp)().Any()))
         Gui.Do(Sub() M.Mrp输入编号.Text = "abc")
-        Raise(M.Mrp输入编号, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Gui.Raise(M.Mrp输入编号, "OnKeyDown", New KeyEventArgs(Keys.Enter))
         Assert.Equal(1234, BitConverter.ToInt32(File.ReadAllBytes(bad), 68))
         Assert.Equal(2, Gui.Said.Count)
         Assert.Empty(Gui.Errors)

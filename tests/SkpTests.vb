@@ -88,21 +88,9 @@ Public Class SkpTests
 
     ''' <summary>Drops the files on the control through its protected OnDragDrop.</summary>
     Private Shared Sub Drop(ByVal c As Control, ByVal ParamArray files() As String)
-        Dim e As New DragEventArgs(New DataObject(DataFormats.FileDrop, files), 0, 0, 0, DragDropEffects.All, DragDropEffects.All)
-        UI(Sub() GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {e}))
+        UI(Sub() Gui.Raise(c, "OnDragDrop", Gui.FileDrop(files)))
     End Sub
 
-    <Runtime.InteropServices.DllImport("libc")>
-    Private Shared Function symlink(ByVal target As String, ByVal link As String) As Integer
-    End Function
-    <Runtime.InteropServices.DllImport("libc")>
-    Private Shared Function unlink(ByVal link As String) As Integer
-    End Function
-
-    ''' <summary>Mono hands Image.Save's "folder\name" to libgdiplus unmapped: links that name to folder/name.</summary>
-    Private Shared Sub Lnk(ByVal ParamArray names() As String)
-        For Each n In names : unlink(n) : symlink(n.Replace("\", "/"), n) : Next
-    End Sub
 
     Private Shared Function Skp() As Mrp编辑助手.Edit_Skp
         Return Gui.DefaultForm(Of Mrp编辑助手.Edit_Skp)()
@@ -213,7 +201,7 @@ Public Class SkpTests
         MakeSkp(Path.Combine(d, "b.skp"), "Beta", "y", 3)
         AddSkp(m, Path.Combine(d, "b.skp"))
         SelectOnly(m.LvSkp, Idx(m.LvSkp, "b.skp"))
-        UI(Sub() GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(m.LvSkp, {EventArgs.Empty}))
+        UI(Sub() Gui.Raise(m.LvSkp, "OnDoubleClick", EventArgs.Empty))
         Assert.Equal(6, Gui.Run(Function() Skp().LvSkp.Items.Count))
         Assert.Equal("Beta", Gui.Run(Function() Skp().txtXs.Text))
     End Sub
@@ -250,7 +238,7 @@ Public Class SkpTests
         For i = 0 To 3 : File.WriteAllBytes(files(i), Jpg(Color.Blue, 20 + i, 30, fmts(i))) : Next
         Click(m.Skp新建)
         Dim e = Skp()
-        Lnk(Path.GetTempPath() & "\Mrper\mrp.temp")
+        AppStart.LinkBackslashNames(Path.GetTempPath() & "\Mrper\mrp.temp")
         Gui.Answer(CObj(New String() {files(0), files(1), p}))
         Click(e.Skp导入图片)
         Gui.Answer(DialogResult.Yes)
@@ -354,7 +342,7 @@ Public Class SkpTests
         Gui.Answer(CObj(pics))
         Click(m.Bmp添加)
         SelectOnly(m.LvBmp, 0, 1)
-        Lnk(d2 & "\1.jpg", d2 & "\2.jpg", Path.Combine(d, "MrpPics") & "\1.jpg", Path.Combine(d, "MrpPics") & "\2.jpg")
+        AppStart.LinkBackslashNames(d2 & "\1.jpg", d2 & "\2.jpg", Path.Combine(d, "MrpPics") & "\1.jpg", Path.Combine(d, "MrpPics") & "\2.jpg")
         Click(m.Skp新建)
         Gui.Answer(Dlg(Of Mrp编辑助手.DoSkpJpg)(Sub(x)
                                                    x.txtWidth.Text = "30" : x.txtHeight.Text = "40" : x.TrackBar1.Value = 95 : x.txtLj.Text = d2

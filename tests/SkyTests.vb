@@ -40,7 +40,7 @@ Public Class SkyTests
                    main.txtLj.Text = d
                    main.Tab.SelectTab(main.TabSky)
                End Sub)
-        Raise(main.LvSky, "OnDragDrop", Drop(Path.Combine(dir, "a.sky"), Path.Combine(dir, "b.sky")))
+        Gui.Raise(main.LvSky, "OnDragDrop", Gui.FileDrop(Path.Combine(dir, "a.sky"), Path.Combine(dir, "b.sky")))
         Gui.Reset()
         Return main
     End Function
@@ -90,14 +90,6 @@ Public Class SkyTests
         End Try
     End Sub
 
-    Private Shared Sub Raise(ByVal c As Control, ByVal name As String, ByVal e As EventArgs)
-        Gui.Do(Sub() c.GetType().GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {e}))
-    End Sub
-
-    Private Shared Function Drop(ByVal ParamArray files() As String) As DragEventArgs
-        Dim d As New DataObject(DataFormats.FileDrop, files)
-        Return New DragEventArgs(d, 0, 0, 0, DragDropEffects.All, DragDropEffects.None)
-    End Function
 
     ''' <summary>Clicks, answering the program's own dialog with act; a failure is recorded and closes it.</summary>
     Private Shared Sub Modal(ByVal click As Action, ByVal act As Action(Of Form))
@@ -149,7 +141,7 @@ Public Class SkyTests
         ' The file holds exactly the new records and the rest unchanged.
         Dim want = Sky({0, 1, 2, 3}, "NewName", "Me", "A longer intro", "Ch1", "line1" & vbLf & "line2", "Ch2", "two")
         Assert.Equal(want, File.ReadAllBytes(Path.Combine(dir, "a.sky")))
-        Raise(main.LvSky, "OnDragDrop", Drop(Path.Combine(dir, "a.sky"), Path.Combine(dir, "b.sky")))
+        Gui.Raise(main.LvSky, "OnDragDrop", Gui.FileDrop(Path.Combine(dir, "a.sky"), Path.Combine(dir, "b.sky")))
         Assert.Equal("NewName", Row(main.LvSky, 0)(2))
         ' 取消 writes nothing.
         SelectOnly(main.LvSky, 1)
@@ -196,7 +188,7 @@ Public Class SkyTests
         Assert.True(File.Exists(Path.Combine(dir, "Mine.sky")))
         Gui.Do(Sub() main.Sky显示名2文件名.PerformClick())
         Assert.Equal("Mine", Row(main.LvSky, 0)(2))
-        Raise(main.LvSky, "OnDragDrop", Drop(Path.Combine(dir, "Mine.sky"), Path.Combine(dir, "BookB.sky")))
+        Gui.Raise(main.LvSky, "OnDragDrop", Gui.FileDrop(Path.Combine(dir, "Mine.sky"), Path.Combine(dir, "BookB.sky")))
         Assert.Equal({"Mine.sky", "66051", "Mine", "AuthA"}, Row(main.LvSky, 0).Take(4).ToArray())
         ' Renaming onto an existing name fails with a message and keeps the file.
         File.WriteAllText(Path.Combine(dir, "10.sky"), "")
@@ -239,7 +231,7 @@ Public Class SkyTests
         Assert.Equal({"Ch1|line1" & vbCrLf & "line2", "Ch2|two"}, Chapters(ed))
         Assert.Equal({"BookA", "AuthA", "IntroA", dir & "/a", "SKY导出/制作_a.sky"}, Gui.Run(Function() {ed.txtXs.Text, ed.txtZz.Text, ed.txtJj.Text, ed.txtLj.Text, ed.Text}))
         SelectOnly(main.LvSky, 1)
-        Raise(main.LvSky, "OnDoubleClick", EventArgs.Empty)
+        Gui.Raise(main.LvSky, "OnDoubleClick", EventArgs.Empty)
         Assert.Equal({"B1|b one", "B2|b two"}, Chapters(Gui.DefaultForm(Of Mrp编辑助手.Edit_Sky)()))
         ' A book gone from disk: a message, and the editor is closed.
         File.Delete(Path.Combine(dir, "a.sky"))
@@ -286,13 +278,13 @@ Public Class SkyTests
         Next
         Assert.Equal({"B1|b one", "B2|b two", "T1|text one", "Ch1|line1" & vbCrLf & "line2", "Ch2|two"}, Chapters(ed))
         Gui.Answer(DialogResult.Yes)
-        Raise(ed.LvSky, "OnDragDrop", Drop(t2, Path.Combine(dir, "b.sky")))
+        Gui.Raise(ed.LvSky, "OnDragDrop", Gui.FileDrop(t2, Path.Combine(dir, "b.sky")))
         Assert.Equal({"T2|text two", "B1|b one", "B2|b two"}, Chapters(ed).Skip(5))
         Assert.Equal("共添加1个章节。", Gui.Run(Function() ed.tsLblShow.Text))
         ' A .sky cut inside a chapter is refused with a message.
         Dim bad = Put(dir, "bad.sky", File.ReadAllBytes(Path.Combine(dir, "a.sky")).Take(File.ReadAllBytes(Path.Combine(dir, "a.sky")).Length - 22).ToArray())
         Gui.Answer(DialogResult.Yes)
-        Raise(ed.LvSky, "OnDragDrop", Drop(bad))
+        Gui.Raise(ed.LvSky, "OnDragDrop", Gui.FileDrop(bad))
         Assert.Equal("请确保正确添加文件！", Gui.Said.Last())
     End Sub
 
@@ -347,7 +339,7 @@ Public Class SkyTests
                End Sub)
         Assert.Equal({"C-1", "C-2", "C-3"}, Chapters(ed).Select(Function(c) c.Split("|"c)(0)))
         Gui.Do(Sub() ed.txtSearch.Text = "C-2")
-        Raise(ed.txtSearch, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Gui.Raise(ed.txtSearch, "OnKeyDown", New KeyEventArgs(Keys.Enter))
         Assert.Equal({1}, Sel(ed.LvSky))
         Gui.Do(Sub() ed.Sky选中内容清空.PerformClick())
         Assert.Equal({"C-1|line1" & vbCrLf & "line2", "C-2|"}, Chapters(ed).Take(2))
@@ -368,7 +360,7 @@ Public Class SkyTests
         Gui.Do(Sub() ed.Sky制作.PerformClick())
         Assert.Equal({"制作完成，是否浏览文件？"}, Gui.Said)
         Dim made = Path.Combine(dir, "a", "a.sky")
-        Raise(main.LvSky, "OnDragDrop", Drop(made))
+        Gui.Raise(main.LvSky, "OnDragDrop", Gui.FileDrop(made))
         Assert.Equal({"a.sky", "66051", "BookA", "AuthA"}, Row(main.LvSky, 0).Take(4).ToArray())
         Assert.Equal("IntroA", Row(main.LvSky, 0)(6))
         Assert.Equal({"Ch1|line1" & vbCrLf & "line2", "Ch2|two"}, Chapters(Open(main, 0)))
@@ -384,7 +376,7 @@ Public Class SkyTests
         Dim dir As String = Nothing
         Dim main = Books(dir)
         Put(dir, "c.sky", Sky({0, 0, 0, 3}, "C", "D", "E", "T1", "x" & vbLf & "y", "T2", "b", "T3", "c", "T4", "d"))
-        Raise(main.LvSky, "OnDragDrop", Drop(Path.Combine(dir, "c.sky")))
+        Gui.Raise(main.LvSky, "OnDragDrop", Gui.FileDrop(Path.Combine(dir, "c.sky")))
         Gui.Answer(DialogResult.No)
         Gui.Do(Sub() Open(main, 0).Sky制作.PerformClick())
         Dim made = File.ReadAllBytes(Path.Combine(dir, "c", "c.sky"))
@@ -396,7 +388,7 @@ Public Class SkyTests
         For Each t In {vbLf & vbLf & "下一章：T2" & vbLf & vbLf, vbLf & vbLf & "上一章：T2" & vbLf & "下一章：T4" & vbLf & vbLf, vbLf & vbLf & "本书结束" & vbLf & vbLf}
             Assert.True(Has(made, U.GetBytes(t)))
         Next
-        Raise(main.LvSky, "OnDragDrop", Drop(Path.Combine(dir, "c", "c.sky")))
+        Gui.Raise(main.LvSky, "OnDragDrop", Gui.FileDrop(Path.Combine(dir, "c", "c.sky")))
         Assert.Equal({"T1|x" & vbCrLf & "y", "T2|b", "T3|c", "T4|d"}, Chapters(Open(main, 0)))
     End Sub
 
@@ -468,7 +460,7 @@ Public Class SkyTests
                    ed.ckbReadNext.Checked = True
                    ed.txtNr.SelectionStart = 0
                End Sub)
-        Raise(ed.TrackBar1, "OnScroll", EventArgs.Empty)
+        Gui.Raise(ed.TrackBar1, "OnScroll", EventArgs.Empty)
         Assert.Equal("当前滚速：100 字/秒", Gui.Run(Function() ed.tsLblShow.Text))
         Gui.Do(Sub() ed.ckbAutoRun.Checked = True)
         AppStart.WaitFor(Function() Sel(ed.LvSky).SequenceEqual({1}), 10)

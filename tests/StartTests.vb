@@ -102,14 +102,10 @@ Public Class StartTests
                                    main.Tab.SelectTab(0)
                                    main.txtSearch.TextBox.Focus()
                                    main.txtSearch.Text = "c.m"
-                                   SendKeyDown(main.txtSearch, Keys.Enter)
+                                   Gui.Raise(main.txtSearch.TextBox, "OnKeyDown", New KeyEventArgs(Keys.Enter))
                                    Return main.LvMrp.SelectedItems.Cast(Of ListViewItem).Select(Function(r) r.Text).ToArray()
                                End Function)
         Assert.Equal({"c.mrp"}, selected)
-    End Sub
-
-    Private Shared Sub SendKeyDown(ByVal box As ToolStripTextBox, ByVal key As Keys)
-        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(box.TextBox, {New KeyEventArgs(key)})
     End Sub
 
     <Fact>
@@ -120,8 +116,7 @@ Public Class StartTests
         File.WriteAllBytes(Path.Combine(dir, "b.mrp"), MrpHead())
         Gui.Do(Sub()
                    main.LvMrp.Items.Clear()
-                   Dim data As New DataObject(DataFormats.FileDrop, {Path.Combine(dir, "a.mrp"), dir})
-                   GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(main.LvMrp, {New DragEventArgs(data, 0, 0, 0, DragDropEffects.All, DragDropEffects.Copy)})
+                   Gui.Raise(main.LvMrp, "OnDragDrop", Gui.FileDrop(Path.Combine(dir, "a.mrp"), dir))
                End Sub)
         Assert.True(Gui.Run(Function() main.LvMrp.Items.Count) >= 2)
         Gui.Do(Sub() main.Mrp全选.PerformClick())
@@ -147,14 +142,14 @@ Public Class StartTests
         Assert.Equal("Mrp编辑助手（hi）", Gui.Run(Function() main.Text))
         Assert.True(Gui.Run(Function() main.TmrTopText.Enabled))
         AppStart.WaitFor(Function() Gui.Run(Function() main.tsTime.Text) <> "")
-        Gui.Do(Sub() GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(main.ToolImage, {New ToolStripItemClickedEventArgs(main.PicBtSKP)}))
+        Gui.Raise(main.ToolImage, "OnItemClicked", New ToolStripItemClickedEventArgs(main.PicBtSKP))
         Assert.Equal(2, Gui.Run(Function() main.Tab.SelectedIndex))
         Dim png = Path.Combine(AppStart.NewFolder(), "bar.png")
         Using b As New Bitmap(8, 8)
             b.Save(png, Imaging.ImageFormat.Png)
         End Using
         Gui.Answer(png)
-        Gui.Do(Sub() GetType(ToolStripItem).GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(main.PicBtSKP, {EventArgs.Empty}))
+        Gui.Raise(main.PicBtSKP, "OnDoubleClick", EventArgs.Empty)
         Assert.Equal(png, Gui.Run(Function() CStr(main.PicBtSKP.Tag)))
         Gui.Do(Sub() main.Close())
         Assert.Contains(main.PicBtSKP.Name & "=" & png, File.ReadAllLines(Path.Combine(AppStart.Home, "Mrper", "Mrper.ini")))

@@ -5,12 +5,6 @@ Public Class TabsTests
         Return Gui.Run(Function() c.Text)
     End Function
 
-    ''' <summary>Raises a control's protected On&lt;name&gt; (KeyDown, DragDrop, DragEnter, FormClosed ...).</summary>
-    Private Shared Sub Raise(ByVal c As Control, ByVal name As String, ByVal e As EventArgs)
-        Dim m = c.GetType().GetMethod("On" & name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing)
-        m.Invoke(c, {e})
-    End Sub
-
     Private Shared Function DropArgs(ByVal format As String, ByVal data As Object) As DragEventArgs
         Return New DragEventArgs(New DataObject(format, data), 0, 0, 0, DragDropEffects.All, DragDropEffects.None)
     End Function
@@ -18,7 +12,7 @@ Public Class TabsTests
     Private Shared Sub Enter(ByVal box As TextBox, ByVal ParamArray texts() As String)
         For Each t In texts
             box.Text = t
-            Raise(box, "KeyDown", New KeyEventArgs(Keys.Enter))
+            Gui.Raise(box, "OnKeyDown", New KeyEventArgs(Keys.Enter))
         Next
     End Sub
 
@@ -137,8 +131,8 @@ Public Class TabsTests
         Assert.True(Gui.Run(Function() m.txtUTF7.AllowDrop AndAlso m.txtWb.AllowDrop))
         Dim enter = DropArgs(DataFormats.Text, "!")
         Gui.Do(Sub()
-                   Raise(m.txtWb, "DragEnter", enter)
-                   Raise(m.txtWb, "DragDrop", DropArgs(DataFormats.Text, "!"))
+                   Gui.Raise(m.txtWb, "OnDragEnter", enter)
+                   Gui.Raise(m.txtWb, "OnDragDrop", DropArgs(DataFormats.Text, "!"))
                End Sub)
         Assert.Equal(DragDropEffects.All, enter.Effect)
         Assert.Equal("Zq!", Txt(m.txtWb))
@@ -331,7 +325,7 @@ Public Class TabsTests
                    m.btnWordSaveList.PerformClick()
                    m.btnWordClear.PerformClick()
                    m.btnWordTmpClr.PerformClick()
-                   Raise(m.LvWordSource, "DragDrop", DropArgs(DataFormats.FileDrop, New String() {withTmp, Path.Combine(dir, "none.mwl")}))
+                   Gui.Raise(m.LvWordSource, "OnDragDrop", DropArgs(DataFormats.FileDrop, New String() {withTmp, Path.Combine(dir, "none.mwl")}))
                End Sub)
         Assert.Equal(4, File.ReadAllBytes(withTmp)(6))
         Assert.Equal("main", Col(m.LvWordSource, 1))
@@ -360,7 +354,7 @@ Public Class TabsTests
                    Gui.DefaultForm(Of Mrp编辑助手.Setting)().ckbAddDirSearch.Checked = False
                    m.Mid添加.PerformClick()
                    m.lstMid.Items.AddRange({b, c})
-                   Raise(m.lstMid, "DragDrop", DropArgs(DataFormats.FileDrop, New String() {w, sub1, Path.Combine(sub1, "d.txt")}))
+                   Gui.Raise(m.lstMid, "OnDragDrop", DropArgs(DataFormats.FileDrop, New String() {w, sub1, Path.Combine(sub1, "d.txt")}))
                End Sub)
         Assert.Equal({a, b, c, w}, Gui.Run(Function() m.lstMid.Items.Cast(Of String).ToArray()))
         Gui.Do(Sub()
@@ -492,7 +486,7 @@ Public Class TabsTests
         File.WriteAllBytes(src, {1}.Select(Function(x) CByte(x)).Concat(Text.Encoding.Unicode.GetBytes("Hi!")).ToArray())
         Dim m = Tab(5)
         Gui.Do(Sub()
-                   Raise(m.txtFileLj, "DragDrop", DropArgs(DataFormats.FileDrop, New String() {Path.Combine(dir, "none"), src}))
+                   Gui.Raise(m.txtFileLj, "OnDragDrop", DropArgs(DataFormats.FileDrop, New String() {Path.Combine(dir, "none"), src}))
                    m.btnWordOK.PerformClick()
                End Sub)
         Assert.Equal(src, Txt(m.txtFileLj))
