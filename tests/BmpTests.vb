@@ -266,6 +266,7 @@ Public Class BmpTests
         Gui.Do(Sub() bb.btnOK.PerformClick())
         Gui.Do(Sub() bb.Close())
         Assert.Equal({71, 74, 10, 0, 2, 0, 2, 0, 1, 1, 0, 0, &HFF, &HFF, &HB2, &HC0, &H4D, &H40}, File.ReadAllBytes(Out("p1.bin")).Select(Function(x) CInt(x)).ToArray)
+        Dim p1 = Out("p1.bin")
         Sel(2)
         Lnk("g.bmp")
         Gui.Do(Sub() m.Bmp灰度处理Bin.PerformClick())
@@ -278,6 +279,11 @@ Public Class BmpTests
         Sel(3)
         Assert.Equal("9x2/9x2", Shown())
         Assert.Equal({Color.FromArgb(248, 0, 0), Color.FromArgb(0, 252, 0), Color.FromArgb(248, 252, 248), Color.FromArgb(248, 252, 248)}, {Px(0, 0), Px(1, 0), Px(2, 0), Px(0, 1)})
+        ' A 1-bit row of width 10 ends in six pad pixels.
+        Drop(p1)
+        Sel(4)
+        Assert.Equal("10x2/10x2", Shown())
+        Assert.Equal({Color.FromArgb(248, 252, 248), Color.FromArgb(0, 0, 0), Color.FromArgb(248, 252, 248), Color.FromArgb(0, 0, 0)}, {Px(0, 0), Px(1, 0), Px(9, 0), Px(0, 1)})
         Assert.Empty(Gui.Said.Where(Function(s) Not s.StartsWith("转换完成")))
     End Sub
 

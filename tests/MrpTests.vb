@@ -486,6 +486,36 @@ Public Class MrpTests
     End Sub
 
     <Fact>
+    Public Sub HexEditorFindAndFindNextPutTheCursorOnEachMatch()
+        Dim text = New String("."c, 900) & "needle" & New String("."c, 44) & "needle" & New String("."c, 44)
+        Dim e = Open(MakeMrp("f.mrp", "f", "f", 1, "f.bin", Gz(A.GetBytes(text))))
+        Pick(e.LvMrp, 0)
+        Click(e.Mrp进制编辑)
+        Dim h = Gui.DefaultForm(Of Mrp编辑助手.HexEditor)()
+        ' The status, then the cursor box's column and row in the data.
+        Dim cursor = Function() Gui.Run(Function() h.Status2.Text & " " & (h.pctByte.Left - 80) \ 22 & "," & (h.VScbHex.Value + (h.pctByte.Top - h.tsHex.Height) \ 18))
+        UI(Sub() h.ts搜索文本.Text = "needle", Sub() h.ts查找文本.PerformClick())
+        Assert.Equal("偏移：900 4,56", cursor())
+        Click(h.ts继续查找)
+        Assert.Equal("偏移：950 6,59", cursor())
+        Assert.Empty(Gui.Errors)
+    End Sub
+
+    <Fact>
+    Public Sub HexEditorOpenedAgainOnAShorterEntryStartsAtByteZero()
+        Dim e = Open(MakeMrp("r.mrp", "r", "r", 1, "long.bin", Gz(New Byte(999) {}), "short.bin", Gz(A.GetBytes("0123456789012345678901234567890123456789"))))
+        Pick(e.LvMrp, 0)
+        Click(e.Mrp进制编辑)
+        Dim h = Gui.DefaultForm(Of Mrp编辑助手.HexEditor)()
+        Gui.Raise(h.pctHex, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 80 + 22 * 3, 18 * 19 + 5, 0))
+        Assert.Equal("偏移：307", Gui.Run(Function() h.Status2.Text))
+        Pick(e.LvMrp, 1)
+        Click(e.Mrp进制编辑)
+        Assert.Equal({"short.bin", "偏移：0", "当前值：48"}, Gui.Run(Function() {h.Text, h.Status2.Text, h.Status3.Text}))
+        Assert.Empty(Gui.Said)
+    End Sub
+
+    <Fact>
     Public Sub MistakesAreRefused_EmptyPackNamesOutsideTheFolderEmptyHexEntry()
         Click(M.Mrp新建)
         Dim pack = Path.Combine(Dir, "pack")

@@ -393,6 +393,21 @@ Public Class SkyTests
     End Sub
 
     <Fact>
+    Public Sub BookOfNinetyChaptersOpensAndIsMadeAgainWithAllOfThem()
+        Dim dir As String = Nothing
+        Dim main = Books(dir)
+        Put(dir, "n.sky", Sky({0, 0, 0, 9}, "N", "A", "I", Enumerable.Range(1, 90).SelectMany(Function(i) {"T" & i, "c" & i}).ToArray()))
+        Dim all = Enumerable.Range(1, 90).Select(Function(i) "T" & i & "|c" & i).ToArray()
+        Gui.Raise(main.LvSky, "OnDragDrop", Gui.FileDrop(Path.Combine(dir, "n.sky")))
+        Dim ed = Open(main, 0)
+        Assert.Equal(all, Chapters(ed))
+        Gui.Answer(DialogResult.No)
+        Gui.Do(Sub() ed.Sky制作.PerformClick())
+        Gui.Raise(main.LvSky, "OnDragDrop", Gui.FileDrop(Path.Combine(dir, "n", "n.sky")))
+        Assert.Equal(all, Chapters(Open(main, 0)))
+    End Sub
+
+    <Fact>
     Public Sub Job12_ExportsSelectedOrAllChaptersToTxt()
         Dim dir As String = Nothing
         Dim main = Books(dir)
@@ -466,6 +481,22 @@ Public Class SkyTests
         AppStart.WaitFor(Function() Sel(ed.LvSky).SequenceEqual({1}), 10)
         Gui.Do(Sub() ed.ckbAutoRun.Checked = False)
         Assert.False(Gui.Run(Function() ed.TimerRead.Enabled))
+    End Sub
+
+    <Fact>
+    Public Sub AutoScrollRunsAtTheSpeedTheSliderShowsBeforeItIsMoved()
+        Dim dir As String = Nothing
+        Dim ed = Open(Books(dir), 0)
+        SelectOnly(ed.LvSky, 0)
+        Gui.Do(Sub()
+                   ed.Sky阅读模式.PerformClick()
+                   ed.txtNr.Text = New String("x"c, 40)
+                   ed.txtNr.SelectionStart = 0
+                   ed.ckbAutoRun.Checked = True
+               End Sub)
+        AppStart.WaitFor(Function() Gui.Run(Function() ed.txtNr.SelectionStart) > 0, 5)
+        Gui.Do(Sub() ed.ckbAutoRun.Checked = False)
+        Assert.Equal({15, 15}, Gui.Run(Function() {ed.TrackBar1.Value, ed.txtNr.SelectionStart}))
     End Sub
 
     <Fact>

@@ -536,6 +536,8 @@ Public Class Edit_Sky
         ' This toggles the timer rather than copying Checked, so the two stay in step only if
         ' nothing else starts or stops TimerRead.
         TimerRead.Enabled = Not TimerRead.Enabled
+        ' Scrolls at the speed the slider shows, also before it is first moved.
+        NumAuto = TrackBar1.Value
     End Sub
 
     Private Sub TrackBar1_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar1.Scroll

@@ -22,10 +22,10 @@ Public Class HexEditor
     ''' the character column is being typed.
     ''' </summary>
     Dim type As Short = 0
-    Dim NowX As Integer
+    Friend NowX As Integer
     Dim NowCodeType As System.Text.Encoding
-    Dim NowY As Integer
-    Dim NowPos As Integer
+    Friend NowY As Integer
+    Friend NowPos As Integer
     Dim strPos As Integer = 0
     ''' <summary>
     ''' A byte's offset is always 16 * (NowY + VScbHex.Value) + NowX: 16 bytes per row, and the
@@ -241,7 +241,10 @@ Public Class HexEditor
                 NowY = strPos \ 16 - VScbHex.Value
             End While
         End If
-        pctByte.Top = NowY * 18 + Me.tsHex.Height
+        pctByte.Location = New System.Drawing.Point(NowX * 22 + 80, NowY * 18 + Me.tsHex.Height)
+        ' Called directly because Move fires only when the location changes, as when the match
+        ' lands where the cursor already stands in a scrolled view.
+        pctByte_Move(Nothing, Nothing)
         pctByte.Show()
         VScbHex_Scroll(Nothing, Nothing)
 
@@ -313,7 +316,10 @@ Public Class HexEditor
                 NowY = strPos \ 16 - VScbHex.Value
             End While
         End If
-        pctByte.Top = NowY * 18 + Me.tsHex.Height
+        pctByte.Location = New System.Drawing.Point(NowX * 22 + 80, NowY * 18 + Me.tsHex.Height)
+        ' Called directly because Move fires only when the location changes, as when the match
+        ' lands where the cursor already stands in a scrolled view.
+        pctByte_Move(Nothing, Nothing)
         pctByte.Show()
         VScbHex_Scroll(Nothing, Nothing)
 

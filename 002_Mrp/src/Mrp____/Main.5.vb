@@ -58,9 +58,9 @@ Partial Public Class Main
                         Dim PaletteQty As Integer = 256 * ReadFile(7) + ReadFile(6)
                         Dim BmpW As Integer = 256 * ReadFile(3) + ReadFile(2)
                         Dim BmpH As Integer = 256 * ReadFile(5) + ReadFile(4)
-                        ' Eight spare bytes take the writes of pad pixels past the width in the
-                        ' last row. The trim below keeps exactly BmpW*BmpH*2 bytes.
-                        Dim DstFile(BmpH * BmpW * 2 + 7) As Byte
+                        ' Fourteen spare bytes take the writes of the up to seven pad pixels past
+                        ' the width in the last row. The trim below keeps exactly BmpW*BmpH*2 bytes.
+                        Dim DstFile(BmpH * BmpW * 2 + 13) As Byte
                         txtWidth.Text = BmpW
                         ' At 8 bits each byte is a whole palette index, and the 2-byte entry is
                         ' copied in file byte order.

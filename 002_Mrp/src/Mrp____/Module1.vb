@@ -81,10 +81,11 @@ Module Module1
         Dim StartElement As Long = 0
         Dim DialogNum As Object = 0
         While StartElement <= UBound(SkyBytes) - 10
-            ' The six bytes are joined as decimal numbers, not hex; the n-th text block (from 0)
-            ' is expected to read "30100" & (3n+4), e.g. "301004", then "301007".
-            Dim DialogBeginFlag As String = SkyBytes(StartElement) & SkyBytes(StartElement + 1) & SkyBytes(StartElement + 2) & SkyBytes(StartElement + 3) & SkyBytes(StartElement + 4) & SkyBytes(StartElement + 5)
-            If DialogBeginFlag = "30100" & (3 * DialogNum + 4) Then
+            ' The marker is read as Sky制作_Click writes it: bytes 03 00 01 00, then the n-th text
+            ' block's (from 0) counter 3n+4 as two big-endian bytes, e.g. 00 04, then 00 07, and
+            ' 01 00 for n = 84.
+            Dim DialogBeginFlag As String = SkyBytes(StartElement) & SkyBytes(StartElement + 1) & SkyBytes(StartElement + 2) & SkyBytes(StartElement + 3)
+            If DialogBeginFlag = "3010" AndAlso SkyBytes(StartElement + 4) * 256 + SkyBytes(StartElement + 5) = 3 * DialogNum + 4 Then
                 DialogNum += 1
                 Dim DialogItem As ListViewItem = Edit_Sky.LvSky.Items.Add(DialogNum) '添加一个文本项
                 With DialogItem
