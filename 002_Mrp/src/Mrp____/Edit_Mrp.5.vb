@@ -333,9 +333,10 @@ Partial Public Class Edit_Mrp
             If Mrpb.Length Mod 16 = 0 Then HexEditor.VScbHex.Maximum = Mrpb.Length \ 16 - 1 Else HexEditor.VScbHex.Maximum = Mrpb.Length \ 16
             HexEditor.VScbHex.Value = 0 : HexEditor.pctHex.Image = pctHexBmp : HexEditor.Text = LvMrp.SelectedItems.Item(0).SubItems(1).Text : HexEditor.Tag = LvMrp.SelectedItems.Item(0)
             HexEditor.Status1.Text = "总长度:" & Mrpb.Length : HexEditor.Status2.Text = "偏移:0" : HexEditor.Status3.Text = "当前值:" & Mrpb(0)
-            ' The editor may still be open on another entry: its cursor is put on byte 0 before the box moves.
+            ' The editor may still be open on another entry: its cursor is put on byte 0 before the box
+            ' moves, and the box is drawn again even where it stood on byte 0 already.
             HexEditor.NowX = 0 : HexEditor.NowY = 0 : HexEditor.NowPos = 0
-            HexEditor.pctByte.Location = New Point(80, HexEditor.tsHex.Height) : NowByte = Mrpb(0) : HexEditor.Show()
+            HexEditor.pctByte.Location = New Point(80, HexEditor.tsHex.Height) : NowByte = Mrpb(0) : HexEditor.byte_change() : HexEditor.Show()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
