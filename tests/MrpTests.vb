@@ -492,12 +492,44 @@ Public Class MrpTests
         Pick(e.LvMrp, 0)
         Click(e.Mrp进制编辑)
         Dim h = Gui.DefaultForm(Of Mrp编辑助手.HexEditor)()
-        ' The status, then the cursor box's column and row in the data.
-        Dim cursor = Function() Gui.Run(Function() h.Status2.Text & " " & (h.pctByte.Left - 80) \ 22 & "," & (h.VScbHex.Value + (h.pctByte.Top - h.tsHex.Height) \ 18))
         UI(Sub() h.ts搜索文本.Text = "needle", Sub() h.ts查找文本.PerformClick())
-        Assert.Equal("偏移：900 4,56", cursor())
+        Assert.Equal("偏移：900 4,56", Cursor(h))
         Click(h.ts继续查找)
-        Assert.Equal("偏移：950 6,59", cursor())
+        Assert.Equal("偏移：950 6,59", Cursor(h))
+        Assert.Empty(Gui.Errors)
+    End Sub
+
+    ''' <summary>The status, then the cursor box's column and row in the data.</summary>
+    Private Shared Function Cursor(ByVal h As Mrp编辑助手.HexEditor) As String
+        Return Gui.Run(Function() h.Status2.Text & " " & (h.pctByte.Left - 80) \ 22 & "," & (h.VScbHex.Value + (h.pctByte.Top - h.tsHex.Height) \ 18))
+    End Function
+
+    <Fact>
+    Public Sub HexEditorFindsTextInTheEncodingChosenInItsBox()
+        Dim e = Open(MakeMrp("u.mrp", "u", "u", 1, "t_uni.txt", Gz(Text.Encoding.Unicode.GetBytes("Unicode 统一码")), "t_be.txt", Gz(Text.Encoding.BigEndianUnicode.GetBytes("BigEndian 大端"))))
+        For Each c In {"0 Unicode 统一码 偏移：16 0,1", "1 BigEndianUnicode 大端 偏移：20 4,1"}
+            Dim p = c.Split(" "c)
+            Pick(e.LvMrp, CInt(p(0)))
+            Click(e.Mrp进制编辑)
+            Dim h = Gui.DefaultForm(Of Mrp编辑助手.HexEditor)()
+            UI(Sub() h.tsCodeTpye.SelectedItem = p(1), Sub() h.ts搜索文本.Text = p(2), Sub() h.ts查找文本.PerformClick())
+            Assert.Equal(p(3) & " " & p(4), Cursor(h))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub HexEditorFindHexPutsTheCursorOnTheMatch()
+        Dim b = Enumerable.Range(&H20, 40).Select(Function(v) CByte(v)).ToArray()
+        A.GetBytes("needle").CopyTo(b, 3) : A.GetBytes("needle").CopyTo(b, 25)
+        Dim e = Open(MakeMrp("x.mrp", "x", "x", 1, "x.bin", Gz(b)))
+        Pick(e.LvMrp, 0)
+        Click(e.Mrp进制编辑)
+        Dim h = Gui.DefaultForm(Of Mrp编辑助手.HexEditor)()
+        For Each c In {"needle 偏移：3 3,0", "?@AB 偏移：31 15,1"}
+            Gui.Raise(h.pctHex, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 80 + 22 * 7, 5, 0))
+            UI(Sub() h.ts搜索文本.Text = c.Split(" "c)(0), Sub() h.ts查找16进制数.PerformClick())
+            Assert.Equal(c.Substring(c.IndexOf(" "c) + 1), Cursor(h))
+        Next
         Assert.Empty(Gui.Errors)
     End Sub
 

@@ -176,6 +176,17 @@ Public Class HexEditor
 
     End Sub
 
+    Private Sub tsCodeTpye_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsCodeTpye.SelectedIndexChanged
+        ' Each item sets the encoding of its name; ANSI is Encoding.Default, as Load pairs them.
+        Select Case tsCodeTpye.Text
+            Case "BigEndianUnicode" : NowCodeType = System.Text.Encoding.BigEndianUnicode
+            Case "Unicode" : NowCodeType = System.Text.Encoding.Unicode
+            Case "UTF-8" : NowCodeType = System.Text.Encoding.UTF8
+            Case "UTF-7" : NowCodeType = System.Text.Encoding.UTF7
+            Case Else : NowCodeType = System.Text.Encoding.Default
+        End Select
+    End Sub
+
     Private Sub pctByte_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pctByte.Click
         type = 0
     End Sub
@@ -270,10 +281,22 @@ Public Class HexEditor
             End If
         Next
         NowX = strPos Mod 16
-        NowY = strPos \ 16 - VScbHex.Value
-
-        pctByte.Top = NowY * 18 + Me.tsHex.Height
+        If strPos \ 16 < VScbHex.Value Then
+            While VScbHex.Value > strPos \ 16
+                VScbHex.Value -= 1
+            End While
+            NowY = 0
+        Else
+            NowY = strPos \ 16 - VScbHex.Value
+            While NowY > pctHex.Height \ 18 - 1
+                VScbHex.Value += 1
+                NowY = strPos \ 16 - VScbHex.Value
+            End While
+        End If
+        pctByte.Location = New System.Drawing.Point(NowX * 22 + 80, NowY * 18 + Me.tsHex.Height)
+        pctByte_Move(Nothing, Nothing)
         pctByte.Show()
+        VScbHex_Scroll(Nothing, Nothing)
 
 
     End Sub
