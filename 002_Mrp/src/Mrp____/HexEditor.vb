@@ -236,6 +236,16 @@ Public Class HexEditor
                 Exit For
             End If
         Next
+        移到匹配处()
+
+
+    End Sub
+
+    ''' <summary>
+    ''' Puts the cursor box and the status on the match at strPos, scrolling its row into view; shared
+    ''' by find text, find hex and find next.
+    ''' </summary>
+    Private Sub 移到匹配处()
         NowX = strPos Mod 16
         ' A match above the view scrolls up until its row is on top. Otherwise the view scrolls
         ' down until the row is the last visible one. Example: height 368 gives 20 rows, so offset
@@ -258,8 +268,6 @@ Public Class HexEditor
         pctByte_Move(Nothing, Nothing)
         pctByte.Show()
         VScbHex_Scroll(Nothing, Nothing)
-
-
     End Sub
 
     Private Sub ts查找16进制数_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ts查找16进制数.Click
@@ -280,23 +288,7 @@ Public Class HexEditor
                 Exit For
             End If
         Next
-        NowX = strPos Mod 16
-        If strPos \ 16 < VScbHex.Value Then
-            While VScbHex.Value > strPos \ 16
-                VScbHex.Value -= 1
-            End While
-            NowY = 0
-        Else
-            NowY = strPos \ 16 - VScbHex.Value
-            While NowY > pctHex.Height \ 18 - 1
-                VScbHex.Value += 1
-                NowY = strPos \ 16 - VScbHex.Value
-            End While
-        End If
-        pctByte.Location = New System.Drawing.Point(NowX * 22 + 80, NowY * 18 + Me.tsHex.Height)
-        pctByte_Move(Nothing, Nothing)
-        pctByte.Show()
-        VScbHex_Scroll(Nothing, Nothing)
+        移到匹配处()
 
 
     End Sub
@@ -326,25 +318,7 @@ Public Class HexEditor
             MsgBox("未找到继续匹配项")
             Exit Sub
         End If
-        NowX = strPos Mod 16
-        If strPos \ 16 < VScbHex.Value Then
-            While VScbHex.Value > strPos \ 16
-                VScbHex.Value -= 1
-            End While
-            NowY = 0
-        Else
-            NowY = strPos \ 16 - VScbHex.Value
-            While NowY > pctHex.Height \ 18 - 1
-                VScbHex.Value += 1
-                NowY = strPos \ 16 - VScbHex.Value
-            End While
-        End If
-        pctByte.Location = New System.Drawing.Point(NowX * 22 + 80, NowY * 18 + Me.tsHex.Height)
-        ' Called directly because Move fires only when the location changes, as when the match
-        ' lands where the cursor already stands in a scrolled view.
-        pctByte_Move(Nothing, Nothing)
-        pctByte.Show()
-        VScbHex_Scroll(Nothing, Nothing)
+        移到匹配处()
 
 
     End Sub
