@@ -64,10 +64,7 @@ Public Class BmpTests
     End Sub
 
     Private Sub Sel(ByVal ParamArray idx As Integer())
-        Gui.Do(Sub()
-                   m.LvBmp.SelectedItems.Clear()
-                   For Each i In idx : m.LvBmp.Items(i).Selected = True : Next
-               End Sub)
+        SelectOnly(m.LvBmp, idx)
     End Sub
 
     Private Sub Key(ByVal box As Control, ByVal k As Keys)

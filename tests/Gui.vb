@@ -138,6 +138,14 @@ Public Module Gui
         [Do](Sub() o.GetType().GetMethod(method, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(o, {e}))
     End Sub
 
+    ''' <summary>Selects just these rows of the list, as a user's clicks would.</summary>
+    Public Sub SelectOnly(ByVal lv As ListView, ByVal ParamArray rows() As Integer)
+        [Do](Sub()
+                 lv.SelectedItems.Clear()
+                 For Each r In rows : lv.Items(r).Selected = True : Next
+             End Sub)
+    End Sub
+
     ''' <summary>The event data of a drop of these files.</summary>
     Public Function FileDrop(ByVal ParamArray files() As String) As DragEventArgs
         Return New DragEventArgs(New DataObject(DataFormats.FileDrop, files), 0, 0, 0, DragDropEffects.All, DragDropEffects.None)

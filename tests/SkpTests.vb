@@ -75,13 +75,6 @@ Public Class SkpTests
         Click(m.tsFind)
     End Sub
 
-    Private Shared Sub SelectOnly(ByVal lv As ListView, ByVal ParamArray idx() As Integer)
-        Gui.Do(Sub()
-                   lv.SelectedItems.Clear()
-                   For Each i In idx : lv.Items(i).Selected = True : Next
-               End Sub)
-    End Sub
-
     Private Shared Function Idx(ByVal lv As ListView, ByVal text As String) As Integer
         Return Gui.Run(Function() lv.Items.Cast(Of ListViewItem)().First(Function(x) x.Text = text).Index)
     End Function

@@ -49,14 +49,6 @@ Public Class SkyTests
         Return Gui.Run(Function() lv.Items(i).SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text).ToArray())
     End Function
 
-    Private Shared Sub SelectOnly(ByVal lv As ListView, ByVal ParamArray idx() As Integer)
-        Gui.Do(Sub()
-                   For Each it As ListViewItem In lv.Items
-                       it.Selected = idx.Contains(it.Index)
-                   Next
-               End Sub)
-    End Sub
-
     ''' <summary>Opens row i of Main's SKY list in Edit_Sky through 导出/制作.</summary>
     Private Function Open(ByVal main As Mrp编辑助手.Main, ByVal i As Integer) As Mrp编辑助手.Edit_Sky
         SelectOnly(main.LvSky, i)
