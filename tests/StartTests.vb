@@ -76,6 +76,8 @@ Public Class StartTests
         output = StartWith(dir)
         Assert.Contains("LvMrp:a.mrp", output)
         Assert.Contains("LvSky:b.sky", output)
+        File.WriteAllBytes(Path.Combine(dir, "C.MRP"), MrpHead())
+        Assert.Contains("LvMrp:C.MRP", StartWith(Path.Combine(dir, "C.MRP")))
     End Sub
 
     <Fact>

@@ -29,19 +29,19 @@ Public NotInheritable Class AboutMe
                 If System.IO.File.Exists(c) Then
                     Dim abFile As String = c
                     Dim nmFile As String = System.IO.Path.GetFileName(abFile)
-                    ' The extension test is case-sensitive, so ".MRP" opens nothing.
-                    If System.IO.Path.GetExtension(abFile) = ".mrp" Then
+                    ' The extension test ignores case, so ".MRP" opens as ".mrp".
+                    If LCase(System.IO.Path.GetExtension(abFile)) = ".mrp" Then
                         Main.PicBtMRP.BackColor = Color.DodgerBlue
                         Call Main.AppMrp(abFile, nmFile)
-                    ElseIf System.IO.Path.GetExtension(abFile) = ".sky" Then
+                    ElseIf LCase(System.IO.Path.GetExtension(abFile)) = ".sky" Then
                         Main.PicBtSKY.BackColor = Color.DodgerBlue
                         Main.Tab.SelectTab(1)
                         Call Main.AppSky(abFile, nmFile)
-                    ElseIf System.IO.Path.GetExtension(abFile) = ".skp" Then
+                    ElseIf LCase(System.IO.Path.GetExtension(abFile)) = ".skp" Then
                         Main.PicBtSKP.BackColor = Color.DodgerBlue
                         Main.Tab.SelectTab(2)
                         Call Main.AppSkp(abFile, nmFile)
-                    ElseIf System.IO.Path.GetExtension(abFile) = ".mwl" Then
+                    ElseIf LCase(System.IO.Path.GetExtension(abFile)) = ".mwl" Then
                         Main.PicBtWord.BackColor = Color.DodgerBlue
                         Main.Tab.SelectTab(5)
                         Call Main.ReadMWL(abFile)
@@ -55,7 +55,7 @@ Public NotInheritable Class AboutMe
             Try
                 Dim arrAllValue(45) As String
                 Dim arrAllName(45) As String
-                Dim sr As New System.IO.StreamReader(New System.IO.FileStream(Application.StartupPath & "\Mrper\Mrper.ini", IO.FileMode.Open))
+                Dim sr As New System.IO.StreamReader(New System.IO.FileStream(Application.StartupPath & "\Mrper\Mrper.ini", IO.FileMode.Open, IO.FileAccess.Read))
                 Dim lineNo As Integer = 0
                 ' Any exception in this Try, including a missing file, more than 46 lines, a
                 ' control that is not a CheckBox or a value CBool rejects, falls to the first-use
@@ -114,7 +114,9 @@ Public NotInheritable Class AboutMe
                             ' n has already advanced, so a missing image file leaves that slot
                             ' unchanged and the next entry is matched against the following slot.
                             If Not System.IO.File.Exists(arrAllValue(i)) Then Continue For
-                            Main.ToolImage.Items(2 * (n - 1)).Image = New Bitmap(System.Drawing.Image.FromFile(arrAllValue(i)))
+                            Using img As System.Drawing.Image = System.Drawing.Image.FromFile(arrAllValue(i))
+                                Main.ToolImage.Items(2 * (n - 1)).Image = New Bitmap(img)
+                            End Using
                             Main.ToolImage.Items(2 * (n - 1)).Tag = arrAllValue(i)
                         End If
                     Next
