@@ -12,6 +12,7 @@ Public Class DoSkpJpg
         ' 240x320 is an even halving but 640x480 is squashed.
         g.DrawImage(bi, objCut)
         g.Dispose()
+        bi.Dispose()
         Dim myEncoderInfo() As System.Drawing.Imaging.ImageCodecInfo = System.Drawing.Imaging.ImageCodecInfo.GetImageEncoders()
         Dim myImageCodecInfo As System.Drawing.Imaging.ImageCodecInfo = Nothing
         For j = 0 To myEncoderInfo.Length - 1
@@ -26,6 +27,7 @@ Public Class DoSkpJpg
              New EncoderParameter(myEncoder, CType(TrackBar1.Value, Long))
         myEncoderParameters.Param(0) = myEncoderParameter1
         outBmp.Save(OutFileName, myImageCodecInfo, myEncoderParameters)
+        outBmp.Dispose()
     End Sub
     Private Sub btCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btCancel.Click
         Me.Close()
