@@ -385,6 +385,10 @@ Public Class MrpTests
         Click(e.Mrp导入文件)
         Assert.Equal("发现同文件名文件，是否替换？", Gui.Said.Last())
         Assert.Equal({4, "replaced"}, {Names(e).Length, Data(e, 0)})
+        Dim empty = Path.Combine(Dir, "e.txt")
+        File.WriteAllBytes(empty, {})
+        Gui.Raise(e.LvMrp, "OnDragDrop", Gui.FileDrop(empty))
+        Assert.Equal({"e.txt", ""}, {Names(e).Last(), Data(e, 4)})
     End Sub
 
     <Fact>

@@ -81,48 +81,49 @@ Partial Public Class Edit_Mrp
                 Try
                     ' A .bmp that fails to load lands in the empty Catch, and the raw file bytes
                     ' are kept.
-                    Dim bmpIm As New Bitmap(Bitmap.FromFile(luJing))
-                    If MessageBox.Show("您加入的是正常bmp图片，是否处理（加密）后添加？" & vbCrLf & _
-                        "选择""是""则处理添加，选择""否""则添加正常图片！", "解压Mrp提示", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
-                        Dim InMem As New MemoryStream
-                        Try
-                            If Not Setting.ckbSPR.Checked Then
-                                For j = 0 To bmpIm.Height - 1
-                                    For k = 0 To bmpIm.Width - 1
-                                        Dim aColor As Color = bmpIm.GetPixel(k, j)
-                                        ' Packs the pixel into 16-bit RGB565: R top 5 bits, G top
-                                        ' 6 bits, B top 5 bits. This branch writes the low byte
-                                        ' first. Example: pure red (255,0,0) becomes 0xF800,
-                                        ' written as 00 F8.
-                                        InMem.WriteByte((32 * ((aColor.G Mod 32) \ 4)) + aColor.B \ 8)
-                                        InMem.WriteByte((8 * ((aColor.R) \ 8)) + (aColor.G \ 32))
+                    Using srcIm As Image = Bitmap.FromFile(luJing), bmpIm As New Bitmap(srcIm)
+                        If MessageBox.Show("您加入的是正常bmp图片，是否处理（加密）后添加？" & vbCrLf & _
+                            "选择""是""则处理添加，选择""否""则添加正常图片！", "解压Mrp提示", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
+                            Dim InMem As New MemoryStream
+                            Try
+                                If Not Setting.ckbSPR.Checked Then
+                                    For j = 0 To bmpIm.Height - 1
+                                        For k = 0 To bmpIm.Width - 1
+                                            Dim aColor As Color = bmpIm.GetPixel(k, j)
+                                            ' Packs the pixel into 16-bit RGB565: R top 5 bits, G top
+                                            ' 6 bits, B top 5 bits. This branch writes the low byte
+                                            ' first. Example: pure red (255,0,0) becomes 0xF800,
+                                            ' written as 00 F8.
+                                            InMem.WriteByte((32 * ((aColor.G Mod 32) \ 4)) + aColor.B \ 8)
+                                            InMem.WriteByte((8 * ((aColor.R) \ 8)) + (aColor.G \ 32))
+                                        Next
                                     Next
-                                Next
-                            Else
-                                For j = 0 To bmpIm.Height - 1
-                                    For k = 0 To bmpIm.Width - 1
-                                        Dim aColor As Color = bmpIm.GetPixel(k, j)
-                                        ' Same RGB565 value with the high byte first, e.g. red is
-                                        ' written as F8 00.
-                                        InMem.WriteByte((8 * ((aColor.R) \ 8)) + (aColor.G \ 32))
-                                        InMem.WriteByte((32 * ((aColor.G Mod 32) \ 4)) + aColor.B \ 8)
+                                Else
+                                    For j = 0 To bmpIm.Height - 1
+                                        For k = 0 To bmpIm.Width - 1
+                                            Dim aColor As Color = bmpIm.GetPixel(k, j)
+                                            ' Same RGB565 value with the high byte first, e.g. red is
+                                            ' written as F8 00.
+                                            InMem.WriteByte((8 * ((aColor.R) \ 8)) + (aColor.G \ 32))
+                                            InMem.WriteByte((32 * ((aColor.G Mod 32) \ 4)) + aColor.B \ 8)
+                                        Next
                                     Next
-                                Next
-                            End If
-                            FileBuffer = InMem.ToArray
-                        Finally
-                            If Not InMem Is Nothing Then
-                                CType(InMem, IDisposable).Dispose()
-                            End If
-                        End Try
-                    End If
+                                End If
+                                FileBuffer = InMem.ToArray
+                            Finally
+                                If Not InMem Is Nothing Then
+                                    CType(InMem, IDisposable).Dispose()
+                                End If
+                            End Try
+                        End If
+                    End Using
                 Catch ex As Exception
 
                 End Try
             End If
             ' 1F 8B 08 is the gzip signature with the deflate method. Data that already has it is
             ' stored without recompressing, so both size columns show the same length.
-            If FileBuffer(0) = &H1F AndAlso FileBuffer(1) = &H8B AndAlso FileBuffer(2) = &H8 Then
+            If FileBuffer.Length >= 3 AndAlso FileBuffer(0) = &H1F AndAlso FileBuffer(1) = &H8B AndAlso FileBuffer(2) = &H8 Then
                 writegzip = FileBuffer
             Else
                 ' GetTempPath already ends with a separator, and the doubled backslash is
