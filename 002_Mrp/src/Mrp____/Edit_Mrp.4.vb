@@ -54,12 +54,17 @@ Partial Public Class Edit_Mrp
                 Dim myPic As Bitmap
                 ' Copying into a new Bitmap detaches the picture from the MemoryStream, which GDI+
                 ' would otherwise need to keep open for the image's lifetime.
-                myPic = New Bitmap(Image.FromStream(New MemoryStream(data)))
+                Using ms As New MemoryStream(data), img As Image = Image.FromStream(ms)
+                    myPic = New Bitmap(img)
+                End Using
 
                 pctMrp.Visible = True
                 PanelBmp.Visible = False
                 PanelWidth.Visible = True
+                Dim oldPic As Image = pctMrp.Image
                 pctMrp.Image = myPic
+                If oldPic IsNot Nothing Then oldPic.Dispose()
+                If MySourcePic IsNot Nothing AndAlso MySourcePic IsNot oldPic Then MySourcePic.Dispose()
                 MySourcePic = myPic
                 txtWidth.Text = pctMrp.Image.Width
                 txtHeight.Text = pctMrp.Image.Height
@@ -108,9 +113,9 @@ Partial Public Class Edit_Mrp
                     width = 256 * data(7) + data(6)
                     stillHeight = 256 * data(3) + data(2)
                     height = 256 * data(5) + data(4)
-                    ' Eight spare bytes take writes past the last pixel. The ReDim after the loops
+                    ' Fourteen spare bytes take writes past the last pixel. The ReDim after the loops
                     ' trims them.
-                    Dim pic(height * stillHeight * 2 + 7) As Byte
+                    Dim pic(height * stillHeight * 2 + 13) As Byte
                     ' 8-bit: one index byte per pixel, each expanded to its 2-byte palette colour.
                     If bit = 8 Then '4=1/16
                         For i = 1 To stillHeight * height
@@ -271,14 +276,14 @@ Partial Public Class Edit_Mrp
                 WidthChange(pctMrp.Tag, txtWidth.Text, txtHeight, ckbSPR.Checked, pctMrp) 'len是字节长度，*2为编码到文本中后的字数
                 MySourcePic = pctMrp.Image
             End If
-        ElseIf e.KeyCode = Keys.Up Then
+        ElseIf e.KeyCode = Keys.Up AndAlso PanelBmp.Visible Then
             If CDbl(txtWidth.Text) * 2 < pctMrp.Tag.length Then '相当于读取资源
                 ' With a string operand, += 1 adds numerically, so "20" becomes 21 and not "201".
                 txtWidth.Text += 1
                 WidthChange(pctMrp.Tag, txtWidth.Text, txtHeight, ckbSPR.Checked, pctMrp)
                 MySourcePic = pctMrp.Image
             End If
-        ElseIf e.KeyCode = Keys.Down Then
+        ElseIf e.KeyCode = Keys.Down AndAlso PanelBmp.Visible Then
             ' The width never goes below 1.
             If txtWidth.Text > 1 Then
                 txtWidth.Text -= 1
@@ -366,6 +371,7 @@ Partial Public Class Edit_Mrp
             Mrp压缩(GetTempPath() & LvMrp.SelectedItems.Item(0).SubItems(1).Text, True, index)
         Catch ex As Exception
             MessageBox.Show("压缩过程出错", "信息提示", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
         End Try
         tsLblShow.Text = "已保存。"
     End Sub
