@@ -108,10 +108,12 @@ Public Class MrpBookTests
     <Fact>
     Public Sub MrpGuideShowsPagesAppIdAndTitle()
         Gui.Reset()
-        OpenMrp(SaveMrp("start.mr", Reader("Old Title"), "Book.con", Body3))
+        ' Page Four's title is followed at once by the next page, so its body is empty.
+        Dim body = Body3.Concat(Text.Encoding.ASCII.GetBytes(Chr(12) & "|" & vbCrLf & "Four" & vbCrLf & Chr(12) & "|" & vbCrLf & "Five" & vbCrLf & "d1" & vbCrLf)).ToArray()
+        OpenMrp(SaveMrp("start.mr", Reader("Old Title"), "Book.con", body))
         OpenGuide("Book.con")
         Try
-            Assert.Equal({"One=a1" & vbCrLf & "a2", "Two=b1", "Three=c1"}, Pages())
+            Assert.Equal({"One=a1" & vbCrLf & "a2", "Two=b1", "Three=c1", "Four=", "Five=d1"}, Pages())
             Assert.Equal("77777", Gui.Run(Function() Book().tsTxtBh.Text))
             Assert.Equal("OldTitle", Gui.Run(Function() Book().txtTitle.Text))
             Assert.Equal(32, Gui.Run(Function() Book().txtTitle.MaxLength))

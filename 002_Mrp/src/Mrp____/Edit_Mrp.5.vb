@@ -80,7 +80,7 @@ Partial Public Class Edit_Mrp
                         PageText += MrpS(PageCount) & vbCrLf : PageCount += 1
                     End While
                     ' Removes the CRLF added after the last body line.
-                    LvPage.SubItems.Add(Microsoft.VisualBasic.Left(PageText, PageText.Length - 2))
+                    LvPage.SubItems.Add(Microsoft.VisualBasic.Left(PageText, Math.Max(PageText.Length - 2, 0)))
                 Else
                     PageCount += 1
                 End If
@@ -287,25 +287,26 @@ Partial Public Class Edit_Mrp
             If Mrpb.Length = 0 Then MsgBox("文件内没有内容，请选择其他文件！") : Exit Sub
             HexByte = Mrpb : Dim pctHexBmp As New Bitmap(HexEditor.pctHex.Width, HexEditor.pctHex.Height)
             Dim GameCollage As Graphics = Graphics.FromImage(pctHexBmp)
+            Dim fontBold As New Font("宋体", 10, FontStyle.Bold), fontNormal As New Font("宋体", 10)
             Dim brushBg(1) As Brush : brushBg(0) = Brushes.Blue : brushBg(1) = Brushes.DarkSlateGray
             Dim brush As Brush() = brushBg, ByteNowH As Byte, AllByteCount As Integer
             ' Rows are 18 pixels high. When the data fills the picture, only the visible rows are
             ' drawn: a 360-pixel picture shows 20 rows, or 320 bytes.
             If Mrpb.Length \ 16 >= pctHexBmp.Height \ 18 Then
                 For j = 0 To pctHexBmp.Height \ 18 - 1
-                    GameCollage.DrawString((16 * j).ToString("X8") & ":", New Font("宋体", 10, FontStyle.Bold), Brushes.Black, 0, 18 * j)
+                    GameCollage.DrawString((16 * j).ToString("X8") & ":", fontBold, Brushes.Black, 0, 18 * j)
                     For i = 0 To 15
                         ' Hex digits go at x = 80 + 22·i, and characters at x = 432 + 8·i.
-                        ByteNowH = Mrpb(i + j * 16) : GameCollage.DrawString(ByteNowH.ToString("X2"), New Font("宋体", 10, FontStyle.Bold), brush(i Mod 2), i * 22 + 80, 18 * j)
-                        GameCollage.DrawString(Chr(ByteNowH), New Font("宋体", 10), Brushes.Blue, i * 8 + 432, 18 * j)
+                        ByteNowH = Mrpb(i + j * 16) : GameCollage.DrawString(ByteNowH.ToString("X2"), fontBold, brush(i Mod 2), i * 22 + 80, 18 * j)
+                        GameCollage.DrawString(Chr(ByteNowH), fontNormal, Brushes.Blue, i * 8 + 432, 18 * j)
                     Next
                 Next
             ElseIf Mrpb.Length > 16 Then
                 For j = 0 To Mrpb.Length \ 16 - 1
-                    GameCollage.DrawString((16 * j).ToString("X8") & ":", New Font("宋体", 10, FontStyle.Bold), Brushes.Black, 0, 18 * j)
+                    GameCollage.DrawString((16 * j).ToString("X8") & ":", fontBold, Brushes.Black, 0, 18 * j)
                     For i = 0 To 15 'MRP的话对齐有两种方式，二进制文件可以按文件大小算，文本文件还要掺杂回车
-                        ByteNowH = Mrpb(i + j * 16) : GameCollage.DrawString(ByteNowH.ToString("X2"), New Font("宋体", 10, FontStyle.Bold), brush(i Mod 2), i * 22 + 80, 18 * j)
-                        GameCollage.DrawString(Chr(ByteNowH), New Font("宋体", 10), Brushes.Blue, i * 8 + 432, 18 * j)
+                        ByteNowH = Mrpb(i + j * 16) : GameCollage.DrawString(ByteNowH.ToString("X2"), fontBold, brush(i Mod 2), i * 22 + 80, 18 * j)
+                        GameCollage.DrawString(Chr(ByteNowH), fontNormal, Brushes.Blue, i * 8 + 432, 18 * j)
                     Next
                 Next
                 ' A partial last row is drawn separately. A 40-byte file gives two full rows plus
@@ -313,20 +314,21 @@ Partial Public Class Edit_Mrp
                 Dim skip As Integer = Mrpb.Length Mod 16
                 If Not skip = 0 Then
                     AllByteCount = Mrpb.Length - skip
-                    GameCollage.DrawString(AllByteCount.ToString("X8") & ":", New Font("宋体", 10, FontStyle.Bold), Brushes.Black, 0, 18 * (AllByteCount \ 16))
+                    GameCollage.DrawString(AllByteCount.ToString("X8") & ":", fontBold, Brushes.Black, 0, 18 * (AllByteCount \ 16))
                     For i = 0 To skip - 1
-                        ByteNowH = Mrpb(i + AllByteCount) : GameCollage.DrawString(ByteNowH.ToString("X2"), New Font("宋体", 10, FontStyle.Bold), brush(i Mod 2), i * 22 + 80, 18 * (AllByteCount \ 16))
-                        GameCollage.DrawString(Chr(ByteNowH), New Font("宋体", 10), Brushes.Blue, i * 8 + 432, 18 * (AllByteCount \ 16))
+                        ByteNowH = Mrpb(i + AllByteCount) : GameCollage.DrawString(ByteNowH.ToString("X2"), fontBold, brush(i Mod 2), i * 22 + 80, 18 * (AllByteCount \ 16))
+                        GameCollage.DrawString(Chr(ByteNowH), fontNormal, Brushes.Blue, i * 8 + 432, 18 * (AllByteCount \ 16))
                     Next
                 End If
             Else
                 ' Files of 16 bytes or fewer fit on a single row.
-                GameCollage.DrawString((0).ToString("X8") & ":", New Font("宋体", 10, FontStyle.Bold), Brushes.Black, 0, 0)
+                GameCollage.DrawString((0).ToString("X8") & ":", fontBold, Brushes.Black, 0, 0)
                 For i = 0 To Mrpb.Length - 1
-                    GameCollage.DrawString(Mrpb(i).ToString("X2"), New Font("宋体", 10, FontStyle.Bold), brush(i Mod 2), i * 22 + 80, 0)
-                    GameCollage.DrawString(Chr(Mrpb(i)), New Font("宋体", 10), Brushes.Blue, i * 8 + 432, 0)
+                    GameCollage.DrawString(Mrpb(i).ToString("X2"), fontBold, brush(i Mod 2), i * 22 + 80, 0)
+                    GameCollage.DrawString(Chr(Mrpb(i)), fontNormal, Brushes.Blue, i * 8 + 432, 0)
                 Next
             End If
+            fontBold.Dispose() : fontNormal.Dispose() : GameCollage.Dispose()
             ' One page step of the scrollbar is one screen of rows.
             HexEditor.VScbHex.LargeChange = pctHexBmp.Height \ 18
             ' Maximum is the last row index, so 32 bytes give 1 and 33 bytes give 2.
