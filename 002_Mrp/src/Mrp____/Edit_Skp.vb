@@ -35,10 +35,11 @@ Public Class Edit_Skp
             For Each MyString As String In e.Data.GetData(DataFormats.FileDrop)
                 Select Case LCase(Path.GetExtension(MyString))
                     Case ".jpg", ".jpeg", ".bmp", ".png", ".gif"
-                        Dim MyBmp As Bitmap = Image.FromFile(MyString)
-                        ' Every image is re-encoded as JPEG through the temp file, so the list
-                        ' holds only JPEG bytes.
-                        MyBmp.Save(IO.Path.GetTempPath & "\Mrper\mrp.temp", Imaging.ImageFormat.Jpeg)
+                        Using MyBmp As Bitmap = Image.FromFile(MyString)
+                            ' Every image is re-encoded as JPEG through the temp file, so the list
+                            ' holds only JPEG bytes.
+                            MyBmp.Save(IO.Path.GetTempPath & "\Mrper\mrp.temp", Imaging.ImageFormat.Jpeg)
+                        End Using
                         AppJpg(File.ReadAllBytes(IO.Path.GetTempPath & "\Mrper\mrp.temp"))
                     Case Else
                         If LCase(Microsoft.VisualBasic.Right(MyString, 4)) = ".skp" Then
@@ -272,15 +273,16 @@ Public Class Edit_Skp
     End Sub
     Private Sub Skp导入图片_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Skp导入图片.Click
         OpenFileDlg.FileName = ""
-        OpenFileDlg.Filter = "支持的图片格式(*.bmp;*.dib;*.jpg;*.jpeg;*.gif;*.jfif;*.png;*.ico;*.skp)|*.bmp;*.dib;*.jpg;*.jpeg;*.gif;*.png;*.ico;*.skp" & _
+        OpenFileDlg.Filter = "支持的图片格式(*.bmp;*.dib;*.jpg;*.jpeg;*.gif;*.jfif;*.png;*.ico;*.skp)|*.bmp;*.dib;*.jpg;*.jpeg;*.gif;*.jfif;*.png;*.ico;*.skp" & _
             "|JPG图片(*.jpg;*.jpeg;*.jfif)|*.jpg;*.jpeg;*.jfif|BMP位图(*.bmp;*.dib)|*.bmp;*.dib|GIF图片(*.gif)|*.gif|PNG图片(*.png)|*.png|ICO图标(*.ico)|*.ico|图酷文件(*.skp)|*.skp"
         If OpenFileDlg.ShowDialog = Windows.Forms.DialogResult.OK Then
             For Each OpenFiles As String In OpenFileDlg.FileNames
                 ' Each file is tried as an image first. Only a failure on a .skp file falls back
                 ' to unpacking it as an album.
                 Try
-                    Dim MyBmp As Bitmap = Image.FromFile(OpenFiles)
-                    MyBmp.Save(IO.Path.GetTempPath & "\Mrper\mrp.temp", Imaging.ImageFormat.Jpeg)
+                    Using MyBmp As Bitmap = Image.FromFile(OpenFiles)
+                        MyBmp.Save(IO.Path.GetTempPath & "\Mrper\mrp.temp", Imaging.ImageFormat.Jpeg)
+                    End Using
                     AppJpg(File.ReadAllBytes(IO.Path.GetTempPath & "\Mrper\mrp.temp"))
                 Catch ex As Exception
                     If LCase(Path.GetExtension(OpenFiles)) = ".skp" Then
