@@ -30,6 +30,7 @@ Partial Public Class Main
 
             LvItem.SubItems.Add(Bm.Width)
             LvItem.SubItems.Add(Bm.Height)
+            Bm.Dispose()
         Catch ex As Exception
             LvItem.SubItems.Add("×")
             LvItem.SubItems.Add(FiFO.Length \ 1024 & "KB")
@@ -347,7 +348,7 @@ Partial Public Class Main
             Case "Skp" : LV1 = LvSkp
                 OpenFileDlg.Filter = "skp图片文件(*.skp)|*.skp"
             Case "Bmp" : LV1 = LvBmp
-                OpenFileDlg.Filter = "支持的图片格式(*.bmp;*.dib;*.jpg;*.jpeg;*.gif;*.jfif;*.png;*.ico;*.bin)|*.bmp;*.dib;*.jpg;*.jpeg;*.gif;*.png;*.ico;*.bin" &
+                OpenFileDlg.Filter = "支持的图片格式(*.bmp;*.dib;*.jpg;*.jpeg;*.gif;*.jfif;*.png;*.ico;*.bin)|*.bmp;*.dib;*.jpg;*.jpeg;*.gif;*.jfif;*.png;*.ico;*.bin" &
                     "|BMP位图(*.bmp;*.dib)|*.bmp;*.dib" &
                     "|JPG图片(*.jpg;*.jpeg;*.jfif)|*.jpg;*.jpeg;*.jfif" &
                     "|GIF图片(*.gif)|*.gif" &
@@ -401,7 +402,7 @@ Partial Public Class Main
                     txtLj.Items.Add(i)
                     txtLj.Text = i
                     tsFind_Click(Nothing, Nothing)
-                ElseIf File.Exists(i) AndAlso Microsoft.VisualBasic.Right(i, 4) = M_c Then
+                ElseIf File.Exists(i) AndAlso LCase(Microsoft.VisualBasic.Right(i, 4)) = M_c Then
                     Dim filepath As String = i
                     Dim filetitle As String = Path.GetFileName(i)
                     Select Case M_c
