@@ -369,6 +369,7 @@ Public Class BmpTests
         Assert.Equal("5x1/5x1", Shown())
         Sel(3)
         Assert.NotEmpty(Gui.Said)
+        Drop(Raw("e.bin", 1))
         Drop(Raw("n.bin", 4), Pic("a.png", 1, 1, Color.Blue))
         Assert.Equal(4, Gui.Run(Function() m.LvBmp.Items.Count))
         Add(Pic("c.bmp", 2, 2, Color.Blue, Imaging.ImageFormat.Bmp))

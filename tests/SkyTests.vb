@@ -160,6 +160,15 @@ Public Class SkyTests
         Gui.Do(Sub() main.Sky全部导出.PerformClick())
         Assert.Equal("Ch1" & vbCrLf & "line1" & vbCrLf & "line2" & vbCrLf & "Ch2" & vbCrLf & "two" & vbCrLf, File.ReadAllText(Path.Combine(dir, "a.txt")))
         Assert.Equal({"导出完成，是否浏览导出文件？", "导出完成，是否浏览导出文件？"}, Gui.Said)
+        ' A book whose extension is upper case is exported beside it, not over it.
+        Dim upper = Put(dir, "C.SKY", Sky({0, 0, 0, 11}, "BookC", "AuthC", "IntroC", "C1", "c one"))
+        Dim before = File.ReadAllBytes(upper)
+        Gui.Raise(main.LvSky, "OnDragDrop", Gui.FileDrop(upper))
+        SelectOnly(main.LvSky, 0)
+        Gui.Answer(DialogResult.No)
+        Gui.Do(Sub() main.Sky全本导出.PerformClick())
+        Assert.Equal("C1" & vbCrLf & "c one" & vbCrLf, File.ReadAllText(Path.Combine(dir, "C.txt")))
+        Assert.Equal(before, File.ReadAllBytes(upper))
     End Sub
 
     <Fact>

@@ -134,11 +134,11 @@ Partial Public Class Main
                 ' Each entry becomes two lines: column 1 first, then column 2.
                 tmp = tmp & Edit_Sky.LvSky.Items(j).SubItems(1).Text & vbNewLine & Edit_Sky.LvSky.Items(j).SubItems(2).Text & vbNewLine
             Next
-            IO.File.WriteAllText(Replace(LvSky.SelectedItems(0).Tag, ".sky", ".txt"), tmp, System.Text.Encoding.Default)
+            IO.File.WriteAllText(Replace(LvSky.SelectedItems(0).Tag, ".sky", ".txt", 1, -1, CompareMethod.Text), tmp, System.Text.Encoding.Default)
             LvSky.SelectedItems(0).Selected = False
         Next
         If MsgBox("导出完成，是否浏览导出文件？", MsgBoxStyle.YesNo, "提示") = MsgBoxResult.Yes Then
-            Shell("Explorer /select,""" & Replace(tmppatch, ".sky", ".txt") & """", AppWinStyle.NormalFocus)
+            Shell("Explorer /select,""" & Replace(tmppatch, ".sky", ".txt", 1, -1, CompareMethod.Text) & """", AppWinStyle.NormalFocus)
         End If
 
     End Sub
@@ -154,10 +154,10 @@ Partial Public Class Main
             For j = 0 To Edit_Sky.LvSky.Items.Count - 1
                 tmp = tmp & Edit_Sky.LvSky.Items(j).SubItems(1).Text & vbNewLine & Edit_Sky.LvSky.Items(j).SubItems(2).Text & vbNewLine
             Next
-            IO.File.WriteAllText(Replace(LvSky.Items(i).Tag, ".sky", ".txt"), tmp, System.Text.Encoding.Default)
+            IO.File.WriteAllText(Replace(LvSky.Items(i).Tag, ".sky", ".txt", 1, -1, CompareMethod.Text), tmp, System.Text.Encoding.Default)
         Next
         If MsgBox("导出完成，是否浏览导出文件？", MsgBoxStyle.YesNo, "提示") = MsgBoxResult.Yes Then
-            Shell("Explorer /select,""" & Replace(LvSky.Items(0).Tag, ".sky", ".txt") & """", AppWinStyle.NormalFocus)
+            Shell("Explorer /select,""" & Replace(LvSky.Items(0).Tag, ".sky", ".txt", 1, -1, CompareMethod.Text) & """", AppWinStyle.NormalFocus)
         End If
 
     End Sub
@@ -313,8 +313,9 @@ Partial Public Class Main
                     Case ".bin"
                         Dim bb(1) As Byte
                         Using sw As New FileStream(pName, FileMode.Open, FileAccess.Read)
-                            ' A file shorter than two bytes makes ReadByte return -1, which CByte
-                            ' rejects with an overflow.
+                            ' A file shorter than two bytes cannot hold "GJ", so it ends the drop
+                            ' like any other .bin without it.
+                            If sw.Length < 2 Then Exit Sub
                             bb(0) = CByte(sw.ReadByte)
                             bb(1) = CByte(sw.ReadByte)
                         End Using
