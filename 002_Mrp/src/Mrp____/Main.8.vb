@@ -40,7 +40,7 @@ Partial Public Class Main
                     LvTmpCount = (LvWordTmp.Items.Count + 1) * 2
                     WordNum = BitConverter.GetBytes(LvTmpCount)
                 End If
-                Stop '测试输出保存文件字节情况
+                If System.Diagnostics.Debugger.IsAttached Then Stop '测试输出保存文件字节情况
                 fs.Write(WordNum, 0, 2)
                 ' Each word adds its byte count plus 2 for its length prefix. Words of 4 and 6
                 ' bytes give 4 + 6 + 8 = 18.
@@ -381,11 +381,12 @@ Partial Public Class Main
         For i = 0 To LvBmp.SelectedItems.Count - 1
             Try
                 Dim pp As String = LvBmp.SelectedItems(i).SubItems.Item(4).Text
-                Dim bb As Bitmap = Image.FromFile(pp)
-                pp = Path & "\" & System.IO.Path.GetFileNameWithoutExtension(pp) & ".sky"
-                ' The PNG is saved to the target path first, then read back and overwritten with
-                ' the header in front.
-                bb.Save(pp, Imaging.ImageFormat.Png)
+                Using bb As Bitmap = Image.FromFile(pp)
+                    pp = Path & "\" & System.IO.Path.GetFileNameWithoutExtension(pp) & ".sky"
+                    ' The PNG is saved to the target path first, then read back and overwritten with
+                    ' the header in front.
+                    bb.Save(pp, Imaging.ImageFormat.Png)
+                End Using
                 Dim bytes As Byte() = File.ReadAllBytes(pp)
                 Dim h1 As Byte() = BitConverter.GetBytes(bytes.Length)
                 Using fs As New FileStream(pp, FileMode.Create)
@@ -453,6 +454,7 @@ Partial Public Class Main
                     Dim g As Graphics = Graphics.FromImage(b)
                     g.DrawImage(bm, Rec)
                     g.Dispose()
+                    bm.Dispose()
                     bm = b
                 Else
                     ' Short holds at most 32767, so larger original sizes throw on assignment.
@@ -483,6 +485,7 @@ Partial Public Class Main
                         Next
                     End If
                 End Using
+                bm.Dispose()
                 bm = Nothing  '转存图片完毕，消耗大量内存，Using未能自动释放，在此处释放(有可能GC也监测不到)
             Else
                 count = count + 1
