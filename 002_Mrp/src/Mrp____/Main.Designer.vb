@@ -1036,7 +1036,7 @@ Partial Class Main
         'cmsSkp
         '
         Me.cmsSkp.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Skp添加文件, Me.Skp新建, Me.SkpTs1, Me.Skp清除选中, Me.Skp清空列表, Me.SkpTs2, Me.Skp文件命名, Me.Skp文件操作, Me.SkpTs3, Me.Skp编辑信息, Me.Skp提取合成, Me.SkpTs4, Me.Skp全部释放图片, Me.Skp打开文件目录, Me.SkpTs5, Me.Skp设置, Me.Skp关于, Me.Skp全选})
-        Me.cmsSkp.Name = "cmsSky"
+        Me.cmsSkp.Name = "cmsSkp"
         Me.cmsSkp.RenderMode = System.Windows.Forms.ToolStripRenderMode.Professional
         Me.cmsSkp.Size = New System.Drawing.Size(174, 320)
         '
