@@ -108,14 +108,14 @@ Partial Public Class Main
     ''' MF_CHECKED or MF_UNCHECKED with MF_BYCOMMAND or MF_BYPOSITION, and by-command is the
     ''' default. Without an access modifier this Declare is Public, and so is InsertMenu below.
     ''' </summary>
-    Declare Function CheckMenuItem Lib "user32.dll " (ByVal hMenu As Long, ByVal wIDCheckItem As Long, ByVal wCheck As Long) As Long
+    Declare Function CheckMenuItem Lib "user32.dll " (ByVal hMenu As Integer, ByVal wIDCheckItem As Integer, ByVal wCheck As Integer) As Integer
     ''' <summary>
     ''' nPosition is read as a command id or as a zero-based index, depending on whether wFlags
     ''' carries MF_BYPOSITION, and the new item goes before that entry. With MF_BYPOSITION and a
     ''' position of -1, the item goes at the end, where AppendMenu would put it. lpNewItem goes
     ''' through the same ANSI conversion as in AppendMenu.
     ''' </summary>
-    Declare Function InsertMenu Lib "user32" Alias "InsertMenuA" (ByVal hMenu As Long, ByVal nPosition As Long, ByVal wFlags As Long, ByVal wIDNewItem As Long, ByVal lpNewItem As String) As Long
+    Declare Function InsertMenu Lib "user32" Alias "InsertMenuA" (ByVal hMenu As Integer, ByVal nPosition As Integer, ByVal wFlags As Integer, ByVal wIDNewItem As Integer, ByVal lpNewItem As String) As Integer
 
 #End Region
 
