@@ -313,23 +313,26 @@ Module Module1
             Dim MyReader As New IO.StreamReader(MyFileStream)
             Dim Num As Integer = 1
             Dim Reserve As Boolean = False
-            While MyReader.Peek > 0
-                ' Index 0 stays empty; lines are kept from index 1.
-                ReDim Preserve ReadText(Num)
-                ReadText(Num) = MyReader.ReadLine
-                Dim FlagTemp() As String = Split(ReadText(Num), "=")
-                ' A line whose key is not a number throws, and the catch below shows the error
-                ' before the file is rewritten.
-                If CInt(FlagTemp(LBound(FlagTemp))) = SourceBytes.Length Then
-                    Reserve = True
-                    If MessageBox.Show("已经存在相应记录，是否覆盖？", "宽度库提示", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
-                        ReadText(Num) = SourceBytes.Length & "=" & NumWidth
+            Try
+                While MyReader.Peek > 0
+                    ' Index 0 stays empty; lines are kept from index 1.
+                    ReDim Preserve ReadText(Num)
+                    ReadText(Num) = MyReader.ReadLine
+                    Dim FlagTemp() As String = Split(ReadText(Num), "=")
+                    ' A line whose key is not a number throws, and the catch below shows the error
+                    ' before the file is rewritten.
+                    If CInt(FlagTemp(LBound(FlagTemp))) = SourceBytes.Length Then
+                        Reserve = True
+                        If MessageBox.Show("已经存在相应记录，是否覆盖？", "宽度库提示", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
+                            ReadText(Num) = SourceBytes.Length & "=" & NumWidth
+                        End If
                     End If
-                End If
-                Num += 1
-            End While
-            MyReader.Close()
-            MyFileStream.Close()
+                    Num += 1
+                End While
+            Finally
+                MyReader.Close()
+                MyFileStream.Close()
+            End Try
             ' Rewrites the whole file from the lines read; a declined overwrite keeps the old
             ' line.
             Dim MyWriter As New IO.StreamWriter(Application.StartupPath & "\Mrper\Mrper.rs")
@@ -372,7 +375,7 @@ Module Module1
         ' Looks for the first width at or above the rounded square root that divides maxLen
         ' exactly, e.g. 1200 starts at 35 and returns 40 (40 x 30); a prime returns maxLen itself.
         Dim width As Integer = Math.Sqrt(maxLen)
-        Dim height As Integer = width
+        Dim height As Integer = If(width = 0, 0, maxLen \ width)
         While width * height <> maxLen AndAlso width < maxLen
             width += 1
             height = maxLen \ width
@@ -400,6 +403,7 @@ Module Module1
         object1.DrawImage(SourcePic, sizea)
         g.DrawImage(objbitmap, sizea)
         object1.Dispose()
+        g.Dispose()
         PicBox.Image = objbitmap
     End Sub
 
@@ -418,7 +422,6 @@ Module Module1
                 mciSendStringA(m2, m1, 0, 0)
                 m2 = "play music" : m1 = ""
                 PlayMidiFile = (mciSendStringA(m2, m1, 0, 0) = 0)
-                PlayMidiFile = True
             Catch ex As Exception
                 PlayMidiFile = False
             End Try
