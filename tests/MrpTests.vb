@@ -219,6 +219,21 @@ Public Class MrpTests
                                        End Sub))
         Click(M.Mrp编辑信息)
         Assert.Equal(before, File.ReadAllBytes(files(1)))
+        ' An ID that is not a number is refused before anything is written.
+        Gui.Answer(New Action(Of Form)(Sub(f)
+                                           Dim d = CType(f, Mrp编辑助手.MsgMrp)
+                                           d.txtXs.Text = "Half" : d.txtBh.Text = "x"
+                                           d.BeginInvoke(New Action(Sub()
+                                                                        Try
+                                                                            d.btOK.PerformClick()
+                                                                        Finally
+                                                                            d.btCancel.PerformClick()
+                                                                        End Try
+                                                                    End Sub))
+                                       End Sub))
+        Click(M.Mrp编辑信息)
+        Assert.Equal(before, File.ReadAllBytes(files(1)))
+        Assert.Equal("编号或版本无效", Gui.Said.Last())
     End Sub
 
     <Fact>

@@ -29,6 +29,15 @@ Public Class MsgMrp
     End Sub
 
     Private Sub btOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btOK.Click
+        Dim Bh As UInteger
+        Dim Bb As UInteger
+        Try
+            Bh = CUInt(txtBh.Text)
+            Bb = CUInt(txtBb.Text)
+        Catch ex As Exception
+            MsgBox("编号或版本无效")
+            Exit Sub
+        End Try
         ' OpenWrite does not truncate, so only these header ranges change.
         Using mrp文件 As System.IO.FileStream = System.IO.File.OpenWrite(Main.LvMrp.SelectedItems(0).Tag)
             Dim Tmp As Byte() 'buffer
@@ -53,13 +62,12 @@ Public Class MsgMrp
 
             '修改编号、版本...................................................
             mrp文件.Position = 68
-            ' CUInt throws on empty or non-numeric text, after the name fields are already
-            ' written.
-            Tmp = BitConverter.GetBytes(CUInt(txtBh.Text))
+            ' ID and version were converted before the file was opened.
+            Tmp = BitConverter.GetBytes(Bh)
             mrp文件.Write(Tmp, 0, 4)
             Main.LvMrp.SelectedItems(0).SubItems(3).Text = txtBh.Text
 
-            Tmp = BitConverter.GetBytes(CUInt(txtBb.Text))
+            Tmp = BitConverter.GetBytes(Bb)
             mrp文件.Write(Tmp, 0, 4)
             Main.LvMrp.SelectedItems(0).SubItems(4).Text = txtBb.Text
 
@@ -94,13 +102,13 @@ Public Class MsgMrp
             Main.LvMrp.SelectedItems(0).SubItems(8).Text = System.Text.Encoding.Default.GetChars(Tmp, 0, 63)
 
             '修改编号、版本...................................................
-            Tmp = BitConverter.GetBytes(CUInt(txtBh.Text))
+            Tmp = BitConverter.GetBytes(Bh)
             ' A second copy of ID and version goes at 192 and 196 with reversed byte order, so
             ' big-endian on a little-endian host.
             Array.Reverse(Tmp)
             mrp文件.Write(Tmp, 0, 4)
 
-            Tmp = BitConverter.GetBytes(CUInt(txtBb.Text))
+            Tmp = BitConverter.GetBytes(Bb)
             Array.Reverse(Tmp)
             mrp文件.Write(Tmp, 0, 4)
         End Using
