@@ -24,7 +24,9 @@ Public Class WH_Change
     End Sub
 
     Private Sub WH_Change_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        MyWHPic = Image.FromFile(Main.LvBmp.SelectedItems(0).SubItems(4).Text)  '获取PIC
+        Using srcPic As Image = Image.FromFile(Main.LvBmp.SelectedItems(0).SubItems(4).Text)  '获取PIC
+            MyWHPic = New Bitmap(srcPic)
+        End Using
         W = MyWHPic.Width
         H = MyWHPic.Height
         Me.txtWidth.Text = W
@@ -113,7 +115,6 @@ Public Class WH_Change
             ' cmbSpecial accepts typed text, so this can be -1. Case Else then leaves the preview
             ' as it was.
             Dim myI As Int32 = cmbSpecial.SelectedIndex
-            Dim myG As Graphics = pctWH.CreateGraphics
             Dim resizedPic As Bitmap = MyWHPic.GetThumbnailImage(W, H, Nothing, IntPtr.Zero)
             Dim resizedCopy As Bitmap = _
             resizedPic.Clone(New RectangleF(0, 0, W, H), Imaging.PixelFormat.DontCare)
@@ -236,7 +237,9 @@ Public Class WH_Change
                 Case Else
                     Exit Sub
             End Select
-            myG.DrawImage(resizedCopy, New Rectangle(0, 0, W, H))
+            Using myG As Graphics = pctWH.CreateGraphics
+                myG.DrawImage(resizedCopy, New Rectangle(0, 0, W, H))
+            End Using
             pctWH.Image = resizedCopy
             ' The preview now matches W and H, so btnOK saves it without re-rendering.
             IsChange = False
