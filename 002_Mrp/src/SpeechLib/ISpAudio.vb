@@ -47,6 +47,8 @@ Public Interface ISpAudio
     Sub GetBufferInfo(<System.Runtime.InteropServices.Out()> ByRef pBuffInfo As SPAUDIOBUFFERINFO)
     <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall), System.Runtime.InteropServices.ComVisible(True)> _
     Sub GetDefaultFormat(<System.Runtime.InteropServices.Out()> ByRef pFormatId As System.Guid, <System.Runtime.InteropServices.Out()> ByVal ppCoMemWaveFormatEx As System.IntPtr)
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall), System.Runtime.InteropServices.PreserveSig(), System.Runtime.InteropServices.ComVisible(True)> _
+    Function EventHandle() As System.IntPtr
     <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall), System.Runtime.InteropServices.ComVisible(True)> _
     Sub GetVolumeLevel(<System.Runtime.InteropServices.Out()> ByRef pLevel As UInteger)
     <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall), System.Runtime.InteropServices.ComVisible(True)> _

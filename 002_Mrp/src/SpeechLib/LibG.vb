@@ -148,8 +148,7 @@ Public Interface ISpObjectToken
 End Interface
 ''' <summary>
 ''' Everything before GetDeviceId restates the inherited stream and ISpAudio slots in order,
-''' including EventHandle even though it lacks Shadows. The device, handle and line members must
-''' stay last.
+''' EventHandle included. The device, handle and line members must stay last.
 ''' </summary>
 <ComImport(), InterfaceType(CType(1, Short)), Guid("15806F6E-1D70-4B48-98E6-3B1A007509AB"), TypeLibType(CType(512, Short)), ComVisible(True)> _
 Public Interface ISpMMSysAudio
@@ -203,7 +202,7 @@ Public Interface ISpMMSysAudio
 	<MethodImpl(MethodImplOptions.InternalCall), ComVisible(True)> _
 	Shadows Sub GetDefaultFormat(<Out()> ByRef pFormatId As System.Guid, <Out()> ByVal ppCoMemWaveFormatEx As IntPtr)
 	<MethodImpl(MethodImplOptions.PreserveSig Or MethodImplOptions.InternalCall), ComVisible(True)> _
-	Function EventHandle() As IntPtr
+	Shadows Function EventHandle() As IntPtr
 	<MethodImpl(MethodImplOptions.InternalCall), ComVisible(True)> _
 	Shadows Sub GetVolumeLevel(<Out()> ByRef pLevel As UInteger)
 	<MethodImpl(MethodImplOptions.InternalCall), ComVisible(True)> _
