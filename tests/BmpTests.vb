@@ -1,4 +1,4 @@
-''' <summary>G-bmp: the BMP tab (picture list, preview, RGB565, ICO, bin, formats, resizing, theme PNG).</summary>
+''' <summary>The BMP tab (picture list, preview, RGB565, ICO, bin, formats, resizing, theme PNG).</summary>
 Public Class BmpTests
     Private ReadOnly d As String = AppStart.NewFolder()
     Private ReadOnly st As Mrp编辑助手.Setting = Gui.DefaultForm(Of Mrp编辑助手.Setting)()
@@ -99,7 +99,7 @@ Public Class BmpTests
     End Function
 
     <Fact>
-    Public Sub Job1_AddDropRemoveDeleteClearAndFolders()
+    Public Sub AddDropRemoveDeleteClearAndFolders()
         Dim a = Pic("a.png", 4, 2, Color.Blue), r = Raw("r.bmp", 40), b = Pic("b.bmp", 3, 3, Color.Blue, Imaging.ImageFormat.Bmp)
         File.WriteAllText(Path.Combine(d, "x.txt"), "x")
         Add(a, r)
@@ -128,7 +128,7 @@ Public Class BmpTests
     End Sub
 
     <Fact>
-    Public Sub Job2_PreviewZoomRawWidthByteOrderLibraryAndSave()
+    Public Sub PreviewZoomRawWidthByteOrderLibraryAndSave()
         Dim rs = Path.Combine(AppStart.Home, "Mrper", "Mrper.rs")
         Try
             Add(Pic("a.png", 6, 4, Color.Blue), Raw("r.bmp", 400), Raw("s.dat", 444), Raw("t.dat", 444))
@@ -179,7 +179,7 @@ Public Class BmpTests
     End Sub
 
     <Fact>
-    Public Sub Job3_ProcessSelectedAllAndToMrpWindow()
+    Public Sub ProcessSelectedAllAndToMrpWindow()
         Add(Pic("a.png", 2, 1, Color.Blue), Pic("b.bmp", 1, 1, Color.Blue, Imaging.ImageFormat.Bmp), Raw("r.dat", 8))
         Sel(0, 1, 2)
         Gui.Answer(DialogResult.No)
@@ -207,7 +207,7 @@ Public Class BmpTests
     End Sub
 
     <Fact>
-    Public Sub Job4_TtyyAndBubbleV5Icons()
+    Public Sub TtyyAndBubbleV5Icons()
         Add(Pic("a.png", 4, 2, Color.Blue), Raw("r.dat", 8))
         Sel(0, 1)
         Gui.Answer(DialogResult.No)
@@ -239,7 +239,7 @@ Public Class BmpTests
     End Sub
 
     <Fact>
-    Public Sub Job5_BinFromPalettedAndGreyPictures()
+    Public Sub BinFromPalettedAndGreyPictures()
         Dim pal = {Color.FromArgb(255, 0, 0), Color.FromArgb(0, 255, 0), Color.FromArgb(0, 0, 255), Color.FromArgb(255, 255, 255)}
         Add(PalBmp("p4.bmp", 4, pal, False, {0, 1, 2, 0, 1, 2, 0, 1, 2}, {2, 2, 1, 1, 0, 0, 2, 1, 0}),
             PalBmp("p1.bmp", 1, {Color.Black, Color.White}, True, {1, 0, 1, 1, 0, 0, 1, 0, 1, 1}, {0, 1, 0, 0, 1, 1, 0, 1, 0, 1}),
@@ -285,7 +285,7 @@ Public Class BmpTests
     End Sub
 
     <Fact>
-    Public Sub Job6_ConvertFormatsAndAnimatedGif()
+    Public Sub ConvertFormatsAndAnimatedGif()
         Add(Pic("a.png", 4, 2, Color.Blue), Pic("b.bmp", 4, 2, Color.Lime, Imaging.ImageFormat.Bmp))
         Sel(0, 1)
         Lnk("a.jpg", "b.jpg", "a.bmp", "b.bmp", "a.png", "b.png", "a.gif", "b.gif")
@@ -312,7 +312,7 @@ Public Class BmpTests
     End Sub
 
     <Fact>
-    Public Sub Job7_ThemePngLargeIconAndResize()
+    Public Sub ThemePngLargeIconAndResize()
         Add(Pic("a.png", 4, 2, Color.Blue), Pic("b.bmp", 3, 3, Color.Lime, Imaging.ImageFormat.Bmp))
         Sel(0, 1)
         Lnk("a.sky", "b.sky", "a.bmp", "a.jpg", "a.png", "a.gif", "b.bmp", "b.jpg", "b.png", "b.gif")

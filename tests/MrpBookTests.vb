@@ -1,4 +1,4 @@
-''' <summary>D-mrpbook: the MRP e-book guide window (MRPBook) opened from Edit_Mrp's 图书引导.</summary>
+''' <summary>The MRP e-book guide window (MRPBook) opened from Edit_Mrp's 图书引导.</summary>
 Public Class MrpBookTests
     Private Shared Function Edit() As Mrp编辑助手.Edit_Mrp
         Return Gui.DefaultForm(Of Mrp编辑助手.Edit_Mrp)()

@@ -1,4 +1,4 @@
-''' <summary>C-mrp: the MRP tab of Main, the package editor Edit_Mrp, MsgMrp and HexEditor.</summary>
+''' <summary>The MRP tab of Main, the package editor Edit_Mrp, MsgMrp and HexEditor.</summary>
 Public Class MrpTests
     Implements IDisposable
     Private Shared ReadOnly A As Text.Encoding = Text.Encoding.ASCII
@@ -129,7 +129,7 @@ Public Class MrpTests
     End Function
 
     <Fact>
-    Public Sub Job01_ListsMrpFilesWithTheirHeaderFields()
+    Public Sub ListsMrpFilesWithTheirHeaderFields()
         AddToMain(Two())
         Assert.Equal(2, Gui.Run(Function() M.LvMrp.Items.Count))
         Assert.Equal({"one.mrp", "intA.mrp", "ShowA", "1234", "3", "Author", "About ShowA", "是", "2"}, {0, 1, 2, 3, 4, 5, 8, 9, 10}.Select(Function(c) Cell(0, c)).ToArray())
@@ -137,7 +137,7 @@ Public Class MrpTests
     End Sub
 
     <Fact>
-    Public Sub Job02_RenamesByDisplayInternalAndCustomNameAndDropsTheExtension()
+    Public Sub RenamesByDisplayInternalAndCustomNameAndDropsTheExtension()
         AddToMain(Two())
         SelectOnly(M.LvMrp, 0, 1)
         Click(M.Mrp显示名)
@@ -156,7 +156,7 @@ Public Class MrpTests
     End Sub
 
     <Fact>
-    Public Sub Job03_MovesCopiesDeletesFilesAndTheGeneratedFolders()
+    Public Sub MovesCopiesDeletesFilesAndTheGeneratedFolders()
         AddToMain(Two())
         Dim copyTo = Directory.CreateDirectory(Path.Combine(Dir, "copy")).FullName, moveTo = Directory.CreateDirectory(Path.Combine(Dir, "move")).FullName
         SelectOnly(M.LvMrp, 0, 1)
@@ -174,7 +174,7 @@ Public Class MrpTests
     End Sub
 
     <Fact>
-    Public Sub Job04_WritesDisplayNameFromFileNameChangesAppIdAndTogglesVisibility()
+    Public Sub WritesDisplayNameFromFileNameChangesAppIdAndTogglesVisibility()
         Dim files = Two()
         AddToMain(files)
         SelectOnly(M.LvMrp, 0, 1)
@@ -194,7 +194,7 @@ Public Class MrpTests
     End Sub
 
     <Fact>
-    Public Sub Job05_MsgMrpEditsTheHeaderOnDiskRestoresAndCancels()
+    Public Sub MsgMrpEditsTheHeaderOnDiskRestoresAndCancels()
         Dim files = Two()
         AddToMain(files)
         SelectOnly(M.LvMrp, 0)
@@ -237,7 +237,7 @@ Public Class MrpTests
     End Sub
 
     <Fact>
-    Public Sub Job06_OpensTheFilesFolder()
+    Public Sub OpensTheFilesFolder()
         Dim log = Path.Combine(Dir, "explorer.log"), pathVar = Environment.GetEnvironmentVariable("PATH")
         ' Main calls "Explorer" (capital E): the explorer stand-in is linked under that name until stubs/bin-standins has it.
         Process.Start("ln", "-s " & pathVar.Split(":"c).Select(Function(d) Path.Combine(d, "explorer")).First(AddressOf File.Exists) & " " & Path.Combine(Dir, "Explorer")).WaitForExit()
@@ -257,7 +257,7 @@ Public Class MrpTests
     End Sub
 
     <Fact>
-    Public Sub Job07_OpensAnMrpByMenuOrDoubleClickAndListsItsEntries()
+    Public Sub OpensAnMrpByMenuOrDoubleClickAndListsItsEntries()
         Dim files = Two()
         Dim e = Open(files(0))
         Assert.True(Gui.Run(Function() e.Visible))
@@ -273,7 +273,7 @@ Public Class MrpTests
     End Sub
 
     <Fact>
-    Public Sub Job08_NewMrpFromTheTemplateAndNewEBookWithItsThreeEntries()
+    Public Sub NewMrpFromTheTemplateAndNewEBookWithItsThreeEntries()
         File.Delete(Path.Combine(AppStart.Home, "Mrper", "MrpHead.hd"))
         Click(M.Mrp新建)
         Dim e = Ed()
@@ -288,7 +288,7 @@ Public Class MrpTests
     End Sub
 
     <Fact>
-    Public Sub Job09_PreviewsTextPictureAndRawImageKeepsWidthsAndSavesTheImage()
+    Public Sub PreviewsTextPictureAndRawImageKeepsWidthsAndSavesTheImage()
         Dim rs = Path.Combine(AppStart.Home, "Mrper", "Mrper.rs")
         Dim drop = Sub() If File.Exists(rs) Then File.WriteAllLines(rs, File.ReadAllLines(rs).Where(Function(l) Not l.StartsWith("2468=")).ToArray())
         drop()
@@ -326,7 +326,7 @@ Public Class MrpTests
     End Sub
 
     <Fact>
-    Public Sub Job10_EditsAnEntrysTextAndSavesItBack()
+    Public Sub EditsAnEntrysTextAndSavesItBack()
         Dim e = Open(Two()(0))
         SelectOnly(e.LvMrp, 0)
         Gui.Do(Sub() e.Ansi编码.PerformClick())
@@ -342,7 +342,7 @@ Public Class MrpTests
     End Sub
 
     <Fact>
-    Public Sub Job11_ExtractsSelectedOrAllEntriesDecompressedAndRaw()
+    Public Sub ExtractsSelectedOrAllEntriesDecompressedAndRaw()
         Dim e = Open(Two()(0))
         Dim out = Path.Combine(Dir, "out"), all = Path.Combine(Dir, "all"), raw = Path.Combine(Dir, "raw")
         Gui.Do(Sub() e.txtLj.Text = out)
@@ -361,7 +361,7 @@ Public Class MrpTests
     End Sub
 
     <Fact>
-    Public Sub Job12_ExtractsAndOpensInTheConfiguredHexEditorOrMiniHex()
+    Public Sub ExtractsAndOpensInTheConfiguredHexEditorOrMiniHex()
         Dim e = Open(Two()(0))
         Dim log = Path.Combine(Dir, "hex.log"), tool = Path.Combine(Dir, "hex.sh")
         File.WriteAllText(tool, "#!/bin/sh" & vbLf & "printf '%s\n' ""$1"" >> '" & log & "'" & vbLf)
@@ -380,7 +380,7 @@ Public Class MrpTests
     End Sub
 
     <Fact>
-    Public Sub Job13_ImportsByMenuAndDropThroughGzipMergingMrpAndConvertingBmp()
+    Public Sub ImportsByMenuAndDropThroughGzipMergingMrpAndConvertingBmp()
         Click(M.Mrp新建)
         Dim e = Ed(), txt = Path.Combine(Dir, "n.txt"), bmp = Path.Combine(Dir, "pic.bmp")
         File.WriteAllText(txt, "new entry")
@@ -407,7 +407,7 @@ Public Class MrpTests
     End Sub
 
     <Fact>
-    Public Sub Job14_RenamesMovesRemovesClearsSelectsAndSearchesEntries()
+    Public Sub RenamesMovesRemovesClearsSelectsAndSearchesEntries()
         Dim e = Open(MakeMrp("m.mrp", "m", "m", 1, "x1.txt", New Byte() {1}, "x2.txt", New Byte() {2}, "y3.txt", New Byte() {3}))
         SelectOnly(e.LvMrp, 0)
         Gui.Answer("z0.txt")
@@ -430,7 +430,7 @@ Public Class MrpTests
     End Sub
 
     <Fact>
-    Public Sub Job15_SuperFindReplaceReimportsEverySelectedRow()
+    Public Sub SuperFindReplaceReimportsEverySelectedRow()
         Dim e = Open(MakeMrp("f.mrp", "f", "f", 1, "a.txt", Gz(A.GetBytes("old a")), "b.txt", Gz(A.GetBytes("old b")), "c.txt", Gz(A.GetBytes("old c")), "d.txt", Gz(A.GetBytes("old d"))))
         Dim src = Directory.CreateDirectory(Path.Combine(Dir, "src")).FullName
         For Each n In {"a", "b", "c"} : File.WriteAllText(Path.Combine(src, n & ".txt"), "new " & n) : Next
@@ -442,7 +442,7 @@ Public Class MrpTests
     End Sub
 
     <Fact>
-    Public Sub Job16_PacksIntoAnMrpThatReopensAndPacksEachEntryAlone()
+    Public Sub PacksIntoAnMrpThatReopensAndPacksEachEntryAlone()
         Dim e = Open(Two()(0)), out = Path.Combine(Dir, "out")
         UI(Sub() e.txtLj.Text = out, Sub() e.txtXs.Text = "Packed")
         Gui.Answer(DialogResult.No) : Click(e.Mrp打包)
@@ -459,7 +459,7 @@ Public Class MrpTests
     End Sub
 
     <Fact>
-    Public Sub Job17_EditsHeaderFieldsAndKeepsThemAsTheTemplate()
+    Public Sub EditsHeaderFieldsAndKeepsThemAsTheTemplate()
         Dim hd = Path.Combine(AppStart.Home, "Mrper", "MrpHead.hd")
         Try
             Click(M.Mrp新建)
@@ -477,7 +477,7 @@ Public Class MrpTests
     End Sub
 
     <Fact>
-    Public Sub Job18_HexEditorViewsFindsEditsSavesAndSavesAs()
+    Public Sub HexEditorViewsFindsEditsSavesAndSavesAs()
         Dim e = Open(MakeMrp("h.mrp", "h", "h", 1, "h.bin", Gz(A.GetBytes("0123456789ABCDEFGHIJKLMNOPQRSTUVWXYZabcd")), "g.dat", New Byte() {9}))
         SelectOnly(e.LvMrp, 0)
         Click(e.Mrp进制编辑)

@@ -1,4 +1,4 @@
-''' <summary>F-skp: the SKP tab of Main, the Edit_Skp picture-package editor, MsgSkp and DoSkpJpg.</summary>
+''' <summary>The SKP tab of Main, the Edit_Skp picture-package editor, MsgSkp and DoSkpJpg.</summary>
 Public Class SkpTests
     Private Shared Function Jpg(ByVal c As Color, Optional ByVal w As Integer = 24, Optional ByVal h As Integer = 32, Optional ByVal fmt As Imaging.ImageFormat = Nothing) As Byte()
         Using b As New Bitmap(w, h), g = Graphics.FromImage(b), m As New MemoryStream
@@ -106,7 +106,7 @@ Public Class SkpTests
     End Function
 
     <Fact>
-    Public Sub Job1ListsSkpFilesWithSizeNameIntroAndCount()
+    Public Sub ListsSkpFilesWithSizeNameIntroAndCount()
         Dim m = Start(), d = AppStart.NewFolder()
         AddSkp(m, MakeSkp(Path.Combine(d, "a.skp"), "Alpha", "First pack", 2), MakeSkp(Path.Combine(d, "b.skp"), "Beta", "Second", 3))
         Assert.Equal(2, Gui.Run(Function() m.LvSkp.Items.Count))
@@ -117,7 +117,7 @@ Public Class SkpTests
     End Sub
 
     <Fact>
-    Public Sub Job2MsgSkpEditsNameAndIntroOnDiskRestoresAndCancels()
+    Public Sub MsgSkpEditsNameAndIntroOnDiskRestoresAndCancels()
         Dim m = Start(), d = AppStart.NewFolder()
         Dim f = MakeSkp(Path.Combine(d, "a.skp"), "Alpha", "First pack", 2)
         AddSkp(m, f)
@@ -143,7 +143,7 @@ Public Class SkpTests
     End Sub
 
     <Fact>
-    Public Sub Job3RenamesMovesCopiesDeletesAndOpensTheFolder()
+    Public Sub RenamesMovesCopiesDeletesAndOpensTheFolder()
         Dim m = Start(), d = AppStart.NewFolder(), d2 = AppStart.NewFolder(), d3 = AppStart.NewFolder(), log = Path.Combine(d, "log.txt")
         AddSkp(m, MakeSkp(Path.Combine(d, "a.skp"), "Alpha", "x", 1), MakeSkp(Path.Combine(d, "b.skp"), "Beta", "y", 1))
         SelectOnly(m.LvSkp, Idx(m.LvSkp, "a.skp"))
@@ -171,7 +171,7 @@ Public Class SkpTests
     End Sub
 
     <Fact>
-    Public Sub Job4ExtractsEveryPictureOfThePackages()
+    Public Sub ExtractsEveryPictureOfThePackages()
         Dim m = Start(), d = AppStart.NewFolder()
         AddSkp(m, MakeSkp(Path.Combine(d, "a.skp"), "Alpha", "x", 2), MakeSkp(Path.Combine(d, "b.skp"), "Beta", "y", 3))
         SelectOnly(m.LvSkp, 0)
@@ -183,7 +183,7 @@ Public Class SkpTests
     End Sub
 
     <Fact>
-    Public Sub Job5OpensAPackageAndListsItsPictures()
+    Public Sub OpensAPackageAndListsItsPictures()
         Dim m = Start(), d = AppStart.NewFolder()
         Dim e = Open(m, MakeSkp(Path.Combine(d, "a.skp"), "Alpha", "x", 2))
         Assert.True(Gui.Run(Function() e.Visible))
@@ -200,7 +200,7 @@ Public Class SkpTests
     End Sub
 
     <Fact>
-    Public Sub Job6And12NewPackageFromTheTemplateAndSavedHead()
+    Public Sub NewPackageFromTheTemplateAndSavedHead()
         Dim m = Start(), hd = Path.Combine(AppStart.Home, "Mrper", "SkpHead.hd")
         Dim kept = If(File.Exists(hd), File.ReadAllBytes(hd), Nothing)
         Try
@@ -224,7 +224,7 @@ Public Class SkpTests
     End Sub
 
     <Fact>
-    Public Sub Job7AddsPicturesByMenuAndDropAndImportsAPackage()
+    Public Sub AddsPicturesByMenuAndDropAndImportsAPackage()
         Dim m = Start(), d = AppStart.NewFolder(), p = MakeSkp(Path.Combine(d, "p.skp"), "P", "x", 2)
         Dim fmts = {Imaging.ImageFormat.Jpeg, Imaging.ImageFormat.Bmp, Imaging.ImageFormat.Png, Imaging.ImageFormat.Gif}
         Dim files = {"a.jpg", "b.bmp", "c.png", "d.gif"}.Select(Function(n) Path.Combine(d, n)).ToArray()
@@ -246,7 +246,7 @@ Public Class SkpTests
     End Sub
 
     <Fact>
-    Public Sub Job8PreviewsAutoPlaysAndEditsNoteAndDescription()
+    Public Sub PreviewsAutoPlaysAndEditsNoteAndDescription()
         Dim m = Start(), d = AppStart.NewFolder(), d2 = AppStart.NewFolder()
         Dim e = Open(m, MakeSkp(Path.Combine(d, "a.skp"), "Alpha", "x", 2)), t = Tags(e)
         Click(e.Skp自动播放)
@@ -272,7 +272,7 @@ Public Class SkpTests
     End Sub
 
     <Fact>
-    Public Sub Job9MovesRemovesAndClearsPictures()
+    Public Sub MovesRemovesAndClearsPictures()
         Dim m = Start(), d = AppStart.NewFolder()
         Dim e = Open(m, MakeSkp(Path.Combine(d, "a.skp"), "Alpha", "x", 3))
         Dim t = Tags(e)
@@ -287,7 +287,7 @@ Public Class SkpTests
     End Sub
 
     <Fact>
-    Public Sub Job10ExtractsSelectedOrAllPictures()
+    Public Sub ExtractsSelectedOrAllPictures()
         Dim m = Start(), d = AppStart.NewFolder(), d2 = AppStart.NewFolder(), log = Path.Combine(d, "log.txt")
         Dim e = Open(m, MakeSkp(Path.Combine(d, "a.skp"), "Alpha", "x", 2)), t = Tags(e)
         Gui.Do(Sub() e.txtLj.Text = d2)
@@ -305,7 +305,7 @@ Public Class SkpTests
     End Sub
 
     <Fact>
-    Public Sub Job11MakesAPackageThatReopensTheSame()
+    Public Sub MakesAPackageThatReopensTheSame()
         Dim m = Start(), d = AppStart.NewFolder(), d2 = AppStart.NewFolder()
         Dim e = Open(m, MakeSkp(Path.Combine(d, "a.skp"), "Alpha", "Intro", 2))
         Dim pics = Tags(e)
@@ -320,7 +320,7 @@ Public Class SkpTests
     End Sub
 
     <Fact>
-    Public Sub Job13DoSkpJpgMakesSizedJpegsForTheFolderAndEditSkp()
+    Public Sub DoSkpJpgMakesSizedJpegsForTheFolderAndEditSkp()
         Dim m = AppStart.StartMain(), d = AppStart.NewFolder(), d2 = AppStart.NewFolder(), r As New Random(7)
         Gui.Do(Sub() m.Tab.SelectedTab = m.TabBmp)
         Gui.Reset()

@@ -1,4 +1,4 @@
-''' <summary>E-sky: the SKY tab of Main, MsgSky, and the Edit_Sky e-book editor with speech.</summary>
+''' <summary>The SKY tab of Main, MsgSky, and the Edit_Sky e-book editor with speech.</summary>
 Public Class SkyTests
     Private Shared ReadOnly A As Text.Encoding = Text.Encoding.Default
     Private Shared ReadOnly U As Text.Encoding = Text.Encoding.BigEndianUnicode
@@ -96,7 +96,7 @@ Public Class SkyTests
     End Sub
 
     <Fact>
-    Public Sub Job01_ListsSkyFilesWithNumberNameAuthorIntro()
+    Public Sub ListsSkyFilesWithNumberNameAuthorIntro()
         Dim dir As String = Nothing
         Dim main = Books(dir)
         Gui.Do(Sub() main.tsFind.PerformClick())
@@ -114,7 +114,7 @@ Public Class SkyTests
     End Sub
 
     <Fact>
-    Public Sub Job02_EditInfoWritesBackRestoresAndCancels()
+    Public Sub EditInfoWritesBackRestoresAndCancels()
         Dim dir As String = Nothing
         Dim main = Books(dir)
         Dim before = File.ReadAllBytes(Path.Combine(dir, "a.sky"))
@@ -147,7 +147,7 @@ Public Class SkyTests
     End Sub
 
     <Fact>
-    Public Sub Job03_ExportsSelectedOrAllBooksToTxt()
+    Public Sub ExportsSelectedOrAllBooksToTxt()
         Dim dir As String = Nothing
         Dim main = Books(dir)
         SelectOnly(main.LvSky, 1)
@@ -172,7 +172,7 @@ Public Class SkyTests
     End Sub
 
     <Fact>
-    Public Sub Job04_RenamesByDisplayNameNumberCustomAndNameFromFile()
+    Public Sub RenamesByDisplayNameNumberCustomAndNameFromFile()
         Dim dir As String = Nothing
         Dim main = Books(dir)
         SelectOnly(main.LvSky, 0, 1)
@@ -201,7 +201,7 @@ Public Class SkyTests
     End Sub
 
     <Fact>
-    Public Sub Job05_MovesCopiesAndDeletesFiles()
+    Public Sub MovesCopiesAndDeletesFiles()
         Dim dir As String = Nothing
         Dim main = Books(dir)
         Dim other = AppStart.NewFolder(), third = AppStart.NewFolder()
@@ -224,7 +224,7 @@ Public Class SkyTests
     End Sub
 
     <Fact>
-    Public Sub Job06_OpensABookAndListsItsChapters()
+    Public Sub OpensABookAndListsItsChapters()
         Dim dir As String = Nothing
         Dim main = Books(dir)
         Dim ed = Open(main, 0)
@@ -242,7 +242,7 @@ Public Class SkyTests
     End Sub
 
     <Fact>
-    Public Sub Job07_NewBookStartsFromTheTemplate()
+    Public Sub NewBookStartsFromTheTemplate()
         Dim dir As String = Nothing
         Dim main = Books(dir)
         WithTemplate(Nothing, Sub()
@@ -268,7 +268,7 @@ Public Class SkyTests
     End Sub
 
     <Fact>
-    Public Sub Job08_AddsChaptersFromTxtAndImportsAnotherSky()
+    Public Sub AddsChaptersFromTxtAndImportsAnotherSky()
         Dim dir As String = Nothing
         Dim main = Books(dir)
         Dim ed = Open(main, 1)
@@ -290,7 +290,7 @@ Public Class SkyTests
     End Sub
 
     <Fact>
-    Public Sub Job09_EditsSavesUndoesAndGoesToTheNextChapter()
+    Public Sub EditsSavesUndoesAndGoesToTheNextChapter()
         Dim dir As String = Nothing
         Dim main = Books(dir)
         Dim ed = Open(main, 0)
@@ -316,7 +316,7 @@ Public Class SkyTests
     End Sub
 
     <Fact>
-    Public Sub Job10_MovesRenamesDeletesClearsAndSearchesChapters()
+    Public Sub MovesRenamesDeletesClearsAndSearchesChapters()
         Dim dir As String = Nothing
         Dim main = Books(dir)
         Dim ed = Open(main, 0)
@@ -353,7 +353,7 @@ Public Class SkyTests
     End Sub
 
     <Fact>
-    Public Sub Job11_MakesTheSkyAndItReopensTheSame()
+    Public Sub MakesTheSkyAndItReopensTheSame()
         Dim dir As String = Nothing
         Dim main = Books(dir)
         Dim ed = Open(main, 0)
@@ -409,7 +409,7 @@ Public Class SkyTests
     End Sub
 
     <Fact>
-    Public Sub Job12_ExportsSelectedOrAllChaptersToTxt()
+    Public Sub ExportsSelectedOrAllChaptersToTxt()
         Dim dir As String = Nothing
         Dim main = Books(dir)
         Dim ed = Open(main, 0)
@@ -424,7 +424,7 @@ Public Class SkyTests
     End Sub
 
     <Fact>
-    Public Sub Job13_SavesTheHeaderAsTheTemplate()
+    Public Sub SavesTheHeaderAsTheTemplate()
         Dim dir As String = Nothing
         Dim main = Books(dir)
         Dim ed = Open(main, 1)
@@ -450,7 +450,7 @@ Public Class SkyTests
     End Sub
 
     <Fact>
-    Public Sub Job14_ReadingModeNightModeFontAndAutoScroll()
+    Public Sub ReadingModeNightModeFontAndAutoScroll()
         Dim dir As String = Nothing
         Dim main = Books(dir)
         Dim ed = Open(main, 0)
@@ -501,7 +501,7 @@ Public Class SkyTests
     End Sub
 
     <Fact>
-    Public Sub Job15_ReadsAloudStopsAndSavesWav()
+    Public Sub ReadsAloudStopsAndSavesWav()
         Dim dir As String = Nothing
         Dim main = Books(dir)
         Dim ed = Open(main, 0)

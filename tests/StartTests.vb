@@ -1,4 +1,4 @@
-''' <summary>B-start: the program starts to its main window; toolbar, find files, settings, options saved and restored.</summary>
+''' <summary>The program starts to its main window; toolbar, find files, settings, options saved and restored.</summary>
 Public Class StartTests
     Private Shared Function MrpHead() As Byte()
         Return Global.My.Resources.Resources.MrpHead

@@ -1,4 +1,4 @@
-''' <summary>H-tabs: the code tab, word replacement with .mwl lists, the MIDI player and the Setting dialog's shortcut, file association and hex editor.</summary>
+''' <summary>The code tab, word replacement with .mwl lists, the MIDI player and the Setting dialog's shortcut, file association and hex editor.</summary>
 Public Class TabsTests
 
     Private Shared Function Txt(ByVal c As Control) As String
