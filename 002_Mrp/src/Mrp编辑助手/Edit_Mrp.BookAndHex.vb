@@ -268,7 +268,7 @@ Partial Public Class Edit_Mrp
             e.Effect = DragDropEffects.All
         End If
     End Sub
-    Private Sub txt_DragDrog(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles txtLj.DragDrop, txtJs.DragDrop, txtXs.DragDrop, txtNb.DragDrop, txtSearch.DragDrop
+    Private Sub txt_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles txtLj.DragDrop, txtJs.DragDrop, txtXs.DragDrop, txtNb.DragDrop, txtSearch.DragDrop
         Dim str As String = CType(e.Data.GetData(DataFormats.Text), String)
         Dim txt As TextBox = CType(sender, TextBox) : txt.Focus() : txt.Text &= str
     End Sub

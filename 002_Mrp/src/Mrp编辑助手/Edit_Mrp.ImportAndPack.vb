@@ -5,7 +5,7 @@ Namespace Mrp编辑助手
 Partial Public Class Edit_Mrp
     Inherits System.Windows.Forms.Form
 
-    Private Sub ReEditor_Mrp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Edit_Mrp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' WriteAllBytes does not create folders, so the Mrper subfolder must exist. gzip.exe is
         ' stored gzip-compressed in resources, while MiniHex is stored as is.
         If Not File.Exists(Application.StartupPath & "\Mrper\gzip.exe") Then
@@ -24,11 +24,11 @@ Partial Public Class Edit_Mrp
             Dim gziped As New MemoryStream(MemoryBytes)
             Dim gzipStream As New GZipStream(gziped, CompressionMode.Decompress)
             ' The buffer is 1025 bytes but reads use only 1024.
-            Dim gPbup As Byte() = New Byte(1024) {}
-            Dim count As Integer = gzipStream.Read(gPbup, 0, 1024)
+            Dim buffer As Byte() = New Byte(1024) {}
+            Dim count As Integer = gzipStream.Read(buffer, 0, 1024)
             While count > 0
-                IMemoryBytes.Write(gPbup, 0, count)
-                count = gzipStream.Read(gPbup, 0, 1024)
+                IMemoryBytes.Write(buffer, 0, count)
+                count = gzipStream.Read(buffer, 0, 1024)
             End While
             gziped.Close()
             gzipStream.Close()
@@ -295,12 +295,12 @@ Partial Public Class Edit_Mrp
     Private Sub mrp打包_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Mrp打包.Click
         If LvMrp.Items.Count = 0 Then Exit Sub
         ' Drops the first 9 characters of the window title to get the package file name.
-        Dim IntlpfsfPath As String = txtLj.Text & "\" & Strings.Right(Me.Text, Me.Text.Length - 9)
+        Dim PackPath As String = txtLj.Text & "\" & Strings.Right(Me.Text, Me.Text.Length - 9)
         Dim ReadCrhFh As Byte() = Me.Tag
         creatDir(txtLj.Text)
-        If Not Setting.ckbMRPName.Checked Then IntlpfsfPath = txtLj.Text & "\" & txtNb.Text
-        If Setting.ckbSameReName.Checked Then IntlpfsfPath = ReNameFile(IntlpfsfPath)
-        Using fsMr As New FileStream(IntlpfsfPath, FileMode.Create)
+        If Not Setting.ckbMRPName.Checked Then PackPath = txtLj.Text & "\" & txtNb.Text
+        If Setting.ckbSameReName.Checked Then PackPath = ReNameFile(PackPath)
+        Using fsMr As New FileStream(PackPath, FileMode.Create)
             Dim InumJsl As UInteger = ReadCrhFh.Length
             For i = 0 To LvMrp.Items.Count - 1
                 ' Encoding.Default is the system ANSI code page. These byte counts must match the
@@ -392,7 +392,7 @@ Partial Public Class Edit_Mrp
             Next
         End Using
         If MessageBox.Show("打包完成，是否浏览文件？", "提示", MessageBoxButtons.YesNo) = DialogResult.Yes Then
-            Shell("explorer /select," & IntlpfsfPath)
+            Shell("explorer /select," & PackPath)
         End If
         tsLblShow.Text = "打包完成。"
     End Sub

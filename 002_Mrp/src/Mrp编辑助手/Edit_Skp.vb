@@ -455,7 +455,7 @@ Public Class Edit_Skp
             e.Effect = DragDropEffects.All
         End If
     End Sub
-    Private Sub txt_DragDrog(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles txtZj.DragDrop, txtXs.DragDrop, txtSm.DragDrop, txtLj.DragDrop, txtJs.DragDrop
+    Private Sub txt_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles txtZj.DragDrop, txtXs.DragDrop, txtSm.DragDrop, txtLj.DragDrop, txtJs.DragDrop
         Dim MyString As String = e.Data.GetData(DataFormats.Text)
         Dim MyTextBox As TextBox = sender
         MyTextBox.Focus()
@@ -463,7 +463,7 @@ Public Class Edit_Skp
     End Sub
     Private Sub txt_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txtZj.MouseDown, txtXs.MouseDown, txtSm.MouseDown, txtLj.MouseDown, txtJs.MouseDown
         Dim MyTextBox As TextBox = sender
-        ' Right-dragging selected text copies it, and txt_DragDrog appends it to the target box.
+        ' Right-dragging selected text copies it, and txt_DragDrop appends it to the target box.
         If e.Button = Windows.Forms.MouseButtons.Right AndAlso MyTextBox.SelectionLength > 0 Then
             DoDragDrop(MyTextBox.SelectedText, DragDropEffects.Copy)
         End If

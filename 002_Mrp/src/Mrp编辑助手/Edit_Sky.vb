@@ -762,7 +762,7 @@ Public Class Edit_Sky
         If e.Data.GetDataPresent(DataFormats.Text) Then e.Effect = DragDropEffects.All
     End Sub
 
-    Private Sub txt_DragDrog(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles txtZz.DragDrop, txtXs.DragDrop, txtSearch.DragDrop, txtLj.DragDrop, txtJj.DragDrop, txtBt.DragDrop
+    Private Sub txt_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles txtZz.DragDrop, txtXs.DragDrop, txtSearch.DragDrop, txtLj.DragDrop, txtJj.DragDrop, txtBt.DragDrop
         Dim txu As TextBox = sender, txb = CType(e.Data.GetData(DataFormats.Text), String)
         txu.Focus()
         txu.Text += txb
@@ -772,7 +772,7 @@ Public Class Edit_Sky
     Private Sub txt_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txtZz.MouseDown, txtXs.MouseDown, txtSearch.MouseDown, txtLj.MouseDown, txtJj.MouseDown, txtBt.MouseDown
         Dim txu As TextBox = sender
         ' Right-button drag copies the selected text. The target boxes accept it in txt_DragEnter
-        ' and append it in txt_DragDrog.
+        ' and append it in txt_DragDrop.
         If (e.Button = Windows.Forms.MouseButtons.Right) AndAlso txu.SelectionLength > 0 Then Me.DoDragDrop(txu.SelectedText, DragDropEffects.Copy)
     End Sub
 

@@ -371,7 +371,7 @@ Partial Public Class Main
         End If
     End Sub
 
-    Private Sub ToolExit_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolExit.Click
+    Private Sub ToolExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolExit.Click
         Close()
     End Sub
     Private Sub tsSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsSet.Click, Mrp设置.Click, Sky设置.Click, Skp设置.Click, Bmp设置.Click

@@ -57,7 +57,7 @@ Partial Public Class Main
     Private Sub txt_DragEnter(ByVal sender As Object, ByVal e As DragEventArgs) Handles txtAnsi.DragEnter, txtUni.DragEnter, txtBigEnUni.DragEnter, txtUTF8.DragEnter, txtUTF7.DragEnter, txtWb.DragEnter, txtWordSource.DragEnter, txtWordChange.DragEnter, txtWordLj.DragEnter
         If e.Data.GetDataPresent(DataFormats.Text) Then e.Effect = DragDropEffects.All
     End Sub
-    Private Sub txt_DragDrog(ByVal sender As Object, ByVal e As DragEventArgs) Handles txtAnsi.DragDrop, txtUni.DragDrop, txtBigEnUni.DragDrop, txtUTF8.DragDrop, txtUTF7.DragDrop, txtWb.DragDrop, txtWordSource.DragDrop, txtWordChange.DragDrop, txtWordLj.DragDrop
+    Private Sub txt_DragDrop(ByVal sender As Object, ByVal e As DragEventArgs) Handles txtAnsi.DragDrop, txtUni.DragDrop, txtBigEnUni.DragDrop, txtUTF8.DragDrop, txtUTF7.DragDrop, txtWb.DragDrop, txtWordSource.DragDrop, txtWordChange.DragDrop, txtWordLj.DragDrop
         Dim str As String = e.Data.GetData(DataFormats.Text)
         With CType(sender, TextBox)
             .Focus()
@@ -147,7 +147,7 @@ Partial Public Class Main
         If xTxt.TextLength <> 0 Then MsgBox(xTxt.Text & vbCrLf & "已复制到剪贴板", MsgBoxStyle.DefaultButton1 Or MsgBoxStyle.OkOnly, "提示")
     End Sub
 
-    Private Sub ckbAllDrop_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckbAllowDrop.CheckedChanged
+    Private Sub ckbAllowDrop_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckbAllowDrop.CheckedChanged
         Dim xTxt As TextBox
         Dim bl As Boolean = ckbAllowDrop.Checked
         For i = 0 To 5
