@@ -104,35 +104,35 @@ Partial Public Class Edit_Mrp
             ElseIf LCase(System.IO.Path.GetExtension(.SelectedItems.Item(0).SubItems(1).Text)) = ".bin" AndAlso data(0) = 71 AndAlso data(1) = 74 Then
                 Try
                     Dim bit As Integer
-                    Dim width As Integer
-                    Dim stillHeight As Integer
+                    Dim paletteQty As Integer
+                    Dim bmpWidth As Integer
                     Dim height As Integer
                     bit = data(9)
                     ' Little-endian 16-bit value. For example, bytes 6 = 16 and 7 = 0 give 16
                     ' entries, a palette in bytes 10..41, and indices starting at byte 42.
-                    width = 256 * data(7) + data(6)
-                    stillHeight = 256 * data(3) + data(2)
+                    paletteQty = 256 * data(7) + data(6)
+                    bmpWidth = 256 * data(3) + data(2)
                     height = 256 * data(5) + data(4)
                     ' Fourteen spare bytes take writes past the last pixel. The ReDim after the loops
                     ' trims them.
-                    Dim pic(height * stillHeight * 2 + 13) As Byte
+                    Dim pic(height * bmpWidth * 2 + 13) As Byte
                     ' 8-bit: one index byte per pixel, each expanded to its 2-byte palette colour.
                     If bit = 8 Then '4=1/16
-                        For i = 1 To stillHeight * height
-                            Dim index As Byte = data(10 + 2 * width + i - 1)
+                        For i = 1 To bmpWidth * height
+                            Dim index As Byte = data(10 + 2 * paletteQty + i - 1)
                             pic(i * 2 - 2) = data(10 + 2 * index)
                             pic(i * 2 - 1) = data(10 + 2 * index + 1)
                         Next i
                     Else
                         ' The index bytes after the palette are split evenly across rows. Each
                         ' byte packs 8 \ bit indices, most significant bits first.
-                        Dim perHeightOffest As Integer = data.Length - 10 - 2 * width
+                        Dim pixelBytes As Integer = data.Length - 10 - 2 * paletteQty
                         For i = 1 To height
-                            For j = 1 To perHeightOffest \ height
+                            For j = 1 To pixelBytes \ height
                                 For k = 1 To 8 \ bit
                                     ' * binds tighter than \ here, so this is ((i - 1) *
-                                    ' perHeightOffest) \ height.
-                                    Dim uindex As UInteger = (10 + 2 * width + (i - 1) * perHeightOffest \ height + j - 1)
+                                    ' pixelBytes) \ height.
+                                    Dim uindex As UInteger = (10 + 2 * paletteQty + (i - 1) * pixelBytes \ height + j - 1)
                                     ' Takes the top bits still unread. With bit = 4 and k = 1,
                                     ' dividing by 16 gives the high nibble. The next line keeps
                                     ' the remainder for k = 2.
@@ -140,8 +140,8 @@ Partial Public Class Edit_Mrp
                                     ' Each source byte yields 16 \ bit output bytes. For example,
                                     ' with bit = 2 and j = 3 the offset in the row is 16, that is
                                     ' 8 pixels.
-                                    pic(2 * stillHeight * (i - 1) + 16 * (j - 1) \ bit + 2 * k - 2) = data(10 + 2 * index)
-                                    pic(2 * stillHeight * (i - 1) + 16 * (j - 1) \ bit + 2 * k - 1) = data(11 + 2 * index)
+                                    pic(2 * bmpWidth * (i - 1) + 16 * (j - 1) \ bit + 2 * k - 2) = data(10 + 2 * index)
+                                    pic(2 * bmpWidth * (i - 1) + 16 * (j - 1) \ bit + 2 * k - 1) = data(11 + 2 * index)
                                     ' Overwrites data in place, so the index bytes of this array
                                     ' cannot be decoded a second time.
                                     data(uindex) = (data(uindex) Mod Math.Pow(2, 8 - k * bit))
@@ -149,11 +149,11 @@ Partial Public Class Edit_Mrp
                             Next
                         Next
                     End If
-                    ReDim Preserve pic(height * stillHeight * 2 - 1)
+                    ReDim Preserve pic(height * bmpWidth * 2 - 1)
 
-                    ' Rendered with stillHeight as the row width and without the SPR option,
+                    ' Rendered with bmpWidth as the row width and without the SPR option,
                     ' regardless of the checkbox.
-                    WidthChange(pic, stillHeight, txtHeight, False, pctMrp)
+                    WidthChange(pic, bmpWidth, txtHeight, False, pctMrp)
                     pctMrp.Tag = pic
                     pctMrp.Visible = True
                     PanelBmp.Visible = True

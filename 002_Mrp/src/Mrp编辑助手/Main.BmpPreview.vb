@@ -72,15 +72,15 @@ Partial Public Class Main
                             Next
                         Else
                             Const One As Integer = &H1
-                            ' Despite the name, this is the byte count of all pixel data after the
-                            ' palette. PerWidth \ BmpH is the bytes per row, so rows padded to
+                            ' The byte count of all pixel data after the
+                            ' palette. PixelBytes \ BmpH is the bytes per row, so rows padded to
                             ' whole bytes also yield pad pixels.
-                            Dim PerWidth As Integer = ReadFile.Length - 10 - 2 * PaletteQty
+                            Dim PixelBytes As Integer = ReadFile.Length - 10 - 2 * PaletteQty
                             For i = One To BmpH
-                                For j = One To PerWidth \ BmpH    ' 每行字节数
+                                For j = One To PixelBytes \ BmpH    ' 每行字节数
                                     ' 不考虑边角料
                                     For k = One To 8 \ BitDepth  ' 一字节有多少种
-                                        Dim tmpAddr As UInteger = (10 + 2 * PaletteQty) + (i - One) * PerWidth \ BmpH + j - One
+                                        Dim tmpAddr As UInteger = (10 + 2 * PaletteQty) + (i - One) * PixelBytes \ BmpH + j - One
                                         ' Takes the top unread BitDepth bits of the byte as a
                                         ' palette index. With BitDepth 4 and byte &HA7, k=1 gives
                                         ' &HA7 \ 16 = 10, and k=2 then reads the remainder.
