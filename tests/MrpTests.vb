@@ -294,7 +294,7 @@ Public Class MrpTests
         drop()
         Dim png As New MemoryStream
         Call New Bitmap(3, 2).Save(png, Imaging.ImageFormat.Png)
-        Dim e = Open(MakeMrp("p.mrp", "p", "p", 1, "t.txt", Gz(Text.Encoding.Unicode.GetBytes("Hi")), "p.png", png.ToArray(), "r.bmp", Gz(New Byte(2467) {})))
+        Dim e = Open(MakeMrp("p.mrp", "p", "p", 1, "t.txt", Gz(Text.Encoding.Unicode.GetBytes("Hi")), "p.png", png.ToArray(), "r.bmp", Gz(New Byte(2467) {}), "g.bin", Gz(New Byte() {71, 74, 9, 0, 1, 0, 2, 0, 1, 1, 0, 0, &HFF, &HFF, &H80, &H80})))
         Try
             SelectOnly(e.LvMrp, 0)
             Dim shown = {e.Ansi编码, e.UTF8编码, e.Unicode编码, e.BigEnUni编码, e.UTF7编码, e.UTF32编码}.Select(Function(i) Gui.Run(Function()
@@ -303,6 +303,10 @@ Public Class MrpTests
             Assert.Equal({"H i ", "H i ", "Hi", "䠀椀"}, shown.Take(4).ToArray())
             SelectOnly(e.LvMrp, 1)
             Assert.Equal({"3", "2"}, {Txt(e.txtWidth), Txt(e.txtHeight)})
+            ' A 1-bit GJ picture 9 pixels wide ends its row in seven pad pixels.
+            SelectOnly(e.LvMrp, 3)
+            Assert.Equal({"9", "1"}, {Txt(e.txtWidth), Txt(e.txtHeight)})
+            Assert.Equal({Color.FromArgb(248, 252, 248), Color.FromArgb(0, 0, 0), Color.FromArgb(248, 252, 248)}, Gui.Run(Function() {0, 1, 8}.Select(Function(x) CType(e.pctMrp.Image, Bitmap).GetPixel(x, 0)).ToArray()))
             SelectOnly(e.LvMrp, 2)
             Assert.Equal({"617", "2"}, {Txt(e.txtWidth), Txt(e.txtHeight)})
             UI(Sub() e.btMinus16.PerformClick(), Sub() e.btAdd4.PerformClick())
