@@ -30,18 +30,19 @@ Public NotInheritable Class AboutMe
                     Dim abFile As String = c
                     Dim nmFile As String = System.IO.Path.GetFileName(abFile)
                     ' The extension test ignores case, so ".MRP" opens as ".mrp".
-                    If LCase(System.IO.Path.GetExtension(abFile)) = ".mrp" Then
+                    Dim ext As String = LCase(System.IO.Path.GetExtension(abFile))
+                    If ext = ".mrp" Then
                         Main.PicBtMRP.BackColor = Color.DodgerBlue
                         Call Main.AppMrp(abFile, nmFile)
-                    ElseIf LCase(System.IO.Path.GetExtension(abFile)) = ".sky" Then
+                    ElseIf ext = ".sky" Then
                         Main.PicBtSKY.BackColor = Color.DodgerBlue
                         Main.Tab.SelectTab(1)
                         Call Main.AppSky(abFile, nmFile)
-                    ElseIf LCase(System.IO.Path.GetExtension(abFile)) = ".skp" Then
+                    ElseIf ext = ".skp" Then
                         Main.PicBtSKP.BackColor = Color.DodgerBlue
                         Main.Tab.SelectTab(2)
                         Call Main.AppSkp(abFile, nmFile)
-                    ElseIf LCase(System.IO.Path.GetExtension(abFile)) = ".mwl" Then
+                    ElseIf ext = ".mwl" Then
                         Main.PicBtWord.BackColor = Color.DodgerBlue
                         Main.Tab.SelectTab(5)
                         Call Main.ReadMWL(abFile)
