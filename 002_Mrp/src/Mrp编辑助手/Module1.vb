@@ -319,8 +319,8 @@ Module Module1
                     ReDim Preserve ReadText(Num)
                     ReadText(Num) = MyReader.ReadLine
                     Dim FlagTemp() As String = Split(ReadText(Num), "=")
-                    ' A line whose key is not a number throws, and the catch below shows the error
-                    ' before the file is rewritten.
+                    ' A line whose key is not a number throws: Finally closes the file, and the
+                    ' Catch below shows the error without rewriting it.
                     If CInt(FlagTemp(LBound(FlagTemp))) = SourceBytes.Length Then
                         Reserve = True
                         If MessageBox.Show("已经存在相应记录，是否覆盖？", "宽度库提示", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
