@@ -361,6 +361,13 @@ Public Class BmpTests
         Key(m.txtWidth, Keys.Up)
         Wheel(m.txtWidth, 120)
         Assert.Equal("200x10", Shown().Substring(0, 6))
+        ' A width that is not a number is left as it is by the keys, the wheel and the buttons.
+        Gui.Do(Sub() m.txtWidth.Text = "ab")
+        For Each k In {Keys.Enter, Keys.Up, Keys.Down} : Key(m.txtWidth, k) : Next
+        Wheel(m.txtWidth, 120)
+        Gui.Do(Sub() m.btAdd1.PerformClick())
+        Gui.Do(Sub() m.btMinus1.PerformClick())
+        Assert.Equal("abx10", Shown().Substring(0, 5))
         Gui.Do(Sub() m.txtWidth.Text = "8")
         Gui.Do(Sub() m.ckbLockWidth.Checked = True)
         Sel(0)

@@ -149,6 +149,11 @@ Public Class MrpTests
         Gui.Answer("custom.mrp")
         Click(M.Mrp自定义名)
         Assert.True(File.Exists(Path.Combine(Dir, "custom.mrp")))
+        ' A name that is taken is refused with its error, and the row keeps its name.
+        Gui.Answer("intA.mrp")
+        Click(M.Mrp自定义名)
+        Assert.Contains("intA.mrp", Gui.Said.Last())
+        Assert.Equal({"intA.mrp", "custom.mrp"}, {Cell(0, 0), Cell(1, 0)})
         SelectOnly(M.LvMrp, 0, 1)
         Click(M.去掉后缀ToolStripMenuItem)
         Assert.Equal({"intA", "custom"}, {Cell(0, 0), Cell(1, 0)})
@@ -311,6 +316,17 @@ Public Class MrpTests
             Assert.Equal({"617", "2"}, {Txt(e.txtWidth), Txt(e.txtHeight)})
             UI(Sub() e.btMinus16.PerformClick(), Sub() e.btAdd4.PerformClick())
             Assert.Equal("605", Txt(e.txtWidth))
+            ' A width that is not a number is left as it is by the keys, the wheel and the buttons; a
+            ' locked one gives way to a guessed width.
+            Gui.Do(Sub() e.txtWidth.Text = "ab")
+            For Each k In {Keys.Return, Keys.Up, Keys.Down} : Gui.Raise(e.txtWidth, "OnKeyDown", New KeyEventArgs(k)) : Next
+            Gui.Raise(e.txtWidth, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 0, 0, 120))
+            UI(Sub() e.btAdd1.PerformClick(), Sub() e.btMinus1.PerformClick())
+            Assert.Equal("ab", Txt(e.txtWidth))
+            Gui.Do(Sub() e.ckbLockWidth.Checked = True)
+            SelectOnly(e.LvMrp, 0) : SelectOnly(e.LvMrp, 2)
+            Assert.Equal("617", Txt(e.txtWidth))
+            Gui.Do(Sub() e.ckbLockWidth.Checked = False)
             UI(Sub() e.bt240.PerformClick(), Sub() e.btAddSource.PerformClick())
             Assert.Equal({"240", "5"}, {Txt(e.txtWidth), Txt(e.txtHeight)})
             Gui.Do(Sub() S.ckbResource.Checked = True)
@@ -498,6 +514,14 @@ Public Class MrpTests
         Gui.Answer(Path.Combine(Dir, "h.out"))
         Click(h.ts另存为)
         Assert.Equal("0123456789ABCDEFGHIJqLMNOPQRSTUVWXYZabcd", File.ReadAllText(Path.Combine(Dir, "h.out")))
+        ' A click on the left of the byte box picks its first digit, and two typed digits replace the byte.
+        Gui.Raise(h.pctByte, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 3, 5, 0))
+        Gui.Raise(h.pctByte, "OnClick", EventArgs.Empty)
+        Gui.Raise(h, "OnKeyPress", New KeyPressEventArgs("7"c))
+        Gui.Raise(h, "OnKeyPress", New KeyPressEventArgs("5"c))
+        Gui.Answer(Path.Combine(Dir, "h2.out"))
+        Click(h.ts另存为)
+        Assert.Equal("0123456789ABCDEFGHIJquMNOPQRSTUVWXYZabcd", File.ReadAllText(Path.Combine(Dir, "h2.out")))
         Assert.Empty(Gui.Errors)
     End Sub
 

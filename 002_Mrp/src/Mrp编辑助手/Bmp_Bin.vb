@@ -86,7 +86,9 @@ Public Class Bmp_Bin
         fs.Read(BmpPaleteeBytes, 0, BmpPaleteeBytes.Length)
         ReDim BmpCaiseBytes(CInt(fs.Length - BmpPaleteeBytes.Length - index - 1))
         fs.Read(BmpCaiseBytes, 0, BmpCaiseBytes.Length)
-        BmpFormat = Image.FromStream(fs)
+        ' The picture is read from its own copy of the file from the start: fs stands at its end
+        ' and is closed below, and GDI+ needs the stream for as long as the picture lives.
+        BmpFormat = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(BmpPt)))
       End Using
       BmpWidth = BmpFormat.Width
       BmpHeight = BmpFormat.Height

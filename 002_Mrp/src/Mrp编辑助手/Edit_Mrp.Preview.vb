@@ -82,14 +82,14 @@ Partial Public Class Edit_Mrp
                 Else
                     ' A locked width is kept only if one full row (width * 2 bytes) fits in the
                     ' data. Otherwise a width is guessed.
-                    If ckbLockWidth.Checked AndAlso 2 * (CDbl(txtWidth.Text)) <= data.Length Then
+                    If ckbLockWidth.Checked AndAlso IsNumeric(txtWidth.Text) AndAlso 2 * (CDbl(txtWidth.Text)) <= data.Length Then
 
                     Else
                         txtWidth.Text = getWidth(data.Length / 2)
                     End If
                 End If
-                ' Final guard for the cases where ReadResource left the width empty or too wide.
-                If txtWidth.Text = "" OrElse 2 * (CDbl(txtWidth.Text)) > data.Length Then
+                ' Final guard for the cases where ReadResource left the width empty, not a number or too wide.
+                If Not IsNumeric(txtWidth.Text) OrElse 2 * (CDbl(txtWidth.Text)) > data.Length Then
                     txtWidth.Text = getWidth(data.Length / 2)
                 End If
                 ' Rows = pixels \ width. For example, 1000 bytes at width 20 gives 500 pixels and
@@ -270,6 +270,8 @@ Partial Public Class Edit_Mrp
     End Sub
 
     Private Sub txtWidth_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtWidth.KeyDown
+        ' A width that is not a number is left for the user to correct.
+        If Not IsNumeric(txtWidth.Text) Then Exit Sub
         If e.KeyCode = Keys.Return AndAlso PanelBmp.Visible Then
             ' A width is applied only if it is positive and width * 2 is below the byte length.
             If CInt(txtWidth.Text) * 2 < pctMrp.Tag.length AndAlso CInt(txtWidth.Text) > 0 Then '相当于读取资源
@@ -294,7 +296,7 @@ Partial Public Class Edit_Mrp
     End Sub
 
     Private Sub txtWidth_MouseWheel(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txtWidth.MouseWheel
-        If PanelBmp.Visible Then
+        If PanelBmp.Visible AndAlso IsNumeric(txtWidth.Text) Then
             If e.Delta > 0 AndAlso CDbl(txtWidth.Text) * 2 < pctMrp.Tag.length Then
                 txtWidth.Text += 1 'len是字节长度，*2为编码到文本中后的字数
                 WidthChange(pctMrp.Tag, txtWidth.Text, txtHeight, ckbSPR.Checked, pctMrp)

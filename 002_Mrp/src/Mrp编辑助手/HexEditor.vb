@@ -188,7 +188,7 @@ Public Class HexEditor
     End Sub
 
     Private Sub pctByte_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pctByte.Click
-        type = 0
+        ' Click follows MouseDown, so the digit that MouseDown picked stays chosen for typing.
     End Sub
 
     Private Sub pctByteOne_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pctByteOne.Click

@@ -27,6 +27,8 @@ Partial Public Class Main
                     n = n + 1
                 Next
             Next
+            ' Frees the source file, which the greyscale picture may be saved over below.
+            oldBitmap.Dispose()
             Dim Bmptmp As New Bitmap(Width, Height, PixelFormat.Format8bppIndexed)
             Dim bmpData As BitmapData = Bmptmp.LockBits(New Rectangle(0, 0, Width, Height), ImageLockMode.WriteOnly, PixelFormat.Format8bppIndexed)
             Dim stride As Integer = bmpData.Stride
@@ -66,6 +68,7 @@ Partial Public Class Main
             ' bitmap folder.
             BmpPt = Path.ChangeExtension(txtBmpLj.Text & "\" & LvBmp.SelectedItems(0).Text, ".bmp")
             Bmptmp.Save(BmpPt, ImageFormat.Bmp)
+            Bmptmp.Dispose()
             ' A form that is already open is closed first so that the settings below go to a
             ' freshly created default instance.
             If Not My.Application.OpenForms("Bmp_Bin") Is Nothing Then Bmp_Bin.Close()
@@ -425,12 +428,17 @@ Partial Public Class Main
         If LvTmp.SelectedItems.Count = 0 Then Exit Sub
         Dim remrp As String = InputBox("请输入自定义文件名：", "自定义命名", LvTmp.SelectedItems(0).Text)
         If remrp <> "" Then
-            LvTmp.SelectedItems(0).Text = remrp
             Dim mpt As String = LvTmp.SelectedItems(0).Tag
-            ' RenameFile takes only the new name, not a path. Tag holds the full path.
-            My.Computer.FileSystem.RenameFile(mpt, remrp)
-            ' Tag is updated to the new path so that later renames find the file.
-            LvTmp.SelectedItems(0).Tag = Path.GetDirectoryName(mpt) & "\" & remrp
+            ' A name that is taken or not allowed is shown as an error, and the row keeps its name.
+            Try
+                ' RenameFile takes only the new name, not a path. Tag holds the full path.
+                My.Computer.FileSystem.RenameFile(mpt, remrp)
+                ' Tag is updated to the new path so that later renames find the file.
+                LvTmp.SelectedItems(0).Tag = Path.GetDirectoryName(mpt) & "\" & remrp
+                LvTmp.SelectedItems(0).Text = remrp
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            End Try
         End If
     End Sub
 End Class

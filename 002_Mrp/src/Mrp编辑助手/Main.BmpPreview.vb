@@ -222,6 +222,8 @@ Partial Public Class Main
     End Sub
     Private Sub txtWidth_KeyDown(ByVal sender As System.Object, ByVal e As KeyEventArgs) Handles txtWidth.KeyDown
         If Not GroupWidth.Visible Then Exit Sub
+        ' A width that is not a number is left for the user to correct.
+        If Not IsNumeric(txtWidth.Text) Then Exit Sub
         If e.KeyCode = Keys.Enter Then
             ' The width must be positive, and twice the width must be below the data length.
             If CInt(txtWidth.Text) * 2 < pctMrp.Tag.length AndAlso CInt(txtWidth.Text) > 0 Then

@@ -120,7 +120,7 @@ Partial Public Class Main
     '图片的缩放
 
     Private Sub txtWidth_MouseWheel(ByVal sender As Object, ByVal e As MouseEventArgs) Handles txtWidth.MouseWheel
-        If GroupWidth.Visible Then '首先分辨当前处理矢量
+        If GroupWidth.Visible AndAlso IsNumeric(txtWidth.Text) Then '首先分辨当前处理矢量
             ' pctMrp.Tag is late-bound here. Its length caps the width so that twice the width
             ' stays below it, and the lower bound keeps the width at least 1.
             If e.Delta > 0 AndAlso CDbl(txtWidth.Text) * 2 < pctMrp.Tag.length Then

@@ -256,14 +256,14 @@ Module Module1
 
     '图片处理
     Public Sub WidthMinus(ByVal pctMrp As PictureBox, ByVal txtWidth As TextBox, ByVal txtHeight As TextBox, ByVal IsSPR As Boolean, ByVal Num As Integer)
-        ' Keeps the width at least 1; WidthChange divides by it.
-        If txtWidth.Text - Num < 1 Then Exit Sub
+        ' Keeps the width at least 1; WidthChange divides by it. A width that is not a number is left as it is.
+        If Not IsNumeric(txtWidth.Text) OrElse txtWidth.Text - Num < 1 Then Exit Sub
         txtWidth.Text -= Num
         WidthChange(pctMrp.Tag, txtWidth.Text, txtHeight, IsSPR, pctMrp)
     End Sub
     Public Sub WidthAdd(ByVal pctMrp As PictureBox, ByVal txtWidth As TextBox, ByVal txtHeight As TextBox, ByVal IsSPR As Boolean, ByVal Num As Integer)
         ' Two bytes make one pixel, so the width may not pass Length \ 2.
-        If Not txtWidth.Text + Num > pctMrp.Tag.length \ 2 Then
+        If IsNumeric(txtWidth.Text) AndAlso Not txtWidth.Text + Num > pctMrp.Tag.length \ 2 Then
             txtWidth.Text += Num
             WidthChange(pctMrp.Tag, txtWidth.Text, txtHeight, IsSPR, pctMrp)
         End If
